@@ -85,3 +85,40 @@ Public Class TextBoxList
 
     End Sub
 End Class
+''' <summary>
+''' Each added choice list is kept both in this list and on HostPanel. Remove takes lists back in
+''' last-added-first order.
+''' </summary>
+Public Class ChoiceListArray
+    Inherits CollectionBase
+
+    Private ReadOnly HostPanel As Panel
+    Public Function AddNewCombo(ByVal LblTag As String, ByVal Xpos As Integer, ByVal Ypos As Integer) As ComboBox
+        Dim NewCombo As New ComboBox
+        List.Add(NewCombo)
+        HostPanel.Controls.Add(NewCombo)
+        With NewCombo
+            .Tag = LblTag
+            .Width = 200
+            .DropDownStyle = ComboBoxStyle.DropDownList
+            .Location = New Drawing.Point(Xpos, Ypos)
+        End With
+        Return NewCombo
+    End Function
+
+    Default Public ReadOnly Property Item(ByVal Index As Integer) As ComboBox
+        Get
+            Item = CType(List.Item(Index), ComboBox)
+        End Get
+    End Property
+    Public Sub New(ByVal host As Panel)
+        MyBase.New()
+        HostPanel = host
+    End Sub
+    Public Sub Remove()
+        If Count > 0 Then
+            HostPanel.Controls.Remove(Item(Count - 1))
+            List.RemoveAt(Count - 1)
+        End If
+    End Sub
+End Class

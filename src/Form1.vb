@@ -171,7 +171,7 @@ Public Class Form1
             Next
             ' Each row is compared only with rows before it, so the first of two equal names keeps
             ' its text: "Notes", "notes" become "Notes", "notes1".
-            For JW As Integer = 1 To DSTemplates.Tables(0).Rows.Count - 1
+            For JW As Integer = 0 To DSTemplates.Tables(0).Rows.Count - 1
                 Hw = DSTemplates.Tables(0).Rows(JW).Item("InfoHeader")
                 JT = DSTemplates.Tables(0).Rows(JW).Item("JobTypeID")
                 For JY = 0 To JW - 1

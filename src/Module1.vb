@@ -216,7 +216,7 @@ Module Module1
                 IsTransferField = False
             Case "JobStatus"
                 IsTransferField = False
-            Case "Doneby"
+            Case "DoneBy"
                 IsTransferField = False
             Case "StartDate"
                 IsTransferField = False
@@ -403,7 +403,7 @@ Module Module1
         For Row = 0 To DSmeasured.Tables(0).Rows.Count - 1
             JobTypeID = DSmeasured.Tables(0).Rows(Row)(JobTypeColNo)
             filter = "JobTypeID = " & JobTypeID.ToString
-            DV = New DataView(DSJobTypes.Tables(0), filter, "", DataViewRowState.ModifiedCurrent)
+            DV = New DataView(DSJobTypes.Tables(0), filter, "", DataViewRowState.CurrentRows)
             If DV.Count < 1 Then
                 CheckForValidJobTypes = False
                 Exit Function
@@ -804,6 +804,7 @@ Module Module1
                 sSQL = tmpstring
                 Parameters = Split(ParameterList, ",")
                 If UBound(Parameters) = 0 Then
+                    sSQL = sSQL.Replace("@Parameter1", Parameters(0))
                     sSQL = sSQL.Replace("@Parameter", Parameters(0))
                 Else
                     For p = 0 To UBound(Parameters)
@@ -1251,8 +1252,6 @@ Module Module1
             If ColIndex > 0 Then
                 ColNo = Val(Mid(CompStr, 1, ColIndex - 1))
                 CompVal = Trim(Mid(CompStr, ColIndex + 1))
-            Else
-                CompVal = CompStr
             End If
 
             If ColNo >= 0 Then
@@ -1389,6 +1388,7 @@ Module Module1
                 If Trim(ParameterList) <> "" Then
                     Parameters = Split(ParameterList, ",")
                     If UBound(Parameters) = 0 Then
+                        sSQL = sSQL.Replace("@Parameter1", Parameters(0))
                         sSQL = sSQL.Replace("@Parameter", Parameters(0))
                     Else
                         For p = 0 To UBound(Parameters)

@@ -45,8 +45,9 @@ Public Class PicControl
             NewPicbox.Visible = True
         End If
 
-        If ObjectType = 1 Then
-
+        ' Types 1 to 3 take the icons at indexes 0 to 2, once CreateImageList has made them.
+        If TheImageList IsNot Nothing AndAlso ObjectType >= 1 AndAlso ObjectType <= 3 Then
+            NewPicbox.Image = TheImageList.Images(ObjectType - 1)
         End If
 
 

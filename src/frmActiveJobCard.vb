@@ -167,7 +167,7 @@ Public Class frmActiveJobCard
                                     If rsInfoOptions(ky)("InfoOption") = tmpText Then InfoCombo.SelectedIndex = InfoCombo.Items.Count - 1
                                 Next ky
                             Else
-                                InfoBox = InfoBoxes.AddNewBox(LabelText, Hpos + (70 + 50), Vpos)
+                                InfoBox = InfoBoxes.AddNewBox(FieldNo.ToString, Hpos + (70 + 50), Vpos)
                                 InfoBox.Text = tmpText
                             End If
                         End If
@@ -234,7 +234,7 @@ Public Class frmActiveJobCard
                             Exit For
                         End If
                     Next
-                    frmNewJobs.Grid1.Rows.Remove(frmNewJobs.Grid1.SelectedRows(Kc))
+                    If Kc < frmNewJobs.Grid1.SelectedRows.Count Then frmNewJobs.Grid1.Rows.Remove(frmNewJobs.Grid1.SelectedRows(Kc))
                     ' After removal the following selected row takes index Kc. If there is none,
                     ' it wraps to the first one.
                     If frmNewJobs.Grid1.SelectedRows.Count > Kc Then

@@ -71,6 +71,7 @@ Public Class frmFunctions
             Parameters = Split(ParameterBox.Text, ",")
 
             If UBound(Parameters) = 0 Then
+                SQLstring = SQLstring.Replace("@Parameter1", Parameters(0))
                 SQLstring = SQLstring.Replace("@Parameter", Parameters(0))
 
             Else

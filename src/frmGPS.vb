@@ -226,7 +226,7 @@ Public Class frmGPS
     End Sub
 
     Private Sub CmdReload_Click(sender As Object, e As EventArgs) Handles CmdReload.Click
-
+        Reload()
     End Sub
     Private Sub Reload()
         Dim SQL As String = "SELECT JobNo, UnitNo, Building, StreetNo, Street, Suburb, latitude, longitude"

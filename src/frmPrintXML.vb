@@ -246,8 +246,6 @@ Public Class frmPrintXML
                 Dim PrinterName As String = PrintDlg.PrinterSettings.PrinterName
 
                 pd = New PrintDocument
-                AddHandler pd.PrintPage, _
-                AddressOf Me.pd_PrintPage
                 pd.PrinterSettings.PrinterName = PrinterName
                 pd.DefaultPageSettings.Landscape = PrintDlg.PrinterSettings.DefaultPageSettings.Landscape
                 ' Margins are in hundredths of an inch. Letter positions are absolute page

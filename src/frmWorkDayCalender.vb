@@ -210,11 +210,7 @@ Public Class frmWorkDayCalender
         Call LoadMonth()
     End Sub
 
-    ''' <summary>
-    ''' Both options share GroupBox1, so checking either one changes OptGeneral and reloads the
-    ''' month.
-    ''' </summary>
-    Private Sub OptGeneral_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptGeneral.CheckedChanged
+    Private Sub OptGeneral_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptGeneral.CheckedChanged, OptPerson.CheckedChanged
         Call LoadMonth()
     End Sub
 

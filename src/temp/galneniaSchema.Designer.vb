@@ -522,6 +522,22 @@ Partial Public Class galneniaSchema
         Return type
     End Function
     
+    Public Delegate Sub JobcardRowChangeEventHandler(ByVal sender As Object, ByVal e As JobcardRowChangeEvent)
+    
+    Public Delegate Sub PremiseIDRowChangeEventHandler(ByVal sender As Object, ByVal e As PremiseIDRowChangeEvent)
+    
+    Public Delegate Sub JobInfoRowChangeEventHandler(ByVal sender As Object, ByVal e As JobInfoRowChangeEvent)
+    
+    Public Delegate Sub InfoLineRowChangeEventHandler(ByVal sender As Object, ByVal e As InfoLineRowChangeEvent)
+    
+    Public Delegate Sub ListOptionsRowChangeEventHandler(ByVal sender As Object, ByVal e As ListOptionsRowChangeEvent)
+    
+    Public Delegate Sub OptionLineRowChangeEventHandler(ByVal sender As Object, ByVal e As OptionLineRowChangeEvent)
+    
+    Public Delegate Sub PageRulesRowChangeEventHandler(ByVal sender As Object, ByVal e As PageRulesRowChangeEvent)
+    
+    Public Delegate Sub JobRuleRowChangeEventHandler(ByVal sender As Object, ByVal e As JobRuleRowChangeEvent)
+    
     '''<summary>
     '''Represents the strongly named DataTable class.
     '''</summary>

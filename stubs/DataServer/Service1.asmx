@@ -1,0 +1,1 @@
+<%@ WebService Language="VB" Class="DataServer.Service1, DataServer" %>

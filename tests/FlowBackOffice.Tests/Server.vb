@@ -1,0 +1,25 @@
+''' <summary>
+''' Signs the program's globals in to a new work group on the stand-in server that tests/run
+''' started, so that every test works on a database of its own.
+''' </summary>
+Public Module Server
+    Public Sub NewWorkGroup()
+        gGroupname = "test" & Guid.NewGuid.ToString("N")
+        gUserName = "tester"
+        gPassword = "secret"
+        If gXMLdbservice Is Nothing Then gXMLdbservice = New dbwebservice.Service1
+        ReDim Polygons(0)
+        ReDim PolyLines(0)
+        ReDim ZoneNumbers(0)
+    End Sub
+
+    ''' <summary>Runs one statement of the test's own on the work group's database.</summary>
+    Public Sub Exec(ByVal Sql As String)
+        Dim Result As String = gXMLdbservice.ExecuteQuery(gGroupname, gUserName, gPassword, Sql)
+        If Not Result.StartsWith("1") Then Throw New Exception(Result & " in " & Sql)
+    End Sub
+
+    Public Function Query(ByVal Sql As String) As DataTable
+        Return gXMLdbservice.SelectQuery(gGroupname, gUserName, gPassword, Sql).Tables(0)
+    End Function
+End Module

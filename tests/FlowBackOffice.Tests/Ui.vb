@@ -1,0 +1,80 @@
+Imports System.Collections.Concurrent
+Imports System.Threading
+
+''' <summary>
+''' Runs test code on one STA thread that keeps the program's default form instances, and answers
+''' the modal windows that the program opens: each message box's text is kept in Messages, and a
+''' modal window is handed to the next Reply in the queue, or else its Yes or OK button is clicked.
+''' </summary>
+Public Module Ui
+    Public ReadOnly Messages As New List(Of String)
+    Public ReadOnly Replies As New Queue(Of Action(Of Form))
+    Private ReadOnly Work As New BlockingCollection(Of Action)
+    Private UiThread As Thread
+
+    Public Sub Run(ByVal Body As Action)
+        Dim Failure As Exception = Nothing
+        Dim Done As New ManualResetEventSlim
+        If UiThread Is Nothing Then
+            UiThread = New Thread(AddressOf Pump)
+            UiThread.SetApartmentState(ApartmentState.STA)
+            UiThread.IsBackground = True
+            UiThread.Start()
+        End If
+        Work.Add(Sub()
+                     Try
+                         Messages.Clear()
+                         Body()
+                     Catch ex As Exception
+                         Failure = ex
+                     Finally
+                         Replies.Clear()
+                         Done.Set()
+                     End Try
+                 End Sub)
+        Done.Wait()
+        If Failure IsNot Nothing Then Throw New Exception(Failure.Message & " (messages: " & String.Join(" / ", Messages) & ")", Failure)
+    End Sub
+
+    Private Sub Pump()
+        Dim Answerer As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler Answerer.Tick, AddressOf Answer
+        Answerer.Start()
+        For Each Job As Action In Work.GetConsumingEnumerable()
+            Job()
+        Next
+    End Sub
+
+    Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not f.Modal Then Continue For
+            If f.GetType().Name = "MessageBoxForm" Then
+                Messages.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+            End If
+            If Replies.Count > 0 Then
+                Replies.Dequeue()(f)
+            Else
+                Click(f, "Yes", "OK")
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Clicks the first button of the window whose text is one of Texts.</summary>
+    Public Sub Click(ByVal f As Form, ParamArray Texts() As String)
+        For Each c As Control In f.Controls.Cast(Of Control).Concat(f.Controls.OfType(Of TableLayoutPanel).SelectMany(Function(p) p.Controls.Cast(Of Control))).ToList()
+            If TypeOf c Is Button AndAlso Texts.Contains(c.Text) Then
+                CType(c, Button).PerformClick()
+                Exit Sub
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Lets the message loop run, so that timers and posted events are handled.</summary>
+    Public Sub Pause(Optional ByVal Milliseconds As Integer = 300)
+        Dim Until As Date = Now.AddMilliseconds(Milliseconds)
+        While Now < Until
+            Application.DoEvents()
+            Thread.Sleep(10)
+        End While
+    End Sub
+End Module
