@@ -10,12 +10,13 @@
 ' output folder is the ASP.NET application folder, with a copy of the program in its bin/.
 '
 ' Start (any working folder):
-'   mono stubs/DataServer/bin/Debug/net48/DataServer.exe [schema.sql] [data folder]
+'   mono stubs/DataServer/bin/Debug/net48/DataServer.exe [schema.sql] [data folder] [address]
 '   schema.sql   the tables of a new work group database; default: db/schema.sql, looked for
 '                from the working folder and from the program's folder upwards
 '   data folder  where the databases go, one file <work group>.db each (the name in lower
 '                case, other characters than letters, digits, '-' and '_' become '_'),
 '                created from schema.sql when a work group is first used; default: ./data
+'   address      where it listens; default: http://127.0.0.1:8731/
 ' It prints one line when it listens, one line per web service call, and runs until stopped.
 
 Imports System.Collections.Generic
@@ -28,7 +29,7 @@ Imports System.Web
 Imports System.Web.Hosting
 
 Module Program
-    Public Const Prefix As String = "http://127.0.0.1:8731/"
+    Public Prefix As String = "http://127.0.0.1:8731/"
 
     Private ReadOnly HostGate As New Object
     Private Host As AspNetHost
@@ -37,6 +38,7 @@ Module Program
     Function Main(ByVal args As String()) As Integer
         Dim schema As String = If(args.Length > 0, args(0), FindSchema())
         Dim data As String = If(args.Length > 1, args(1), "data")
+        If args.Length > 2 Then Prefix = args(2)
         If schema = "" OrElse Not File.Exists(schema) Then
             Console.Error.WriteLine("DataServer: schema file not found: " & schema)
             Return 1

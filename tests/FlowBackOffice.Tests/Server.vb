@@ -8,6 +8,8 @@ Public Module Server
         gUserName = "tester"
         gPassword = "secret"
         If gXMLdbservice Is Nothing Then gXMLdbservice = New dbwebservice.Service1
+        ' FLOW_SERVICE_URL points the tests at a server on another address than the settings'.
+        If Environment.GetEnvironmentVariable("FLOW_SERVICE_URL") <> "" Then gXMLdbservice.Url = Environment.GetEnvironmentVariable("FLOW_SERVICE_URL")
         ReDim Polygons(0)
         ReDim PolyLines(0)
         ReDim ZoneNumbers(0)
