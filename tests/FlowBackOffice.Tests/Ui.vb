@@ -1,6 +1,8 @@
 Imports System.Collections.Concurrent
 Imports System.Threading
 
+<Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Runs test code on one STA thread that keeps the program's default form instances, and answers
 ''' the modal windows that the program opens: each message box's text is kept in Messages, and a
@@ -10,6 +12,13 @@ Public Module Ui
     Public ReadOnly Messages As New List(Of String)
     Public ReadOnly Replies As New Queue(Of Action(Of Form))
     Private ReadOnly Work As New BlockingCollection(Of Action)
+
+    ''' <summary>The program's default form instances (My.Forms) of the UI thread.</summary>
+    Friend ReadOnly Property Forms As FlowBackOffice.My.MyProject.MyForms
+        Get
+            Return FlowBackOffice.My.MyProject.Forms
+        End Get
+    End Property
     Private UiThread As Thread
 
     Public Sub Run(ByVal Body As Action)
@@ -45,18 +54,22 @@ Public Module Ui
         Next
     End Sub
 
+    Private ReadOnly Answered As New HashSet(Of Form)
+
+    ''' <summary>
+    ''' Answers the newest modal window once. The answer is posted, so that a window that it opens
+    ''' in turn is answered by a later tick.
+    ''' </summary>
     Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Not f.Modal Then Continue For
-            If f.GetType().Name = "MessageBoxForm" Then
-                Messages.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
-            End If
-            If Replies.Count > 0 Then
-                Replies.Dequeue()(f)
-            Else
-                Click(f, "Yes", "OK")
-            End If
-        Next
+        Dim f As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(w) w.Modal)
+        If f Is Nothing OrElse Answered.Contains(f) Then Exit Sub
+        Answered.Add(f)
+        AddHandler f.VisibleChanged, Sub() If Not f.Visible Then Answered.Remove(f)
+        If f.GetType().Name = "MessageBoxForm" Then
+            Messages.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+        End If
+        Dim Reply As Action(Of Form) = If(Replies.Count > 0, Replies.Dequeue(), Sub(w) Click(w, "Yes", "OK"))
+        f.BeginInvoke(Sub() Reply(f))
     End Sub
 
     ''' <summary>Clicks the first button of the window whose text is one of Texts.</summary>

@@ -1,0 +1,49 @@
+''' <summary>The map of jobs: markers, a user dropped on a job, and re-scheduling from a marker.</summary>
+Public Class MapTests
+    Public Sub New()
+        NewWorkGroup()
+        Exec("INSERT INTO JobTypes (JobTypeID, JobType) VALUES (1, 'Meter');")
+        Exec("INSERT INTO Jobs (JobTypeID, ReqDate, latitude, longitude) VALUES (1, '2025-01-10 00:00:00', -41.3, 174.7);")
+        Exec("INSERT INTO Jobs (JobTypeID, ReqDate, AssignedTo, latitude, longitude) VALUES (1, '2025-01-10 00:00:00', 'bob', -41.2, 174.8);")
+        Exec("INSERT INTO Jobs (JobTypeID, ReqDate, CompleteDate, latitude, longitude) VALUES (1, '2025-01-10 00:00:00', '2025-01-11 00:00:00', -41.25, 174.75);")
+        Exec("INSERT INTO Jobs (JobTypeID, ReqDate, latitude, longitude) VALUES (1, '2025-01-10 00:00:00', 0, 0);")
+    End Sub
+
+    Private Shared Sub Raise(ByVal Marker As Control, ByVal EventName As String, ByVal e As EventArgs)
+        GetType(Control).GetMethod("On" & EventName, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Marker, New Object() {e})
+    End Sub
+
+    <Fact>
+    Public Sub MarkersShowOpenJobsAndTakeUsersAndNewDates()
+        Ui.Run(Sub()
+                   Forms.frmMap.Show()
+                   Dim Markers As List(Of PictureBox) = Forms.frmMap.Panel1.Controls.OfType(Of PictureBox).ToList()
+                   Assert.Equal(2, Markers.Count)
+                   Dim Open As PictureBox = Markers.Single(Function(m) Split(m.Tag, "|")(4) = "1")
+                   Assert.Equal("2", Split(Open.Tag, "|")(3))
+                   Assert.Equal("3", Split(Markers.Single(Function(m) Split(m.Tag, "|")(4) = "2").Tag, "|")(3))
+                   Assert.NotNull(Open.Image)
+                   ' North up: the job further north sits higher on the map.
+                   Assert.True(Markers.Single(Function(m) Split(m.Tag, "|")(4) = "2").Top < Open.Top)
+
+                   Raise(Open, "DragDrop", New DragEventArgs(New DataObject(DataFormats.Text, "ann"), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+                   Dim Job As DataRow = Query("Select * from Jobs where JobNo = 1;").Rows(0)
+                   Assert.Equal("ann", Job("AssignedTo"))
+                   Assert.Equal("tester", Job("IssuedBy"))
+                   Assert.Equal(2, CInt(Job("SyncFlag")))
+
+                   Open = Forms.frmMap.Panel1.Controls.OfType(Of PictureBox).Single(Function(m) Split(m.Tag, "|")(4) = "1")
+                   Dim Head As String = ""
+                   Ui.Replies.Enqueue(Sub(f)
+                                          Head = Forms.DialogReschedule.lblHead.Text
+                                          Forms.DialogReschedule.MonthCalendar1.SetDate(#2/20/2025#)
+                                          Ui.Click(f, "OK")
+                                      End Sub)
+                   Raise(Open, "MouseUp", New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))
+                   Assert.Equal("Meter 1", Head)
+                   Assert.Equal(#2/20/2025#, CDate(Query("Select ReqDate from Jobs where JobNo = 1;").Rows(0)(0)))
+                   Assert.Equal(2, Forms.frmMap.Panel1.Controls.Count)
+                   Forms.frmMap.Close()
+               End Sub)
+    End Sub
+End Class
