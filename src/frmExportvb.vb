@@ -147,7 +147,7 @@ Public Class frmExportvb
 
     End Sub
 
-    Private Sub Grid1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub Grid1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Grid1.CellContentClick
         Dim JobNo As Integer
 
         If e.RowIndex >= 0 Then
@@ -230,12 +230,13 @@ Public Class frmExportvb
                 Exit Sub
             End If
 
-            Sql = InputBox("Name of export:", "XML File", CStr(TypeList.SelectedItem))
+            Sql = InputBox("Name of export:", "XML File", CStr(TypeList.SelectedItem(1)))
             If Sql = "" Then
                 Exit Sub
             End If
 
             dt = DV.ToTable
+            dt.WriteXml(Sql)
 
             text = "OK to delete the exported lines from the database?"
             If MsgBox(text, MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
@@ -300,13 +301,14 @@ Public Class frmExportvb
                     row = row & ",""" & Grid1.Columns(col).HeaderText & """"
                 End If
             Next
+            File.WriteAllText(filename, row & vbCrLf)
 
             For i = 0 To DV.Count - 1
                 row = DV.Item(i).Item(0).ToString
                 For col = 1 To Grid1.Columns.Count - 1
                     If Grid1.Columns(col).Visible = True Then
                         ' Value-type fields are written bare, others in double quotes.
-                        If Mytable.Columns(col).DataType.IsValueType Then
+                        If DV.Table.Columns(col).DataType.IsValueType Then
                             row = row & "," & DV.Item(i).Item(col).ToString
                         Else
                             row = row & ",""" & DV.Item(i).Item(col).ToString & """"
@@ -314,6 +316,7 @@ Public Class frmExportvb
 
                     End If
                 Next
+                File.AppendAllText(filename, row & vbCrLf)
             Next
 
             text = "OK to delete the exported lines from the database?"
@@ -613,7 +616,6 @@ Public Class frmExportvb
                         ' set it as done (nothing to transfer!)
                         sql = "Update Jobs Set NextJobNo = 0 Where (JobNo = " & fromJob.ToString & ");"
                         ExecuteXML(sql)
-                        DV(i)("NextJobNo") = 0
                     End If
                 End If
             Next ' completed job

@@ -79,7 +79,7 @@ Public Class frmShowJob
             Me.Text = "Job Card " + JobNo.ToString
             JobInfoDV = New DataView
             DispBrush = Brushes.Black
-            SQL = "Select * From Jobs Where JobNo = " + JobNo.ToString + ";"
+            SQL = "Select JobTypes.JobType, Jobs.* From Jobs INNER JOIN JobTypes ON Jobs.JobTypeID = JobTypes.JobTypeID Where JobNo = " + JobNo.ToString + ";"
             If OpenRSreadOnly(JobInfoDV, SQL) = True Then
                 TheText = JobInfoDV(0).Item("JobType")
                 MySize = gfx.MeasureString(TheText, Font5)
