@@ -85,7 +85,6 @@ Partial Class frmExportvb
         Me.cmdMakenew.TabIndex = 11
         Me.cmdMakenew.Text = "Set as Not Completed"
         Me.cmdMakenew.UseVisualStyleBackColor = True
-        Me.cmdMakenew.Visible = False
         '
         'CheckShowDone
         '

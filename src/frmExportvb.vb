@@ -719,6 +719,7 @@ Public Class frmExportvb
             ExecuteXML(sql)
 
             RefreshGrid()
+            SetFilter()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
