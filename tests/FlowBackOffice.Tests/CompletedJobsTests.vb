@@ -8,11 +8,6 @@ Imports System.IO
 Public Class CompletedJobsTests
     Implements IDisposable
 
-    Private ReadOnly Property Forms As Global.FlowBackOffice.My.MyProject.MyForms
-        Get
-            Return Global.FlowBackOffice.My.MyProject.Forms
-        End Get
-    End Property
     Const MariaDB As String = "DRIVER={MySQL ODBC 3.51 Driver};SERVER=127.0.0.1;DATABASE=flowtest;UID=flow;PWD=flow"
     ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "cj11-" & Guid.NewGuid.ToString("N"))
 
@@ -45,10 +40,7 @@ Public Class CompletedJobsTests
 
     ''' <summary>Opens Completed Jobs from the main window's Workflow menu.</summary>
     Private Function Open() As frmExportvb
-        If Not Forms.frmMDI.Visible Then
-            Forms.frmMDI.Show()
-            Forms.frmMDI.Startup.Enabled = False
-        End If
+        ShowMainWindow()
         Forms.frmMDI.CompletedJobsToolStripMenuItem.PerformClick()
         Return Forms.frmExportvb
     End Function

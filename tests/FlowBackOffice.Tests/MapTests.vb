@@ -17,33 +17,36 @@ Public Class MapTests
     Public Sub MarkersShowOpenJobsAndTakeUsersAndNewDates()
         Ui.Run(Sub()
                    Forms.frmMap.Show()
-                   Dim Markers As List(Of PictureBox) = Forms.frmMap.Panel1.Controls.OfType(Of PictureBox).ToList()
-                   Assert.Equal(2, Markers.Count)
-                   Dim Open As PictureBox = Markers.Single(Function(m) Split(m.Tag, "|")(4) = "1")
-                   Assert.Equal("2", Split(Open.Tag, "|")(3))
-                   Assert.Equal("3", Split(Markers.Single(Function(m) Split(m.Tag, "|")(4) = "2").Tag, "|")(3))
-                   Assert.NotNull(Open.Image)
-                   ' North up: the job further north sits higher on the map.
-                   Assert.True(Markers.Single(Function(m) Split(m.Tag, "|")(4) = "2").Top < Open.Top)
+                   Try
+                       Dim Markers As List(Of PictureBox) = Forms.frmMap.Panel1.Controls.OfType(Of PictureBox).ToList()
+                       Assert.Equal(2, Markers.Count)
+                       Dim Open As PictureBox = Markers.Single(Function(m) Split(m.Tag, "|")(4) = "1")
+                       Assert.Equal("2", Split(Open.Tag, "|")(3))
+                       Assert.Equal("3", Split(Markers.Single(Function(m) Split(m.Tag, "|")(4) = "2").Tag, "|")(3))
+                       Assert.NotNull(Open.Image)
+                       ' North up: the job further north sits higher on the map.
+                       Assert.True(Markers.Single(Function(m) Split(m.Tag, "|")(4) = "2").Top < Open.Top)
 
-                   Raise(Open, "DragDrop", New DragEventArgs(New DataObject(DataFormats.Text, "ann"), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
-                   Dim Job As DataRow = Query("Select * from Jobs where JobNo = 1;").Rows(0)
-                   Assert.Equal("ann", Job("AssignedTo"))
-                   Assert.Equal("tester", Job("IssuedBy"))
-                   Assert.Equal(2, CInt(Job("SyncFlag")))
+                       Raise(Open, "DragDrop", New DragEventArgs(New DataObject(DataFormats.Text, "ann"), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+                       Dim Job As DataRow = Query("Select * from Jobs where JobNo = 1;").Rows(0)
+                       Assert.Equal("ann", Job("AssignedTo"))
+                       Assert.Equal("tester", Job("IssuedBy"))
+                       Assert.Equal(2, CInt(Job("SyncFlag")))
 
-                   Open = Forms.frmMap.Panel1.Controls.OfType(Of PictureBox).Single(Function(m) Split(m.Tag, "|")(4) = "1")
-                   Dim Head As String = ""
-                   Ui.Replies.Enqueue(Sub(f)
-                                          Head = Forms.DialogReschedule.lblHead.Text
-                                          Forms.DialogReschedule.MonthCalendar1.SetDate(#2/20/2025#)
-                                          Ui.Click(f, "OK")
-                                      End Sub)
-                   Raise(Open, "MouseUp", New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))
-                   Assert.Equal("Meter 1", Head)
-                   Assert.Equal(#2/20/2025#, CDate(Query("Select ReqDate from Jobs where JobNo = 1;").Rows(0)(0)))
-                   Assert.Equal(2, Forms.frmMap.Panel1.Controls.Count)
-                   Forms.frmMap.Close()
+                       Open = Forms.frmMap.Panel1.Controls.OfType(Of PictureBox).Single(Function(m) Split(m.Tag, "|")(4) = "1")
+                       Dim Head As String = ""
+                       Ui.Replies.Enqueue(Sub(f)
+                                              Head = Forms.DialogReschedule.lblHead.Text
+                                              Forms.DialogReschedule.MonthCalendar1.SetDate(#2/20/2025#)
+                                              Ui.Click(f, "OK")
+                                          End Sub)
+                       Raise(Open, "MouseUp", New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))
+                       Assert.Equal("Meter 1", Head)
+                       Assert.Equal(#2/20/2025#, CDate(Query("Select ReqDate from Jobs where JobNo = 1;").Rows(0)(0)))
+                       Assert.Equal(2, Forms.frmMap.Panel1.Controls.Count)
+                   Finally
+                       Forms.frmMap.Close()
+                   End Try
                End Sub)
     End Sub
 End Class

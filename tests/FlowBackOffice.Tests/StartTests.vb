@@ -13,14 +13,6 @@ Public Class StartTests
                            End Sub)
     End Sub
 
-    ''' <summary>Shows the main window once, answering its login with the test's work group.</summary>
-    Private Shared Sub ShowMainWindow()
-        If Forms.frmMDI.Visible Then Exit Sub
-        AnswerLogin(gGroupname)
-        Forms.frmMDI.Show()
-        Ui.Pause(1500)
-    End Sub
-
     <Fact>
     Public Sub LoginSetsTheWorkGroupAndItsModes()
         SetWorkGroupDefault("IsPowerMap", "True")
@@ -88,17 +80,20 @@ Public Class StartTests
                        {Forms.frmMDI.DataDestinationsToolStripMenuItem, Forms.frmDataDest}, {Forms.frmMDI.ToolMeasure, Forms.frmImportDefs},
                        {Forms.frmMDI.ToolGPS, Forms.frmGPS}, {Forms.frmMDI.ToolActivtyDefs, Forms.frmActivityDef},
                        {Forms.frmMDI.ToolProjectDesign, Forms.FrmProjectDesign}, {Forms.frmMDI.ToolWeb, Forms.frmHTMLview}}
-                   For Each Item As KeyValuePair(Of ToolStripItem, Form) In Opens
-                       Item.Key.PerformClick()
-                       Assert.Same(Forms.frmMDI, Item.Value.MdiParent)
-                       Assert.True(Item.Value.Visible AndAlso Ui.Messages.Count = 0, Item.Key.Text & ": " & String.Join(" / ", Ui.Messages))
-                   Next
-                   Forms.frmMDI.CascadeToolStripMenuItem.PerformClick()
-                   Forms.frmMDI.ToolBarToolStripMenuItem.PerformClick()
-                   Assert.False(Forms.frmMDI.ToolStrip.Visible)
-                   Forms.frmMDI.CloseAllToolStripMenuItem.PerformClick()
+                   Try
+                       For Each Item As KeyValuePair(Of ToolStripItem, Form) In Opens
+                           Item.Key.PerformClick()
+                           Assert.Same(Forms.frmMDI, Item.Value.MdiParent)
+                           Assert.True(Item.Value.Visible AndAlso Ui.Messages.Count = 0, Item.Key.Text & ": " & String.Join(" / ", Ui.Messages))
+                       Next
+                   Finally
+                       Forms.frmMDI.CloseAllToolStripMenuItem.PerformClick()
+                   End Try
                    Ui.Pause()
                    Assert.Empty(Forms.frmMDI.MdiChildren)
+                   Forms.frmMDI.ToolBarToolStripMenuItem.PerformClick()
+                   Assert.False(Forms.frmMDI.ToolStrip.Visible)
+                   Forms.frmMDI.ToolBarToolStripMenuItem.PerformClick()
                End Sub)
     End Sub
 End Class

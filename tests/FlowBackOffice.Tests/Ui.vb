@@ -82,6 +82,21 @@ Public Module Ui
         Next
     End Sub
 
+    ''' <summary>Shows the main window once, as the program starts: its login is answered with
+    ''' the work group and user of the globals.</summary>
+    Public Sub ShowMainWindow()
+        If Forms.frmMDI.Visible Then Exit Sub
+        Dim Group As String = gGroupname
+        Replies.Enqueue(Sub(f)
+                            Forms.DialogLogin.TxtGroup.Text = Group
+                            Forms.DialogLogin.TxtUser.Text = "tester"
+                            Forms.DialogLogin.TxtPassword.Text = "secret"
+                            Click(f, "OK")
+                        End Sub)
+        Forms.frmMDI.Show()
+        Pause(1500)
+    End Sub
+
     ''' <summary>Lets the message loop run, so that timers and posted events are handled.</summary>
     Public Sub Pause(Optional ByVal Milliseconds As Integer = 300)
         Dim Until As Date = Now.AddMilliseconds(Milliseconds)
