@@ -217,6 +217,8 @@ Public Class frmGPS
         Try
             SQL = "SELECT JobNo, UnitNo, Building, StreetNo, Street, Suburb, latitude, longitude"
             SQL = SQL & " FROM Jobs WHERE (latitude=0) AND (CompleteDate is Null);"
+            ' The grid holds its current row in an open edit; ending it puts that row's changes in DS.
+            Me.BindingContext(DV).EndCurrentEdit()
             retCode = gXMLdbservice.UpdateData(gGroupname, gUserName, gPassword, SQL, DS)
             SQL = retCode.ToString & " rows updated."
             MsgBox(SQL)
