@@ -132,7 +132,8 @@ Public Class frmDepotPersons
       Name = ""
       sql = "Select FirstName, Surname From Persons WHERE (PayNo = '" & Replace(PayNo, "'", "''") & "');"
 
-      If OpenRSreadOnly(rs, sql) Then
+      ' OpenRSreadOnly is True for an empty result too, so an unknown pay number has no row 0.
+      If OpenRSreadOnly(rs, sql) AndAlso rs.Count > 0 Then
         Name = rs(0).Item("Firstname") + " " + rs(0).Item("Surname")
       End If
       ' An unknown pay number changes neither the grid nor the database.
