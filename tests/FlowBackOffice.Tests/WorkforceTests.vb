@@ -16,8 +16,8 @@ Public Class WorkforceTests
 
     <Fact>
     Public Sub GeocodingGivesKnownAddressesAPosition()
-        ' Job 1 is in the geocoder's table, job 2 is not, and job 4 has the address of job 3, whose
-        ' position the geocoder doesn't know either.
+        ' Job 1 is in the geocoder's table (its answer has a position), job 2 is not (no position),
+        ' and job 4 has the address of job 3, whose position the geocoder doesn't know either.
         Exec("INSERT INTO Jobs (StreetNo, Street, Suburb, latitude, longitude) VALUES ('12', 'High Street', 'Newtown', 0, 0);")
         Exec("INSERT INTO Jobs (StreetNo, Street, Suburb, latitude, longitude) VALUES ('99', 'Nowhere Lane', 'Lost', 0, 0);")
         Exec("INSERT INTO Jobs (StreetNo, Street, Suburb, latitude, longitude) VALUES ('7', 'Side Road', 'Farview', -40.5, 175.5);")
@@ -25,18 +25,19 @@ Public Class WorkforceTests
         ' The geocoder is served by the same stand-in server as the data service.
         FlowBackOffice.My.MySettings.Default.GeoCodeURL = gXMLdbservice.Url.Replace("Service1.asmx", "geocode")
         Ui.Run(Sub()
-                   Forms.frmGPS.Show()
+                   Dim f As frmGPS = Forms.frmGPS
+                   f.Show()
                    Try
-                       Forms.frmGPS.cmdGeoCode.PerformClick()
+                       f.cmdGeoCode.PerformClick()
                        Assert.Contains("1 Addresses could not be found.", Messages)
-                       Assert.Equal(1, Forms.frmGPS.Grid1.Rows.Count)
-                       Assert.Equal(2, CInt(Forms.frmGPS.Grid1.Rows(0).Cells("JobNo").Value))
+                       Assert.Equal(1, f.Grid1.Rows.Count)
+                       Assert.Equal(2, CInt(f.Grid1.Rows(0).Cells("JobNo").Value))
                        ' The address left over is given a position by hand and saved.
-                       Forms.frmGPS.Grid1.Rows(0).Cells("latitude").Value = -41.0
-                       Forms.frmGPS.Grid1.Rows(0).Cells("longitude").Value = 174.0
-                       Forms.frmGPS.cmdSave.PerformClick()
+                       f.Grid1.Rows(0).Cells("latitude").Value = -41.0
+                       f.Grid1.Rows(0).Cells("longitude").Value = 174.0
+                       f.cmdSave.PerformClick()
                    Finally
-                       Forms.frmGPS.Close()
+                       f.Close()
                    End Try
                End Sub)
         Dim Jobs As DataTable = Query("Select JobNo, latitude, longitude From Jobs Order By JobNo;")
