@@ -914,7 +914,7 @@ Module Module1
                 JobInfo = DV(0)("JobInfo")
                 sSQL = "SELECT HeaderID FROM JobTemplates"
                 sSQL = sSQL & " WHERE (JobTypeID=" & JobTypeID.ToString & ")"
-                sSQL = sSQL & "  AND (InfoHeader='" & Replace(FieldName, "'", "''") & "');"
+                sSQL = sSQL & "  AND (InfoHeader='" & Replace(FieldOnly, "'", "''") & "');"
                 If OpenRSreadOnly(DV1, sSQL) Then
                     HeaderID = DV1(0)(0)
                     TheVal = GetInfoVal(JobInfo, HeaderID)

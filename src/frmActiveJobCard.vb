@@ -234,7 +234,7 @@ Public Class frmActiveJobCard
                             Exit For
                         End If
                     Next
-                    If Kc < frmNewJobs.Grid1.SelectedRows.Count Then frmNewJobs.Grid1.Rows.Remove(frmNewJobs.Grid1.SelectedRows(Kc))
+                    If Kc < frmNewJobs.Grid1.SelectedRows.Count Then CType(frmNewJobs.Grid1.SelectedRows(Kc).DataBoundItem, DataRowView).Delete()
                     ' After removal the following selected row takes index Kc. If there is none,
                     ' it wraps to the first one.
                     If frmNewJobs.Grid1.SelectedRows.Count > Kc Then

@@ -484,8 +484,9 @@ Public Class frmNewJobs
                 ' The job is deleted on the server before its row leaves the grid. If ExecuteXML
                 ' raises, that row stays and the loop stops.
                 ExecuteXML(SQL)
-                ' Removing a bound row also deletes it from DS, so it stays gone until Reload.
-                Grid1.Rows.Remove(Grid1.SelectedRows(0))
+                ' The row is deleted through its DataRowView (Mono's Rows.Remove on a bound grid drops
+                ' another row), which also deletes it from DS, so it stays gone until Reload.
+                CType(Grid1.SelectedRows(0).DataBoundItem, DataRowView).Delete()
             End While
 
         Catch ex As Exception
@@ -880,7 +881,7 @@ FinishHere:
                 End If
                 ' The row is removed even when no job was found, since the screen lists only open
                 ' jobs.
-                Grid1.Rows.Remove(Grid1.SelectedRows(0))
+                CType(Grid1.SelectedRows(0).DataBoundItem, DataRowView).Delete()
             End While
         Catch ex As Exception
             MsgBox(ex.Message)

@@ -342,7 +342,7 @@ Public Class frmPrintXML
 #Region "Replace Fields"
     ''' <summary>
     ''' Example: in "Dear [Name]," the "[" is at 6 and the "]" at 11. Mid from 7 for 4 characters
-    ''' gives "Name". Every "[Name]" is replaced, then the scan resumes at 6 + 6 = 12.
+    ''' gives "Name". Every "[Name]" is replaced, then the scan resumes after the value, at 6 + its length.
     ''' </summary>
     Public Function ReplaceFieldParts(ByRef InnerText As String) As String
         Dim pos As Integer
@@ -367,7 +367,7 @@ Public Class frmPrintXML
                         retval = retval.Replace(FieldVariable, FieldValue)
                         ' Every copy of the token was replaced at once, so a repeated field is
                         ' looked up only once.
-                        pos = pos + Len(FieldVariable)
+                        pos = pos + Len(FieldValue)
                     Else
                         ' An unclosed "[" ends the scan, and the rest of the text is left as is.
                         pos = 0
