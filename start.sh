@@ -7,7 +7,7 @@ set -eu
 root=$(cd "$(dirname "$0")" && pwd)
 dotnet build "$root/src" -nologo -v q
 dotnet build "$root/stubs/DataServer" -nologo -v q
-if [ "$(id -u)" = 0 ]; then sh "$root/stubs/mariadb-odbc.sh"; fi
+if [ "$(id -u)" = 0 ]; then sh "$root/stubs/mariadb-odbc.sh"; sh "$root/stubs/cups-pdf.sh"; fi
 mkdir -p "$root/run/c:/Temp" "$root/run/c:\\Temp"
 cd "$root/run"
 mono "$root/stubs/DataServer/bin/Debug/net48/DataServer.exe" "$root/db/schema.sql" data > server.log 2>&1 &
