@@ -1,6 +1,3 @@
-' The tests share the program's globals (work group, forms), so test classes must not run in parallel.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>
 ''' Signs the program's globals in to a new work group on the stand-in server that tests/run
 ''' started, so that every test works on a database of its own.

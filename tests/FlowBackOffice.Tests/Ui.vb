@@ -1,6 +1,7 @@
 Imports System.Collections.Concurrent
 Imports System.Threading
 
+' The tests share the program's globals (work group, forms), so test classes must not run in parallel.
 <Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
