@@ -18,7 +18,6 @@ Public Class frmDataDest
 
             DS = gXMLdbservice.SelectQuery(gGroupname, gUserName, gPassword, sCommand)
             DV = New DataView(DS.Tables(0), "", "DataDestNo", DataViewRowState.CurrentRows)
-            Grid1.DataSource = DV
 
             ' The indexes follow the designer column order. cmdTest_Click also reads cells by
             ' these positions, so reordering the columns breaks both.
@@ -30,6 +29,7 @@ Public Class frmDataDest
             Grid1.Columns.Item(5).DataPropertyName = "Databasename"
             Grid1.Columns.Item(6).DataPropertyName = "Username"
             Grid1.Columns.Item(7).DataPropertyName = "Password"
+            Grid1.DataSource = DV
 
         Catch ex As Exception
             ' If loading fails, the grid stays unbound and Save has no DataSet to send.

@@ -224,6 +224,7 @@ Public Class frmImportDefs
                     ColName = "Field_" + i.ToString
                     NewTable.Columns.Add(ColName, Type.GetType("System.String"))
                 Next
+                NewTable.Columns.Add("Mapped_JobNo", ToSystemType(ADODB.DataTypeEnum.adInteger))
                 DSMeasured.Tables.Add(NewTable)
 
                 ' The first line fixed the column count and is kept as data, not as a header. Each

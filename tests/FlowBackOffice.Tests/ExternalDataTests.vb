@@ -1,0 +1,166 @@
+Imports System.Data.Odbc
+Imports System.IO
+
+''' <summary>
+''' Data destinations, external functions and measurement definitions, against the stand-in
+''' server, a folder of CSV/TSV files and the MariaDB database flowtest (tables ext12_*).
+''' </summary>
+Public Class ExternalDataTests
+    Implements IDisposable
+
+    ''' <summary>The default form instances of the thread that asks (the UI thread's in Ui.Run).</summary>
+    Private ReadOnly Property Forms As Global.FlowBackOffice.My.MyProject.MyForms
+        Get
+            Return Global.FlowBackOffice.My.MyProject.Forms
+        End Get
+    End Property
+    Const MariaDB As String = "DRIVER={MySQL ODBC 3.51 Driver};SERVER=127.0.0.1;DATABASE=flowtest;UID=flow;PWD=flow"
+    ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "ext12-" & Guid.NewGuid.ToString("N"))
+
+    Public Sub New()
+        NewWorkGroup()
+        gDataDestNo = 0
+        Directory.CreateDirectory(Folder)
+        File.WriteAllText(Path.Combine(Folder, "meters.csv"), "P1,1,5,Main St 1" & vbLf & "P2,1,0,Main St 2" & vbLf & "P4,2,7,Elm 4" & vbLf)
+        File.WriteAllText(Path.Combine(Folder, "meters.tsv"), "P1" & vbTab & "1" & vbTab & "5" & vbTab & "Main St 1" & vbLf & "P5" & vbTab & "1" & vbTab & "3" & vbTab & "Pine 5" & vbLf)
+        Maria("DROP TABLE IF EXISTS ext12_meters, ext12_log")
+        Maria("CREATE TABLE ext12_meters (PremiseID VARCHAR(20), JobTypeID INT, Reading INT, Street VARCHAR(40))")
+        Maria("INSERT INTO ext12_meters VALUES ('P1', 1, 5, 'Main St 1'), ('P2', 1, 0, 'Main St 2'), ('P3', 2, 12, 'Oak Rd 3')")
+        Maria("CREATE TABLE ext12_log (PremiseID VARCHAR(20), Note VARCHAR(40))")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Maria("DROP TABLE IF EXISTS ext12_meters, ext12_log")
+        Directory.Delete(Folder, True)
+    End Sub
+
+    Private Function Maria(ByVal Sql As String) As DataTable
+        Dim T As New DataTable
+        Using Cn As New OdbcConnection(MariaDB), Da As New OdbcDataAdapter(Sql, Cn)
+            Da.Fill(T)
+        End Using
+        Return T
+    End Function
+
+    ''' <summary>Destination 1 the file folder, 2 a missing folder, 3 MariaDB.</summary>
+    Private Sub AddDestinations()
+        Exec("INSERT INTO DataDestinations (DataDestNo, DataDestName, DataDestTypeID, Filepath) VALUES (1, 'Files', 0, '" & Folder & "');")
+        Exec("INSERT INTO DataDestinations (DataDestNo, DataDestName, DataDestTypeID, Filepath) VALUES (2, 'Gone', 0, '" & Folder & "-gone');")
+        Exec("INSERT INTO DataDestinations VALUES (3, 'Meters', 3, '', '127.0.0.1', 'flowtest', 'flow', 'flow');")
+    End Sub
+
+    <Fact>
+    Public Sub DataDestinationsAreSavedAndTested()
+        Ui.Run(Sub()
+                   ShowMain()
+                   Forms.frmMDI.DataDestinationsToolStripMenuItem.PerformClick()
+                   Dim DV As DataView = CType(Forms.frmDataDest.Grid1.DataSource, DataView)
+                   ' Rows as the grid's new row gives them: number, name, type, path, server, database, user, password.
+                   DV.Table.Rows.Add(1, "Files", 0, Folder)
+                   DV.Table.Rows.Add(2, "Gone", 0, Folder & "-gone")
+                   DV.Table.Rows.Add(3, "Sql", 1, "", "sqlhost", "flow", "sa", "x")
+                   DV.Table.Rows.Add(4, "Access", 2, "", "-", "/tmp/flow.mdb", "-", "-")
+                   DV.Table.Rows.Add(5, "Meters", 3, "", "127.0.0.1", "flowtest", "flow", "flow")
+                   Forms.frmDataDest.cmdSave.PerformClick()
+                   Assert.Equal("5 rows updated.", Messages.Last)
+                   ' Mono's grid can't select rows added to its table behind it, so the screen is opened anew.
+                   Forms.frmDataDest.Close()
+                   Forms.frmMDI.DataDestinationsToolStripMenuItem.PerformClick()
+                   For i As Integer = 0 To 4
+                       Forms.frmDataDest.Grid1.CurrentCell = Forms.frmDataDest.Grid1.Rows(i).Cells(1)
+                       Forms.frmDataDest.cmdTest.PerformClick()
+                   Next
+                   Forms.frmDataDest.Close()
+               End Sub)
+        Assert.Equal(Folder & " found OK.", Messages(1))
+        Assert.Equal(Folder & "-gone NOT found.", Messages(2))
+        Assert.Contains("SQLOLEDB has no engine", Messages(3))
+        Assert.Contains("Jet.OLEDB.4.0 has no engine", Messages(4))
+        Assert.Equal("Database opened successfully", Messages(5))
+        Assert.Equal("flowtest", Query("Select Databasename from DataDestinations where DataDestNo = 5;").Rows(0)(0))
+    End Sub
+
+    <Fact>
+    Public Sub OpenDataDestinationOpensFoldersAndDatabases()
+        AddDestinations()
+        Ui.Run(Sub()
+                   Assert.True(OpenDataDestination(1))
+                   Assert.True(gDataDestIsFile)
+                   Assert.Equal(Folder, gDataDestPath)
+                   Assert.False(OpenDataDestination(2))
+                   Assert.True(OpenDataDestination(3))
+                   Assert.False(gDataDestIsFile)
+                   Assert.Equal(ADODB.ObjectStateEnum.adStateOpen, ConRemote.State)
+                   Assert.False(OpenDataDestination(4))
+               End Sub)
+        Assert.Equal({"Data destination 4 does not exist."}, Messages)
+    End Sub
+
+    <Fact>
+    Public Sub GetExternalFunctionReadsMariaDB()
+        AddDestinations()
+        Exec("INSERT INTO FunctionNames VALUES ('ReadingOf', 'SELECT Reading FROM ext12_meters WHERE PremiseID = ''@Parameter1''', 3);")
+        Exec("INSERT INTO FunctionNames VALUES ('StreetsOf', 'SELECT PremiseID, Street FROM ext12_meters WHERE JobTypeID = @Parameter1 AND Reading > @Parameter2 ORDER BY PremiseID', 3);")
+        Ui.Run(Sub()
+                   Assert.Equal("12", GetExternalFunction("ReadingOf", "P3", ""))
+                   Assert.Equal("5<br/>" & vbCrLf, GetFunctionString("ReadingOf", "P1"))
+                   Assert.Equal("PremiseID=P1, Street=Main St 1<br />" & vbCrLf & "PremiseID=P2, Street=Main St 2", GetExternalFunction("StreetsOf", "1,-1", ""))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ExternalFunctionsAreAddedEditedAndTested()
+        AddDestinations()
+        Ui.Run(Sub()
+                   ShowMain()
+                   Forms.frmMDI.ExternalFunctionsToolStripMenuItem.PerformClick()
+                   Dim f As frmFunctions = Forms.frmFunctions
+                   For Each Name As String In {"Reading(1)", "ReadingOf", "LogNote"}
+                       Dim N As String = Name
+                       Ui.Replies.Enqueue(Sub(Box)
+                                              Box.Controls.OfType(Of TextBox).First.Text = N
+                                              Ui.Click(Box, "OK")
+                                          End Sub)
+                       f.cmdAddNew.PerformClick()
+                       Ui.Pause(100)
+                   Next
+                   Assert.Equal(2, f.Grid1.RowCount)
+                   Edit(f.Grid1, 0, 1, "INSERT INTO ext12_log VALUES ('@Parameter1', '@Parameter2')")
+                   Edit(f.Grid1, 0, 2, "3")
+                   Edit(f.Grid1, 1, 1, "SELECT PremiseID, Reading FROM ext12_meters WHERE PremiseID = '@Parameter1'")
+                   Edit(f.Grid1, 1, 2, "3")
+                   f.Grid1.CurrentCell = f.Grid1.Rows(1).Cells(0)
+                   f.ParameterBox.Text = "P3"
+                   f.cmdExecute.PerformClick()
+                   Assert.Equal(1, f.Grid2.RowCount)
+                   Assert.Equal(12, CInt(f.Grid2.Rows(0).Cells("Reading").Value))
+                   f.Grid1.CurrentCell = f.Grid1.Rows(0).Cells(0)
+                   f.ParameterBox.Text = "P2,read"
+                   Ui.Replies.Enqueue(Sub(Box) Ui.Click(Box, "No"))
+                   f.cmdExecute.PerformClick()
+                   Assert.Equal("Done!  Please check Company Database", Messages.Last)
+                   f.Close()
+               End Sub)
+        Assert.Equal("The name contains illegal characters.", Messages(0))
+        Assert.Equal("P2", Maria("SELECT PremiseID FROM ext12_log WHERE Note = 'read'").Rows(0)(0))
+        Dim Functions As DataTable = Query("Select * from FunctionNames order by FunctionName;")
+        Assert.Equal(2, Functions.Rows.Count)
+        Assert.Equal("SELECT PremiseID, Reading FROM ext12_meters WHERE PremiseID = '@Parameter1'", Functions.Rows(1)("SQLstring"))
+        Assert.Equal(3, CInt(Functions.Rows(1)("DataDestNo")))
+    End Sub
+
+    ''' <summary>Shows the main window without its login, so that its menus and the screens' buttons work.</summary>
+    Private Sub ShowMain()
+        If Forms.frmMDI.Visible Then Exit Sub
+        Forms.frmMDI.Show()
+        Forms.frmMDI.Startup.Enabled = False
+    End Sub
+
+    ''' <summary>Types a value into a grid cell the way the user does, ending with CellEndEdit.</summary>
+    Private Sub Edit(ByVal Grid As DataGridView, ByVal Row As Integer, ByVal Col As Integer, ByVal Value As String)
+        Grid.CurrentCell = Grid.Rows(Row).Cells(Col)
+        Grid.BeginEdit(True)
+        Grid.EditingControl.Text = Value
+        Grid.EndEdit()
+    End Sub
+End Class
