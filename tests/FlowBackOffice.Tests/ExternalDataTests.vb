@@ -149,6 +149,103 @@ Public Class ExternalDataTests
         Assert.Equal(3, CInt(Functions.Rows(1)("DataDestNo")))
     End Sub
 
+    <Fact>
+    Public Sub MeasurementDefinitionIsSavedAndTestQueryReadsFilesAndMariaDB()
+        AddDestinations()
+        Ui.Run(Sub()
+                   ShowMain()
+                   Forms.frmMDI.ToolMeasure.PerformClick()
+                   Dim f As frmImportDefs = Forms.frmImportDefs
+                   f.cmdAddDef.PerformClick()
+                   f.cmdAddDef.PerformClick()
+                   Dim Defs As DataView = CType(f.Grid1.DataSource, DataView)
+                   Defs(0)("Query") = "meters.csv"
+                   Defs(1)("DataDestNo") = 3
+                   Defs(1)("Query") = "SELECT PremiseID, Reading FROM ext12_meters ORDER BY PremiseID"
+                   f.cmdSave.PerformClick()
+                   f.cmdReload.PerformClick()
+                   f.Grid1.CurrentCell = f.Grid1.Rows(0).Cells(1)
+                   f.FieldList.SelectedItem = "PremiseID"
+                   f.cmdAddField.PerformClick()
+                   CType(f.Grid2.DataSource, DataView)(0)("SetColNo") = 0
+                   f.cmdSave.PerformClick()
+                   f.cmdTest.PerformClick()
+                   Assert.Equal("3", f.lblCount.Text)
+                   Assert.Equal("P4", f.Grid3.Rows(2).Cells(0).Value)
+                   f.QueryBox.Text = "meters.tsv"
+                   f.cmdTest.PerformClick()
+                   Assert.Equal("2", f.lblCount.Text)
+                   Assert.Equal("Pine 5", f.Grid3.Rows(1).Cells(3).Value)
+                   f.Grid1.CurrentCell = f.Grid1.Rows(1).Cells(1)
+                   f.cmdTest.PerformClick()
+                   Assert.Equal("3", f.lblCount.Text)
+                   Assert.Equal(12, f.Grid3.Rows(2).Cells("1_Reading").Value)
+                   f.QueryBox.Text = ""
+                   f.cmdTest.PerformClick()
+                   f.Close()
+               End Sub)
+        Assert.Equal("No Query specified", Messages.Last)
+        Assert.Equal("PremiseID", Query("Select JobsFieldName from ImportDefFields where ImportDefNo = 1 and SetColNo = 0;").Rows(0)(0))
+    End Sub
+
+    <Fact>
+    Public Sub MapAndCancelExistingJobsFromAFile()
+        AddDestinations()
+        Exec("INSERT INTO ImportDefs VALUES (1, 'Meters file', 1, 'meters.csv', 1);")
+        Exec("INSERT INTO ImportDefFields VALUES (1, 1, 'PremiseID', 0, '');")
+        Exec("INSERT INTO Jobs (JobTypeID, JobStatus, PremiseID, ImportDefNo) VALUES (1, 'NEW', 'P1', 1);")
+        Exec("INSERT INTO Jobs (JobTypeID, JobStatus, PremiseID, ImportDefNo) VALUES (1, 'NEW', 'P9', 1);")
+        Exec("INSERT INTO FunctionNames VALUES ('LogNote', 'INSERT INTO ext12_log VALUES (''@Parameter1'', ''@Parameter2'')', 3);")
+        Exec("INSERT INTO ExportRules (JobTypeID, ExportRuleNo, FunctionName, ParameterList) VALUES (1, -1, 'LogNote', 'PremiseID,(cancelled)');")
+        Ui.Run(Sub()
+                   ShowMain()
+                   Forms.frmMDI.ToolMeasure.PerformClick()
+                   Dim f As frmImportDefs = Forms.frmImportDefs
+                   f.Grid1.CurrentCell = f.Grid1.Rows(0).Cells(1)
+                   f.cmdTest.PerformClick()
+                   f.cmdMapOnly.PerformClick()
+                   Assert.Equal(1, f.Grid3.Rows(0).Cells("Mapped_JobNo").Value)
+                   Assert.Equal("NEW", Query("Select JobStatus from Jobs where JobNo = 2;").Rows(0)(0))
+                   f.Button1.PerformClick()
+                   f.Close()
+               End Sub)
+        Assert.Empty(Messages)
+        Dim Jobs As DataTable = Query("Select JobStatus, NextJobNo from Jobs order by JobNo;")
+        Assert.Equal("NEW", Jobs.Rows(0)("JobStatus"))
+        Assert.Equal("Cancelled", Jobs.Rows(1)("JobStatus"))
+        Assert.Equal(0, CInt(Jobs.Rows(1)("NextJobNo")))
+        Assert.Equal("P9", Maria("SELECT PremiseID FROM ext12_log WHERE Note = 'cancelled'").Rows(0)(0))
+    End Sub
+
+    <Fact>
+    Public Sub CreateNewJobsFromMariaDB()
+        AddDestinations()
+        Exec("INSERT INTO JobTypes (JobTypeID, JobType) VALUES (1, 'Meter');")
+        Exec("INSERT INTO ImportDefs VALUES (2, 'Meters db', 3, 'SELECT PremiseID, JobTypeID, Reading, Street FROM ext12_meters ORDER BY PremiseID', 1);")
+        Exec("INSERT INTO ImportDefFields VALUES (2, 1, 'PremiseID', 0, '');")
+        Exec("INSERT INTO ImportDefFields VALUES (2, 2, 'JobTypeID', 1, '');")
+        Exec("INSERT INTO ImportDefFields VALUES (2, 3, 'Street', 3, '');")
+        Exec("INSERT INTO ImportDefFields VALUES (2, 4, 'ClientName', -1, '2>4;High reading|Low reading');")
+        Exec("INSERT INTO Jobs (JobTypeID, JobStatus, PremiseID, ImportDefNo) VALUES (1, 'NEW', 'P1', 2);")
+        Ui.Run(Sub()
+                   ShowMain()
+                   Forms.frmMDI.ToolMeasure.PerformClick()
+                   Dim f As frmImportDefs = Forms.frmImportDefs
+                   f.Grid1.CurrentCell = f.Grid1.Rows(0).Cells(1)
+                   f.cmdTest.PerformClick()
+                   f.CmdCreate.PerformClick()
+                   Exec("INSERT INTO JobTypes (JobTypeID, JobType) VALUES (2, 'Seal');")
+                   f.CmdCreate.PerformClick()
+                   f.Close()
+               End Sub)
+        Assert.Equal("The Mapped field for JobTypeID does not contain valid JobTypeIDs", Messages(0))
+        Assert.Equal("0 existing jobs cancelled." & vbCrLf & "2 new jobs created." & vbCrLf & "0 Export functions performed on cancelled jobs.", Messages(1))
+        Dim Jobs As DataTable = Query("Select PremiseID, JobTypeID, Street, ClientName, ImportDefNo, JobStatus from Jobs where JobNo > 1 order by JobNo;")
+        Assert.Equal(2, Jobs.Rows.Count)
+        Assert.Equal({"P2", "1", "Main St 2", "Low reading", "2", "NEW"}, Jobs.Rows(0).ItemArray.Select(Function(v) v.ToString))
+        Assert.Equal({"P3", "2", "Oak Rd 3", "High reading", "2", "NEW"}, Jobs.Rows(1).ItemArray.Select(Function(v) v.ToString))
+    End Sub
+
     ''' <summary>Shows the main window without its login, so that its menus and the screens' buttons work.</summary>
     Private Sub ShowMain()
         If Forms.frmMDI.Visible Then Exit Sub
