@@ -68,7 +68,6 @@ Public Class frmImportDefs
             ' The filter ImportDefNo=0 starts the mapping grid empty. Grid1_CellEnter sets the
             ' filter for the chosen definition.
             DVFields = New DataView(DSFields.Tables(0), "ImportDefNo=0", "ImportDefNo", DataViewRowState.CurrentRows)
-            Grid2.DataSource = DVFields
 
             'Bind the grid's columns to the dataview
             Grid2.Columns(0).DataPropertyName = "ImportDefNo"
@@ -76,6 +75,7 @@ Public Class frmImportDefs
             Grid2.Columns(2).DataPropertyName = "JobsFieldName"
             Grid2.Columns(3).DataPropertyName = "SetColNo"
             Grid2.Columns(4).DataPropertyName = "Formula"
+            Grid2.DataSource = DVFields
             'Fill columns names with database column names
             For c As Integer = 0 To Grid2.Columns.Count - 1
                 Grid2.Columns(c).Name = Grid2.Columns(c).DataPropertyName

@@ -232,6 +232,7 @@ Public Class ExternalDataTests
                    Forms.frmMDI.ToolMeasure.PerformClick()
                    Dim f As frmImportDefs = Forms.frmImportDefs
                    f.Grid1.CurrentCell = f.Grid1.Rows(0).Cells(1)
+                   Assert.Equal("2>4;High reading|Low reading", f.Grid2.Rows(3).Cells("Formula").Value)
                    f.cmdTest.PerformClick()
                    f.CmdCreate.PerformClick()
                    Exec("INSERT INTO JobTypes (JobTypeID, JobType) VALUES (2, 'Seal');")
