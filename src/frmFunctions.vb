@@ -299,6 +299,13 @@ Public Class frmFunctions
 
     End Sub
 
+    Private Sub Grid1_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Grid1.KeyDown
+        ' Mono's grid removes a row on the Delete key without raising UserDeletedRow, so the row is handed on here first.
+        If e.KeyCode = Keys.Delete AndAlso Grid1.SelectedRows.Count = 1 AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then
+            Grid1_UserDeletedRow(Grid1, New DataGridViewRowEventArgs(Grid1.SelectedRows(0)))
+        End If
+    End Sub
+
     Private Sub cmdReload_Click(sender As System.Object, e As System.EventArgs) Handles cmdReload.Click
 
         LoadFunctions()

@@ -109,7 +109,7 @@ Public Class ExternalDataTests
     End Sub
 
     <Fact>
-    Public Sub ExternalFunctionsAreAddedEditedAndTested()
+    Public Sub ExternalFunctionsAreAddedEditedTestedAndDeleted()
         AddDestinations()
         Ui.Run(Sub()
                    ShowMain()
@@ -139,14 +139,17 @@ Public Class ExternalDataTests
                    Ui.Replies.Enqueue(Sub(Box) Ui.Click(Box, "No"))
                    f.cmdExecute.PerformClick()
                    Assert.Equal("Done!  Please check Company Database", Messages.Last)
+                   ' The Delete key on the selected row, as the grid gets it.
+                   f.Grid1.Rows(0).Selected = True
+                   f.Grid1.GetType().GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.Grid1, New Object() {New KeyEventArgs(Keys.Delete)})
                    f.Close()
                End Sub)
         Assert.Equal("The name contains illegal characters.", Messages(0))
         Assert.Equal("P2", Maria("SELECT PremiseID FROM ext12_log WHERE Note = 'read'").Rows(0)(0))
         Dim Functions As DataTable = Query("Select * from FunctionNames order by FunctionName;")
-        Assert.Equal(2, Functions.Rows.Count)
-        Assert.Equal("SELECT PremiseID, Reading FROM ext12_meters WHERE PremiseID = '@Parameter1'", Functions.Rows(1)("SQLstring"))
-        Assert.Equal(3, CInt(Functions.Rows(1)("DataDestNo")))
+        Assert.Equal(1, Functions.Rows.Count)
+        Assert.Equal("SELECT PremiseID, Reading FROM ext12_meters WHERE PremiseID = '@Parameter1'", Functions.Rows(0)("SQLstring"))
+        Assert.Equal(3, CInt(Functions.Rows(0)("DataDestNo")))
     End Sub
 
     <Fact>
