@@ -201,11 +201,7 @@ Public Class ExternalDataTests
         Exec("INSERT INTO FunctionNames VALUES ('LogNote', 'INSERT INTO ext12_log VALUES (''@Parameter1'', ''@Parameter2'')', 3);")
         Exec("INSERT INTO ExportRules (JobTypeID, ExportRuleNo, FunctionName, ParameterList) VALUES (1, -1, 'LogNote', 'PremiseID,(cancelled)');")
         Ui.Run(Sub()
-                   ShowMain()
-                   Forms.frmMDI.ToolMeasure.PerformClick()
-                   Dim f As frmImportDefs = Forms.frmImportDefs
-                   f.Grid1.CurrentCell = f.Grid1.Rows(0).Cells(1)
-                   f.cmdTest.PerformClick()
+                   Dim f As frmImportDefs = TestFirstDefinition()
                    f.cmdMapOnly.PerformClick()
                    Assert.Equal(1, f.Grid3.Rows(0).Cells("Mapped_JobNo").Value)
                    Assert.Equal("NEW", Query("Select JobStatus from Jobs where JobNo = 2;").Rows(0)(0))
@@ -231,12 +227,8 @@ Public Class ExternalDataTests
         Exec("INSERT INTO ImportDefFields VALUES (2, 4, 'ClientName', -1, '2>4;High reading|Low reading');")
         Exec("INSERT INTO Jobs (JobTypeID, JobStatus, PremiseID, ImportDefNo) VALUES (1, 'NEW', 'P1', 2);")
         Ui.Run(Sub()
-                   ShowMain()
-                   Forms.frmMDI.ToolMeasure.PerformClick()
-                   Dim f As frmImportDefs = Forms.frmImportDefs
-                   f.Grid1.CurrentCell = f.Grid1.Rows(0).Cells(1)
+                   Dim f As frmImportDefs = TestFirstDefinition()
                    Assert.Equal("2>4;High reading|Low reading", f.Grid2.Rows(3).Cells("Formula").Value)
-                   f.cmdTest.PerformClick()
                    f.CmdCreate.PerformClick()
                    Exec("INSERT INTO JobTypes (JobTypeID, JobType) VALUES (2, 'Seal');")
                    f.CmdCreate.PerformClick()
@@ -256,6 +248,16 @@ Public Class ExternalDataTests
         Forms.frmMDI.Show()
         Forms.frmMDI.Startup.Enabled = False
     End Sub
+
+    ''' <summary>Opens the measurement definitions from the toolbar, selects the first and runs its Test Query.</summary>
+    Private Function TestFirstDefinition() As frmImportDefs
+        ShowMain()
+        Forms.frmMDI.ToolMeasure.PerformClick()
+        Dim f As frmImportDefs = Forms.frmImportDefs
+        f.Grid1.CurrentCell = f.Grid1.Rows(0).Cells(1)
+        f.cmdTest.PerformClick()
+        Return f
+    End Function
 
     ''' <summary>Types a value into a grid cell the way the user does, ending with CellEndEdit.</summary>
     Private Sub Edit(ByVal Grid As DataGridView, ByVal Row As Integer, ByVal Col As Integer, ByVal Value As String)
