@@ -8,12 +8,6 @@ Imports System.IO
 Public Class ExternalDataTests
     Implements IDisposable
 
-    ''' <summary>The default form instances of the thread that asks (the UI thread's in Ui.Run).</summary>
-    Private ReadOnly Property Forms As Global.FlowBackOffice.My.MyProject.MyForms
-        Get
-            Return Global.FlowBackOffice.My.MyProject.Forms
-        End Get
-    End Property
     Const MariaDB As String = "DRIVER={MySQL ODBC 3.51 Driver};SERVER=127.0.0.1;DATABASE=flowtest;UID=flow;PWD=flow"
     ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "ext12-" & Guid.NewGuid.ToString("N"))
 
