@@ -178,8 +178,12 @@ Public Class CompletedJobsTests
                    Dim f As frmExportvb = Open()
                    Dim Click As Reflection.MethodInfo = GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                    Click.Invoke(f.Grid1, {New DataGridViewCellEventArgs(1, 1)})
-                   Ui.Pause(500)
                    Dim Card As frmShowJob = Forms.frmMDI.MdiChildren.OfType(Of frmShowJob).Single
+                   ' The card is drawn when the form paints, which a busy machine may delay.
+                   For Wait As Integer = 1 To 50
+                       If Card.Text = "Job Card 2" Then Exit For
+                       Ui.Pause(100)
+                   Next
                    Assert.Equal("Job Card 2", Card.Text)
                    Assert.NotNull(Card.Panel1.BackgroundImage)
                    Assert.Empty(Messages)
