@@ -41,7 +41,6 @@ Public Class Form1
             ' GridJT_CurrentCellChanged sets the real filter.
             DVTemplates = New DataView(DSTemplates.Tables(0), "JobTypeID=0", "PageNo, RankNo", DataViewRowState.CurrentRows)
             GridTemplate.AutoGenerateColumns = False
-            GridTemplate.DataSource = DVTemplates
             ' These indexes follow the designer column order: JobTypeID, HeaderID, Header, Page,
             ' Type, Rank. The edit handlers also read cells 1 to 5 by index, so reordering the
             ' designer columns breaks both.
@@ -51,6 +50,7 @@ Public Class Form1
             GridTemplate.Columns(3).DataPropertyName = "PageNo"
             GridTemplate.Columns(4).DataPropertyName = "InputboxType"
             GridTemplate.Columns(5).DataPropertyName = "RankNo"
+            GridTemplate.DataSource = DVTemplates
 
             DSOptions = gXMLdbservice.SelectQuery(gGroupname, gUserName, gPassword, SQLOptions)
             DVOptions = New DataView(DSOptions.Tables(0), "JobTypeID=0", "RankNo", DataViewRowState.CurrentRows)
@@ -66,7 +66,6 @@ Public Class Form1
             DSrules = gXMLdbservice.SelectQuery(gGroupname, gUserName, gPassword, SQLRules)
             DVrules = New DataView(DSrules.Tables(0), "JobTypeID=0", "RankNo, ToPage", DataViewRowState.CurrentRows)
             GridRules.AutoGenerateColumns = False
-            GridRules.DataSource = DVrules
             GridRules.Columns(0).DataPropertyName = "JobTypeID"
             GridRules.Columns(1).DataPropertyName = "HeaderID"
             GridRules.Columns(2).DataPropertyName = "FromPage"
@@ -75,17 +74,18 @@ Public Class Form1
             GridRules.Columns(5).DataPropertyName = "Method"
             GridRules.Columns(6).DataPropertyName = "InfoValue"
             GridRules.Columns(7).DataPropertyName = "RankNo"
+            GridRules.DataSource = DVrules
             ' This select, without the placeholder, is the one cmdSaveJobTypes passes to
             ' UpdateData with DSrules.
             SQLRules = "Select JobTypeID, FromPage, HeaderID, InfoValue, ToPage, Method, RankNo FROM Pagerules;"
 
 
             GridJT.AutoGenerateColumns = False
-            GridJT.DataSource = DVJobtypes
             GridJT.Columns(0).DataPropertyName = "JobTypeID"
             GridJT.Columns(1).DataPropertyName = "JobType"
             GridJT.Columns(2).DataPropertyName = "IsFieldTask"
             GridJT.Columns(3).DataPropertyName = "JobMinutes"
+            GridJT.DataSource = DVJobtypes
 
             If GridJT.RowCount > 0 Then
                 GridJT.Rows(0).Cells(0).Selected = False
