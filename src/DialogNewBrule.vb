@@ -97,24 +97,24 @@ Public Class DialogNewBrule
             ' sharing one position.
             JtDv1 = New DataView(JobTypeDS.Tables(0), "", "JobType", DataViewRowState.CurrentRows)
 
-            Grid1.DataSource = JtDv1
             Grid1.Columns(0).DataPropertyName = "JobTypeID"
             Grid1.Columns(1).DataPropertyName = "JobType"
+            Grid1.DataSource = JtDv1
 
             JtDv2 = New DataView(JobTypeDS.Tables(0), "", "JobType", DataViewRowState.CurrentRows)
-            Grid2.DataSource = JtDv2
             Grid2.Columns(0).DataPropertyName = "JobTypeID"
             Grid2.Columns(1).DataPropertyName = "JobType"
+            Grid2.DataSource = JtDv2
 
             SQL = "Select JobtypeID, HeaderID, InfoHeader From JobTemplates;"
 
             TemplateDS = gXMLdbservice.SelectQuery(gGroupname, gUserName, gPassword, SQL)
             Tdv = New DataView(TemplateDS.Tables(0), "JobTypeID=0", "InfoHeader", DataViewRowState.CurrentRows) 'initial filter, dont want to see the first page
 
-            Grid3.DataSource = Tdv
             Grid3.Columns(0).DataPropertyName = "JobTypeID"
             Grid3.Columns(1).DataPropertyName = "HeaderID"
             Grid3.Columns(2).DataPropertyName = "InfoHeader"
+            Grid3.DataSource = Tdv
 
         Catch ex As Exception
             MsgBox(ex.Message)

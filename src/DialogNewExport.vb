@@ -15,17 +15,17 @@ Public Class DialogNewExport
             Dim sqlstring As String = "Select JobtypeID, HeaderID, InfoHeader From JobTemplates;"
             TemplateDS = gXMLdbservice.SelectQuery(gGroupname, gUserName, gPassword, sqlstring)
             Tdv = New DataView(TemplateDS.Tables(0), "JobTypeID=" & 0, "InfoHeader", DataViewRowState.CurrentRows)
-            Grid3.DataSource = Tdv
             Grid3.Columns(0).DataPropertyName = "JobTypeID"
             Grid3.Columns(1).DataPropertyName = "HeaderID"
             Grid3.Columns(2).DataPropertyName = "InfoHeader"
+            Grid3.DataSource = Tdv
             JobTypeDS = New DataSet("Jobcardnames")
             sqlstring = "Select JobTypeID, JobType from JobTypes;"
             JobTypeDS = gXMLdbservice.SelectQuery(gGroupname, gUserName, gPassword, sqlstring)
             JtDv1 = New DataView(JobTypeDS.Tables(0), "", "JobType", DataViewRowState.CurrentRows)
-            Grid1.DataSource = JtDv1
             Grid1.Columns(0).DataPropertyName = "JobTypeID"
             Grid1.Columns(1).DataPropertyName = "JobType"
+            Grid1.DataSource = JtDv1
 
             Rs = New DataView
             sqlstring = "Select FunctionName from FunctionNames;"
