@@ -367,7 +367,7 @@ Public Class frmPrintXML
                         retval = retval.Replace(FieldVariable, FieldValue)
                         ' Every copy of the token was replaced at once, so a repeated field is
                         ' looked up only once.
-                        pos = pos + Len(FieldVariable)
+                        pos = pos + Len(FieldValue)
                     Else
                         ' An unclosed "[" ends the scan, and the rest of the text is left as is.
                         pos = 0
