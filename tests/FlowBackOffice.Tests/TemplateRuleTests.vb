@@ -175,17 +175,36 @@ Public Class TemplateRuleTests
         Assert.Equal({"ann", 2, 3, 2}, Rows.Rows(1).ItemArray)
     End Sub
 
+    ''' <summary>
+    ''' While a dialog is answered (posted, so that its messages can be answered meanwhile), the
+    ''' messages that it shows get OK and the dialog itself is left alone.
+    ''' </summary>
+    Private Shared Sub Guard(ByVal Dialog As Form)
+        For i As Integer = 1 To 20
+            Ui.Replies.Enqueue(Sub(f)
+                                   If f IsNot Dialog Then Ui.Click(f, "OK")
+                               End Sub)
+        Next
+    End Sub
+
     ''' <summary>Answers DialogNewBrule: from and to job type rows, the first header, method and value.</summary>
     Private Shared Sub NewBrule(ByVal FromRow As Integer, ByVal ToRow As Integer, ByVal Value As String)
-        Ui.Replies.Enqueue(Sub(f)
+        Ui.Replies.Enqueue(Sub(f) f.BeginInvoke(New MethodInvoker(
+                           Sub()
                                Dim D As DialogNewBrule = CType(f, DialogNewBrule)
-                               Pick(D.Grid1, FromRow)
-                               Pick(D.Grid2, ToRow)
-                               Pick(D.Grid3, 0)
-                               D.MethodBox.SelectedItem = "Equals"
-                               D.TextBox1.Text = Value
-                               D.OK_Button.PerformClick()
-                           End Sub)
+                               Guard(D)
+                               Try
+                                   Pick(D.Grid1, FromRow)
+                                   Pick(D.Grid2, ToRow)
+                                   Pick(D.Grid3, 0)
+                                   D.MethodBox.SelectedItem = "Equals"
+                                   D.TextBox1.Text = Value
+                                   D.OK_Button.PerformClick()
+                               Finally
+                                   Ui.Replies.Clear()
+                                   If D.Visible Then D.Cancel_Button.PerformClick()
+                               End Try
+                           End Sub)))
     End Sub
 
     <Fact>
@@ -249,16 +268,23 @@ Public Class TemplateRuleTests
 
     ''' <summary>Answers DialogNewExport: job type row, on completion or on delete, and value.</summary>
     Private Shared Sub NewExport(ByVal Row As Integer, ByVal OnCompletion As Boolean, ByVal Value As String)
-        Ui.Replies.Enqueue(Sub(f)
+        Ui.Replies.Enqueue(Sub(f) f.BeginInvoke(New MethodInvoker(
+                           Sub()
                                Dim D As DialogNewExport = CType(f, DialogNewExport)
-                               Pick(D.Grid1, Row)
-                               Pick(D.Grid3, 0)
-                               D.RadioButton1.Checked = OnCompletion
-                               D.RadioButton2.Checked = Not OnCompletion
-                               D.TextBox1.Text = Value
-                               D.TextBox2.Text = "JobNo"
-                               D.OK_Button.PerformClick()
-                           End Sub)
+                               Guard(D)
+                               Try
+                                   Pick(D.Grid1, Row)
+                                   Pick(D.Grid3, 0)
+                                   D.RadioButton1.Checked = OnCompletion
+                                   D.RadioButton2.Checked = Not OnCompletion
+                                   D.TextBox1.Text = Value
+                                   D.TextBox2.Text = "JobNo"
+                                   D.OK_Button.PerformClick()
+                               Finally
+                                   Ui.Replies.Clear()
+                                   If D.Visible Then D.Cancel_Button.PerformClick()
+                               End Try
+                           End Sub)))
     End Sub
 
     <Fact>
