@@ -176,35 +176,45 @@ Public Class TemplateRuleTests
     End Sub
 
     ''' <summary>
-    ''' While a dialog is answered (posted, so that its messages can be answered meanwhile), the
-    ''' messages that it shows get OK and the dialog itself is left alone.
+    ''' Answers the next dialog with Fill, posted to its own message loop so that the messages it
+    ''' shows meanwhile get OK (the dialog itself is left alone); a dialog still open is cancelled.
     ''' </summary>
-    Private Shared Sub Guard(ByVal Dialog As Form)
-        For i As Integer = 1 To 20
-            Ui.Replies.Enqueue(Sub(f)
-                                   If f IsNot Dialog Then Ui.Click(f, "OK")
-                               End Sub)
-        Next
+    Private Shared Sub AnswerDialog(ByVal Fill As Action(Of Form))
+        Ui.Replies.Enqueue(Sub(Dialog) Dialog.BeginInvoke(New MethodInvoker(
+                           Sub()
+                               For i As Integer = 1 To 20
+                                   Ui.Replies.Enqueue(Sub(f)
+                                                          If f IsNot Dialog Then Ui.Click(f, "OK")
+                                                      End Sub)
+                               Next
+                               Try
+                                   Fill(Dialog)
+                               Finally
+                                   Ui.Replies.Clear()
+                                   If Dialog.Visible Then Ui.Click(Dialog, "Cancel")
+                               End Try
+                           End Sub)))
+    End Sub
+
+    Private Shared Sub EditCell(ByVal Grid As DataGridView, ByVal Row As Integer, ByVal Column As Integer, ByVal Text As String)
+        Grid.CurrentCell = Grid.Rows(Row).Cells(Column)
+        Grid.BeginEdit(True)
+        Grid.EditingControl.Text = Text
+        Grid.EndEdit()
+        Grid.ClearSelection()
     End Sub
 
     ''' <summary>Answers DialogNewBrule: from and to job type rows, the first header, method and value.</summary>
     Private Shared Sub NewBrule(ByVal FromRow As Integer, ByVal ToRow As Integer, ByVal Value As String)
-        Ui.Replies.Enqueue(Sub(f) f.BeginInvoke(New MethodInvoker(
-                           Sub()
-                               Dim D As DialogNewBrule = CType(f, DialogNewBrule)
-                               Guard(D)
-                               Try
-                                   Pick(D.Grid1, FromRow)
-                                   Pick(D.Grid2, ToRow)
-                                   Pick(D.Grid3, 0)
-                                   D.MethodBox.SelectedItem = "Equals"
-                                   D.TextBox1.Text = Value
-                                   D.OK_Button.PerformClick()
-                               Finally
-                                   Ui.Replies.Clear()
-                                   If D.Visible Then D.Cancel_Button.PerformClick()
-                               End Try
-                           End Sub)))
+        AnswerDialog(Sub(f)
+                         Dim D As DialogNewBrule = CType(f, DialogNewBrule)
+                         Pick(D.Grid1, FromRow)
+                         Pick(D.Grid2, ToRow)
+                         Pick(D.Grid3, 0)
+                         D.MethodBox.SelectedItem = "Equals"
+                         D.TextBox1.Text = Value
+                         D.OK_Button.PerformClick()
+                     End Sub)
     End Sub
 
     <Fact>
@@ -219,11 +229,7 @@ Public Class TemplateRuleTests
                    B.cmdNew.PerformClick()
                    Assert.Equal(2, B.Grid1.RowCount)
                    Assert.Equal("Meter Repair", B.Grid1.Rows(0).Cells(3).Value)
-                   B.Grid1.CurrentCell = B.Grid1.Rows(0).Cells(6)
-                   B.Grid1.BeginEdit(True)
-                   B.Grid1.EditingControl.Text = "Cracked"
-                   B.Grid1.EndEdit()
-                   B.Grid1.ClearSelection()
+                   EditCell(B.Grid1, 0, 6, "Cracked")
                    B.Grid1.Rows(1).Selected = True
                    B.cmdRemove.PerformClick()
                    Assert.Equal(1, B.Grid1.RowCount)
@@ -268,23 +274,16 @@ Public Class TemplateRuleTests
 
     ''' <summary>Answers DialogNewExport: job type row, on completion or on delete, and value.</summary>
     Private Shared Sub NewExport(ByVal Row As Integer, ByVal OnCompletion As Boolean, ByVal Value As String)
-        Ui.Replies.Enqueue(Sub(f) f.BeginInvoke(New MethodInvoker(
-                           Sub()
-                               Dim D As DialogNewExport = CType(f, DialogNewExport)
-                               Guard(D)
-                               Try
-                                   Pick(D.Grid1, Row)
-                                   Pick(D.Grid3, 0)
-                                   D.RadioButton1.Checked = OnCompletion
-                                   D.RadioButton2.Checked = Not OnCompletion
-                                   D.TextBox1.Text = Value
-                                   D.TextBox2.Text = "JobNo"
-                                   D.OK_Button.PerformClick()
-                               Finally
-                                   Ui.Replies.Clear()
-                                   If D.Visible Then D.Cancel_Button.PerformClick()
-                               End Try
-                           End Sub)))
+        AnswerDialog(Sub(f)
+                         Dim D As DialogNewExport = CType(f, DialogNewExport)
+                         Pick(D.Grid1, Row)
+                         Pick(D.Grid3, 0)
+                         D.RadioButton1.Checked = OnCompletion
+                         D.RadioButton2.Checked = Not OnCompletion
+                         D.TextBox1.Text = Value
+                         D.TextBox2.Text = "JobNo"
+                         D.OK_Button.PerformClick()
+                     End Sub)
     End Sub
 
     <Fact>
@@ -300,11 +299,7 @@ Public Class TemplateRuleTests
                    E.cmdNew.PerformClick()
                    Assert.Equal(2, E.Grid1.RowCount)
                    Assert.Equal("Seal", E.Grid1.Rows(1).Cells(5).Value)
-                   E.Grid1.CurrentCell = E.Grid1.Rows(1).Cells(7)
-                   E.Grid1.BeginEdit(True)
-                   E.Grid1.EditingControl.Text = "Cracked"
-                   E.Grid1.EndEdit()
-                   E.Grid1.ClearSelection()
+                   EditCell(E.Grid1, 1, 7, "Cracked")
                    E.Grid1.Rows(0).Selected = True
                    E.cmdRemove.PerformClick()
                    Assert.Equal(1, E.Grid1.RowCount)
