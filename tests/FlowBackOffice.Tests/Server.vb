@@ -1,6 +1,3 @@
-' The test classes share the program's globals (the signed-in work group), so they run one at a time.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
-
 ''' <summary>
 ''' Signs the program's globals in to a new work group on the stand-in server that tests/run
 ''' started, so that every test works on a database of its own.

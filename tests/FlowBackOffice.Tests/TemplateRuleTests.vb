@@ -3,13 +3,6 @@
 ''' run through their screens against the stand-in server, and the numbering rules they rest on.
 ''' </summary>
 Public Class TemplateRuleTests
-    ''' <summary>The program's default form instances, which belong to the UI thread.</summary>
-    Private Shared ReadOnly Property Forms As Global.FlowBackOffice.My.MyProject.MyForms
-        Get
-            Return Global.FlowBackOffice.My.MyProject.Forms
-        End Get
-    End Property
-
     Public Sub New()
         NewWorkGroup()
     End Sub
@@ -113,9 +106,7 @@ Public Class TemplateRuleTests
         Exec("INSERT INTO Jobs (JobTypeID, Street, ReqDate) VALUES (1, 'Main Street', '2024-01-02 00:00:00');")
         Ui.Run(Sub()
                    If NewJobsOpen Then Forms.frmNewJobs.Close()
-                   ' The main window, which the screens open in; its login timer is stopped.
-                   Forms.frmMDI.Show()
-                   Forms.frmMDI.Startup.Enabled = False
+                   ShowMainWindow()
                    Dim L As New frmLetterTemplates
                    L.Show()
                    L.JobTypeList.SelectedIndex = 0
@@ -141,7 +132,7 @@ Public Class TemplateRuleTests
                    Assert.True(Forms.frmHTMLview.Visible)
                    Assert.Equal("Dear client at Main Street,<br>", ReplaceJobFields(L.TextBox1.Text, 1))
                    L.Close()
-                   Forms.frmMDI.Close()
+                   Forms.frmMDI.CloseAllToolStripMenuItem.PerformClick()
                End Sub)
         Assert.Equal("Mail for [JobNo]", Query("Select Emailtemplate from JobTypes where JobTypeID = 1;").Rows(0)(0))
     End Sub
