@@ -17,10 +17,10 @@ Public Class FrmProjectDesign
             DVProjects = New DataView(DSProjects.Tables(0), "", "ProjectNumber", DataViewRowState.CurrentRows)
 
             GridProjects.AutoGenerateColumns = False
-            GridProjects.DataSource = DVProjects
 
             GridProjects.Columns(0).DataPropertyName = "ProjectNumber"
             GridProjects.Columns(1).DataPropertyName = "ProjectName"
+            GridProjects.DataSource = DVProjects
 
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -123,7 +123,6 @@ Public Class FrmProjectDesign
             DVActivities = New DataView(DSActivities.Tables(0), "", "ActivityCode", DataViewRowState.CurrentRows)
 
             GridActivities.AutoGenerateColumns = False
-            GridActivities.DataSource = DVActivities
 
             ' The grid columns are bound by position, so these indexes must follow the column
             ' order in the designer.
@@ -132,6 +131,7 @@ Public Class FrmProjectDesign
             GridActivities.Columns(2).DataPropertyName = "ActivityName"
             GridActivities.Columns(3).DataPropertyName = "ProjectIndex"
             GridActivities.Columns(4).DataPropertyName = "Workdays"
+            GridActivities.DataSource = DVActivities
 
             ' now the prerequisites with later the first using DVactivities ProjectIndex
             DSPrereqs = New DataSet
@@ -147,13 +147,13 @@ Public Class FrmProjectDesign
             DVPrereqs = New DataView(DSPrereqs.Tables(0), "", "MilestoneCode", DataViewRowState.CurrentRows)
 
             GridPrereqs.AutoGenerateColumns = False
-            GridPrereqs.DataSource = DVPrereqs
 
             GridPrereqs.Columns(0).DataPropertyName = "ProjectNumber"
             GridPrereqs.Columns(1).DataPropertyName = "ActivityCode"
             GridPrereqs.Columns(2).DataPropertyName = "MilestoneCode"
             GridPrereqs.Columns(3).DataPropertyName = "ActivityName"
             GridPrereqs.Columns(4).DataPropertyName = "FromActivity"
+            GridPrereqs.DataSource = DVPrereqs
 
             MapDeliverables()
         Catch ex As Exception

@@ -35,10 +35,10 @@ Public Class frmActivityDef
             DVSelActivity = New DataView(DSActivities.Tables(0), "", "ActivityCode", DataViewRowState.CurrentRows)
 
             GridActivities.AutoGenerateColumns = False
-            GridActivities.DataSource = DVActivities
             GridActivities.Columns(0).DataPropertyName = "ActivityCode"
             GridActivities.Columns(1).DataPropertyName = "ActivityName"
             GridActivities.Columns(2).DataPropertyName = "ImportDefNo"
+            GridActivities.DataSource = DVActivities
 
             ' The query returns Milestone as an empty placeholder. SetMilestoneCol fills it with
             ' the prerequisite activity's name.
@@ -49,10 +49,10 @@ Public Class frmActivityDef
             ' Shows no prerequisites until an activity is selected.
             DVPreReqs.RowFilter = "ActivityCode=''"
             GridPreReqs.AutoGenerateColumns = False
-            GridPreReqs.DataSource = DVPreReqs
             GridPreReqs.Columns(0).DataPropertyName = "ActivityCode"
             GridPreReqs.Columns(1).DataPropertyName = "MilestoneCode"
             GridPreReqs.Columns(2).DataPropertyName = "Milestone"
+            GridPreReqs.DataSource = DVPreReqs
 
         Catch ex As Exception
             frmMDI.lblMsg.Text = ex.Message
@@ -142,6 +142,8 @@ Public Class frmActivityDef
                     If IsDBNull(GridActivities.Rows(e.RowIndex).Cells(2).Value) Then
                         GridActivities.Rows(e.RowIndex).Cells(2).Value = 1
                     End If
+                    ' The grid's edit reaches the table only when its row is committed.
+                    CType(GridActivities.Rows(e.RowIndex).DataBoundItem, DataRowView).EndEdit()
                     UpdateActivities()
                 End If
             End If
@@ -209,7 +211,7 @@ Public Class frmActivityDef
             If PixelCount > RowSelected Then Exit For
         Next
         ' Adds the scroll offset, because the loop counts only visible rows from the top.
-        DVRow = RowCount + GridActivities.FirstDisplayedCell.OwningRow.Index
+        DVRow = RowCount + GridActivities.FirstDisplayedScrollingRowIndex
         If DVRow < DVActivities.Count Then
             DragInfo = "Activity|" + GridActivities.Rows(DVRow).Cells(0).Value + "|" + GridActivities.Rows(DVRow).Cells(1).Value
             Me.GridActivities.DoDragDrop(DragInfo, DragDropEffects.Copy)
