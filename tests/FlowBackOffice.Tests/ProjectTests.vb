@@ -57,4 +57,73 @@ Public Class ProjectTests
                    F.Close()
                End Sub)
     End Sub
+    ''' <summary>Answers an InputBox with Text.</summary>
+    Private Shared Function Answer(ByVal Text As String) As Action(Of Form)
+        Return Sub(f)
+                   f.Controls.OfType(Of TextBox).First().Text = Text
+                   Ui.Click(f, "OK")
+               End Sub
+    End Function
+
+    Private Shared Sub Activities()
+        Exec("INSERT INTO ActivityNames (ActivityCode, ActivityName, ImportDefNo) VALUES ('A', 'Design', 1);")
+        Exec("INSERT INTO ActivityNames (ActivityCode, ActivityName, ImportDefNo) VALUES ('B', 'Build', 1);")
+        Exec("INSERT INTO ActivityNames (ActivityCode, ActivityName, ImportDefNo) VALUES ('C', 'Check', 1);")
+        Exec("INSERT INTO ActivityNames (ActivityCode, ActivityName, ImportDefNo) VALUES ('D', 'Order', 1);")
+        Exec("INSERT INTO ActivityPrerequisites (ActivityCode, MilestoneCode) VALUES ('B', 'A');")
+        Exec("INSERT INTO ActivityPrerequisites (ActivityCode, MilestoneCode) VALUES ('C', 'B');")
+    End Sub
+
+    <Fact>
+    Public Sub ProjectDesignWithStartDateActivitiesAndGantt()
+        Activities()
+        Ui.Run(Sub()
+                   ' The main window without its login, which the test's work group replaces.
+                   Forms.frmMDI.Show()
+                   Forms.frmMDI.Startup.Enabled = False
+                   Forms.frmMDI.ToolProjectDesign.PerformClick()
+                   Dim P = Forms.FrmProjectDesign
+                   For Each Name As String In {"Road", "Bridge"}
+                       Ui.Replies.Enqueue(Answer(Name))
+                       P.cmdNewProject.PerformClick()
+                   Next
+                   Ui.Pause()
+                   Assert.Equal(2, Query("SELECT * FROM Projects WHERE IsComplete = 0;").Rows.Count)
+                   Assert.Equal("Bridge", P.TextBox2.Text)
+                   Assert.Equal(Today, CDate(P.TextBox3.Text))
+                   P.TextBoxDescript.Text = "Over the river"
+                   Ui.Replies.Enqueue(Sub(f)
+                                          CType(f.Controls("MonthCalendar1"), MonthCalendar).SetDate(#1/7/2030#)
+                                          Ui.Click(f, "OK")
+                                      End Sub)
+                   P.TextBox5.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(P.TextBox5, {EventArgs.Empty})
+                   Assert.Equal(#1/7/2030#, CDate(P.TextBox5.Text))
+                   P.cmdSaveProject.PerformClick()
+                   Assert.Contains("1 row updated", Ui.Messages)
+                   Dim Saved As DataRow = Query("SELECT * FROM Projects WHERE ProjectName = 'Bridge';").Rows(0)
+                   Assert.Equal(#1/7/2030#, CDate(Saved("PlannedStartDate")))
+                   Assert.Equal("Over the river", Saved("ProjectDescription"))
+                   ' The first press opens the activity definitions and asks for a selection.
+                   P.cmdAddActivity.PerformClick()
+                   Ui.Pause()
+                   Dim G As DataGridView = Forms.frmActivityDef.GridActivities
+                   For Each A As String() In {({"A", "3"}), ({"B", "5"}), ({"C", "2"}), ({"D", "abc"}), ({"D", "2"})}
+                       G.CurrentCell = G.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = A(0)).Cells(0)
+                       Ui.Replies.Enqueue(Answer(A(1)))
+                       P.cmdAddActivity.PerformClick()
+                   Next
+                   Assert.Contains("Invalid number", Ui.Messages)
+                   Assert.Equal(4, Query("SELECT * FROM ProjectActivities WHERE ProjectNumber = " & P.TextBox1.Text & ";").Rows.Count)
+                   Assert.Equal(4, P.GridActivities.RowCount - If(P.GridActivities.AllowUserToAddRows, 1, 0))
+                   ' A from 3 to 4 work days: on from Monday 7 January 2030, A ends Friday, B on
+                   ' Thursday 17th, C on Tuesday 22nd.
+                   Dim Row As Integer = P.GridActivities.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "A").Index
+                   Type(P.GridActivities, Row, 4, "4")
+                   Assert.Equal(4, CInt(Query("SELECT Workdays FROM ProjectActivities WHERE ActivityCode = 'A';").Rows(0)(0)))
+                   P.cmdGantt.PerformClick()
+                   Ui.Pause(1000)
+                   Assert.Equal("Bridge", Forms.frmGantt.lblProjectName.Text)
+                   Assert.Equal(#1/22/2030#.ToShortDateString, Forms.frmGantt.lblEnd.Text)
+               End Sub)
+    End Sub
 End Class
