@@ -126,4 +126,33 @@ Public Class ProjectTests
                    Assert.Equal(#1/22/2030#.ToShortDateString, Forms.frmGantt.lblEnd.Text)
                End Sub)
     End Sub
+    ''' <summary>
+    ''' frmGantt's schedule: a weekend start moves to Monday, an activity starts where its latest
+    ''' prerequisite ends, work days skip weekends, and the critical path runs back from the last end.
+    ''' </summary>
+    <Fact>
+    Public Sub GanttSchedulesWeekdaysAfterPrerequisites()
+        Activities()
+        Exec("INSERT INTO Projects (ProjectName, PlannedStartDate, IsComplete) VALUES ('Weekend', '2030-01-05 00:00:00', 0);")
+        For Each A As String() In {({"A", "3"}), ({"B", "5"}), ({"C", "2"}), ({"D", "2"})}
+            Exec("INSERT INTO ProjectActivities (ProjectNumber, ActivityCode, Status, Workdays) VALUES (1, '" & A(0) & "', 0, " & A(1) & ");")
+        Next
+        Ui.Run(Sub()
+                   Dim F = Forms.frmGantt
+                   F.Show()
+                   F.TextBox1.Text = "1"
+                   F.cmdLoad.PerformClick()
+                   Ui.Pause(1000)
+                   ' Saturday 5 January: A from Monday (2) to Thursday (5), B to Thursday 17th (12),
+                   ' C to Monday 21st (16); D (2 to 4) is off the critical path.
+                   Assert.Equal(#1/21/2030#.ToShortDateString, F.lblEnd.Text)
+                   Dim V As DataView = GetType(frmGantt).GetField("DVactivities", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(F)
+                   Dim Plan = V.Cast(Of DataRowView).ToDictionary(Function(r) CStr(r("ActivityCode")), Function(r) r("StartPos") & "-" & r("EndPos") & " " & CBool(r("IsCritical")))
+                   Assert.Equal("2-5 True", Plan("A"))
+                   Assert.Equal("5-12 True", Plan("B"))
+                   Assert.Equal("12-16 True", Plan("C"))
+                   Assert.Equal("2-4 False", Plan("D"))
+                   F.Close()
+               End Sub)
+    End Sub
 End Class
