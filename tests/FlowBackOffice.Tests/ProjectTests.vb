@@ -124,6 +124,11 @@ Public Class ProjectTests
                    Ui.Pause(1000)
                    Assert.Equal("Bridge", Forms.frmGantt.lblProjectName.Text)
                    Assert.Equal(#1/22/2030#.ToShortDateString, Forms.frmGantt.lblEnd.Text)
+                   ' Opened again, the screen lists the saved projects with their names.
+                   P.Close()
+                   Forms.frmMDI.ToolProjectDesign.PerformClick()
+                   Ui.Pause()
+                   Assert.Equal("Road", CStr(Forms.FrmProjectDesign.GridProjects.Rows(0).Cells(1).Value))
                End Sub)
     End Sub
     ''' <summary>
