@@ -129,6 +129,9 @@ Public Class ProjectTests
                    Forms.frmMDI.ToolProjectDesign.PerformClick()
                    Ui.Pause()
                    Assert.Equal("Road", CStr(Forms.FrmProjectDesign.GridProjects.Rows(0).Cells(1).Value))
+                   Forms.FrmProjectDesign.Close()
+                   Forms.frmActivityDef.Close()
+                   Forms.frmGantt.Close()
                End Sub)
     End Sub
     ''' <summary>
