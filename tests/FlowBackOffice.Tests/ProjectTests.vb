@@ -1,0 +1,166 @@
+Imports System.Reflection
+
+''' <summary>Activity definitions, project design and the Gantt chart (jobs 25 and 26).</summary>
+Public Class ProjectTests
+    Public Sub New()
+        NewWorkGroup()
+    End Sub
+
+    Private Shared ReadOnly Property Forms As FlowBackOffice.My.MyProject.MyForms
+        Get
+            Return FlowBackOffice.My.MyProject.Forms
+        End Get
+    End Property
+
+    ''' <summary>Types into a grid cell as a user does: the cell is entered, edited and left.</summary>
+    Private Shared Sub Type(ByVal G As DataGridView, ByVal Row As Integer, ByVal Col As Integer, ByVal Text As String)
+        G.CurrentCell = G.Rows(Row).Cells(Col)
+        Assert.True(G.BeginEdit(True), "no edit")
+        Assert.NotNull(G.EditingControl)
+        G.EditingControl.Text = Text
+        G.EndEdit()
+    End Sub
+
+    ''' <summary>Raises a control's DragDrop with the text that a drag carries.</summary>
+    Private Shared Sub Drop(ByVal C As Control, ByVal Text As String)
+        Dim e As New DragEventArgs(New DataObject(DataFormats.Text, Text), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
+        C.GetType().GetMethod("OnDragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(C, {e})
+    End Sub
+
+    <Fact>
+    Public Sub ActivityDefinitionsPrerequisitesAndImportDefinition()
+        Exec("INSERT INTO ImportDefs (ImportDefNo, ImportName) VALUES (2, 'Meters');")
+        ' Mono's DataGridView fails when a row is added to a bound grid, so the activities are there.
+        Exec("INSERT INTO ActivityNames (ActivityCode, ActivityName, ImportDefNo) VALUES ('A', 'Design', 1);")
+        Exec("INSERT INTO ActivityNames (ActivityCode, ActivityName, ImportDefNo) VALUES ('B', 'Build', 1);")
+        Ui.Run(Sub()
+                   Dim F = Forms.frmActivityDef
+                   F.Show()
+                   Ui.Pause()
+                   Dim G As DataGridView = F.GridActivities
+                   Type(G, 0, 1, "Build walls")
+                   Type(G, 1, 1, "Design plan")
+                   Assert.Equal("Build walls", Query("SELECT ActivityName FROM ActivityNames WHERE ActivityCode = 'B';").Rows(0)(0))
+                   Assert.Equal("Design plan", Query("SELECT ActivityName FROM ActivityNames WHERE ActivityCode = 'A';").Rows(0)(0))
+                   G.CurrentCell = G.Rows(0).Cells(0)
+                   Ui.Pause()
+                   Assert.Equal("B", F.TextBox1.Text)
+                   Drop(F.GridPreReqs, "Activity|A|Design plan")
+                   ' The same prerequisite dropped again is not added twice.
+                   Drop(F.Header4, "Activity|A|Design plan")
+                   Drop(F.TextBox4, "ImportDef|2")
+                   Ui.Pause()
+                   Assert.Equal(1, Query("SELECT * FROM ActivityPrerequisites WHERE ActivityCode = 'B' AND MilestoneCode = 'A';").Rows.Count)
+                   Assert.Equal(2, CInt(Query("SELECT ImportDefNo FROM ActivityNames WHERE ActivityCode = 'B';").Rows(0)(0)))
+                   Assert.Equal("Meters", F.TextBox6.Text)
+                   Assert.Equal(1, F.GridPreReqs.RowCount - If(F.GridPreReqs.AllowUserToAddRows, 1, 0))
+                   F.Close()
+               End Sub)
+    End Sub
+    ''' <summary>Answers an InputBox with Text.</summary>
+    Private Shared Function Answer(ByVal Text As String) As Action(Of Form)
+        Return Sub(f)
+                   f.Controls.OfType(Of TextBox).First().Text = Text
+                   Ui.Click(f, "OK")
+               End Sub
+    End Function
+
+    Private Shared Sub Activities()
+        Exec("INSERT INTO ActivityNames (ActivityCode, ActivityName, ImportDefNo) VALUES ('A', 'Design', 1);")
+        Exec("INSERT INTO ActivityNames (ActivityCode, ActivityName, ImportDefNo) VALUES ('B', 'Build', 1);")
+        Exec("INSERT INTO ActivityNames (ActivityCode, ActivityName, ImportDefNo) VALUES ('C', 'Check', 1);")
+        Exec("INSERT INTO ActivityNames (ActivityCode, ActivityName, ImportDefNo) VALUES ('D', 'Order', 1);")
+        Exec("INSERT INTO ActivityPrerequisites (ActivityCode, MilestoneCode) VALUES ('B', 'A');")
+        Exec("INSERT INTO ActivityPrerequisites (ActivityCode, MilestoneCode) VALUES ('C', 'B');")
+    End Sub
+
+    <Fact>
+    Public Sub ProjectDesignWithStartDateActivitiesAndGantt()
+        Activities()
+        Ui.Run(Sub()
+                   ' The main window without its login, which the test's work group replaces.
+                   Forms.frmMDI.Show()
+                   Forms.frmMDI.Startup.Enabled = False
+                   Forms.frmMDI.ToolProjectDesign.PerformClick()
+                   Dim P = Forms.FrmProjectDesign
+                   For Each Name As String In {"Road", "Bridge"}
+                       Ui.Replies.Enqueue(Answer(Name))
+                       P.cmdNewProject.PerformClick()
+                   Next
+                   Ui.Pause()
+                   Assert.Equal(2, Query("SELECT * FROM Projects WHERE IsComplete = 0;").Rows.Count)
+                   Assert.Equal("Bridge", P.TextBox2.Text)
+                   Assert.Equal(Today, CDate(P.TextBox3.Text))
+                   P.TextBoxDescript.Text = "Over the river"
+                   Ui.Replies.Enqueue(Sub(f)
+                                          CType(f.Controls("MonthCalendar1"), MonthCalendar).SetDate(#1/7/2030#)
+                                          Ui.Click(f, "OK")
+                                      End Sub)
+                   P.TextBox5.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(P.TextBox5, {EventArgs.Empty})
+                   Assert.Equal(#1/7/2030#, CDate(P.TextBox5.Text))
+                   P.cmdSaveProject.PerformClick()
+                   Assert.Contains("1 row updated", Ui.Messages)
+                   Dim Saved As DataRow = Query("SELECT * FROM Projects WHERE ProjectName = 'Bridge';").Rows(0)
+                   Assert.Equal(#1/7/2030#, CDate(Saved("PlannedStartDate")))
+                   Assert.Equal("Over the river", Saved("ProjectDescription"))
+                   ' The first press opens the activity definitions and asks for a selection.
+                   P.cmdAddActivity.PerformClick()
+                   Ui.Pause()
+                   Dim G As DataGridView = Forms.frmActivityDef.GridActivities
+                   For Each A As String() In {({"A", "3"}), ({"B", "5"}), ({"C", "2"}), ({"D", "abc"}), ({"D", "2"})}
+                       G.CurrentCell = G.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = A(0)).Cells(0)
+                       Ui.Replies.Enqueue(Answer(A(1)))
+                       P.cmdAddActivity.PerformClick()
+                   Next
+                   Assert.Contains("Invalid number", Ui.Messages)
+                   Assert.Equal(4, Query("SELECT * FROM ProjectActivities WHERE ProjectNumber = " & P.TextBox1.Text & ";").Rows.Count)
+                   Assert.Equal(4, P.GridActivities.RowCount - If(P.GridActivities.AllowUserToAddRows, 1, 0))
+                   ' A from 3 to 4 work days: on from Monday 7 January 2030, A ends Friday, B on
+                   ' Thursday 17th, C on Tuesday 22nd.
+                   Dim Row As Integer = P.GridActivities.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "A").Index
+                   Type(P.GridActivities, Row, 4, "4")
+                   Assert.Equal(4, CInt(Query("SELECT Workdays FROM ProjectActivities WHERE ActivityCode = 'A';").Rows(0)(0)))
+                   P.cmdGantt.PerformClick()
+                   Ui.Pause(1000)
+                   Assert.Equal("Bridge", Forms.frmGantt.lblProjectName.Text)
+                   Assert.Equal(#1/22/2030#.ToShortDateString, Forms.frmGantt.lblEnd.Text)
+                   ' Opened again, the screen lists the saved projects with their names.
+                   P.Close()
+                   Forms.frmMDI.ToolProjectDesign.PerformClick()
+                   Ui.Pause()
+                   Assert.Equal("Road", CStr(Forms.FrmProjectDesign.GridProjects.Rows(0).Cells(1).Value))
+                   Forms.FrmProjectDesign.Close()
+                   Forms.frmActivityDef.Close()
+                   Forms.frmGantt.Close()
+               End Sub)
+    End Sub
+    ''' <summary>
+    ''' frmGantt's schedule: a weekend start moves to Monday, an activity starts where its latest
+    ''' prerequisite ends, work days skip weekends, and the critical path runs back from the last end.
+    ''' </summary>
+    <Fact>
+    Public Sub GanttSchedulesWeekdaysAfterPrerequisites()
+        Activities()
+        Exec("INSERT INTO Projects (ProjectName, PlannedStartDate, IsComplete) VALUES ('Weekend', '2030-01-05 00:00:00', 0);")
+        For Each A As String() In {({"A", "3"}), ({"B", "5"}), ({"C", "2"}), ({"D", "2"})}
+            Exec("INSERT INTO ProjectActivities (ProjectNumber, ActivityCode, Status, Workdays) VALUES (1, '" & A(0) & "', 0, " & A(1) & ");")
+        Next
+        Ui.Run(Sub()
+                   Dim F = Forms.frmGantt
+                   F.Show()
+                   F.TextBox1.Text = "1"
+                   F.cmdLoad.PerformClick()
+                   Ui.Pause(1000)
+                   ' Saturday 5 January: A from Monday (2) to Thursday (5), B to Thursday 17th (12),
+                   ' C to Monday 21st (16); D (2 to 4) is off the critical path.
+                   Assert.Equal(#1/21/2030#.ToShortDateString, F.lblEnd.Text)
+                   Dim V As DataView = GetType(frmGantt).GetField("DVactivities", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(F)
+                   Dim Plan = V.Cast(Of DataRowView).ToDictionary(Function(r) CStr(r("ActivityCode")), Function(r) r("StartPos") & "-" & r("EndPos") & " " & CBool(r("IsCritical")))
+                   Assert.Equal("2-5 True", Plan("A"))
+                   Assert.Equal("5-12 True", Plan("B"))
+                   Assert.Equal("12-16 True", Plan("C"))
+                   Assert.Equal("2-4 False", Plan("D"))
+                   F.Close()
+               End Sub)
+    End Sub
+End Class
