@@ -6,12 +6,6 @@ Public Class ProjectTests
         NewWorkGroup()
     End Sub
 
-    Private Shared ReadOnly Property Forms As FlowBackOffice.My.MyProject.MyForms
-        Get
-            Return FlowBackOffice.My.MyProject.Forms
-        End Get
-    End Property
-
     ''' <summary>Types into a grid cell as a user does: the cell is entered, edited and left.</summary>
     Private Shared Sub Type(ByVal G As DataGridView, ByVal Row As Integer, ByVal Col As Integer, ByVal Text As String)
         G.CurrentCell = G.Rows(Row).Cells(Col)
@@ -78,9 +72,7 @@ Public Class ProjectTests
     Public Sub ProjectDesignWithStartDateActivitiesAndGantt()
         Activities()
         Ui.Run(Sub()
-                   ' The main window without its login, which the test's work group replaces.
-                   Forms.frmMDI.Show()
-                   Forms.frmMDI.Startup.Enabled = False
+                   ShowMainWindow()
                    Forms.frmMDI.ToolProjectDesign.PerformClick()
                    Dim P = Forms.FrmProjectDesign
                    For Each Name As String In {"Road", "Bridge"}
