@@ -155,6 +155,8 @@ Public Class frmActivityDef
         e.Row.Cells(2).Value = 1
     End Sub
     Private Sub GridActivities_UserDeletedRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs) Handles GridActivities.UserDeletedRow
+        ' Mono raises this while the grid is first laid out, before Load has read the activities.
+        If DVActivities Is Nothing Then Exit Sub
         UpdateActivities()
     End Sub
     ''' <summary>
