@@ -372,6 +372,10 @@ Public Class frmActivityDef
     Private Sub GridPreReqs_UserDeletedRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs) Handles GridPreReqs.UserDeletedRow
         SavePreReqs()
     End Sub
+    Private Sub GridPreReqs_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridPreReqs.KeyUp
+        ' Mono's grid deletes a row on the Delete key without raising UserDeletedRow.
+        If e.KeyCode = Keys.Delete Then SavePreReqs()
+    End Sub
     ''' <summary>
     ''' When DontShowRow is set, reselection is deferred to Timer1, so the row is not selected from
     ''' inside this event.

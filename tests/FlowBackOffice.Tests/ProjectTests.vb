@@ -48,6 +48,14 @@ Public Class ProjectTests
                    Assert.Equal(2, CInt(Query("SELECT ImportDefNo FROM ActivityNames WHERE ActivityCode = 'B';").Rows(0)(0)))
                    Assert.Equal("Meters", F.TextBox6.Text)
                    Assert.Equal(1, F.GridPreReqs.RowCount - If(F.GridPreReqs.AllowUserToAddRows, 1, 0))
+                   ' The Delete key takes the prerequisite away again.
+                   F.GridPreReqs.Focus()
+                   F.GridPreReqs.CurrentCell = F.GridPreReqs.Rows(0).Cells(0)
+                   F.GridPreReqs.Rows(0).Selected = True
+                   For Each KeyEvent As String In {"OnKeyDown", "OnKeyUp"}
+                       GetType(DataGridView).GetMethod(KeyEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(F.GridPreReqs, {New KeyEventArgs(Keys.Delete)})
+                   Next
+                   Assert.Equal(0, Query("SELECT * FROM ActivityPrerequisites WHERE ActivityCode = 'B';").Rows.Count)
                    F.Close()
                End Sub)
     End Sub
