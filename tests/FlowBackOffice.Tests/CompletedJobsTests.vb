@@ -8,7 +8,6 @@ Imports System.IO
 Public Class CompletedJobsTests
     Implements IDisposable
 
-    Const MariaDB As String = "DRIVER={MySQL ODBC 3.51 Driver};SERVER=127.0.0.1;DATABASE=flowtest;UID=flow;PWD=flow"
     ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "cj11-" & Guid.NewGuid.ToString("N"))
 
     Public Sub New()
@@ -24,14 +23,6 @@ Public Class CompletedJobsTests
         Maria("DROP TABLE IF EXISTS cj11_log")
         Directory.Delete(Folder, True)
     End Sub
-
-    Private Function Maria(ByVal Sql As String) As DataTable
-        Dim T As New DataTable
-        Using Cn As New OdbcConnection(MariaDB), Da As New OdbcDataAdapter(Sql, Cn)
-            Da.Fill(T)
-        End Using
-        Return T
-    End Function
 
     ''' <summary>A job completed on the given day of May 2024, NextJobNo Null unless given.</summary>
     Private Sub AddJob(ByVal JobTypeID As Integer, ByVal Day As Integer, ByVal JobInfo As String, Optional ByVal NextJobNo As String = "Null")

@@ -8,7 +8,6 @@ Imports System.IO
 Public Class ExternalDataTests
     Implements IDisposable
 
-    Const MariaDB As String = "DRIVER={MySQL ODBC 3.51 Driver};SERVER=127.0.0.1;DATABASE=flowtest;UID=flow;PWD=flow"
     ReadOnly Folder As String = Path.Combine(Path.GetTempPath(), "ext12-" & Guid.NewGuid.ToString("N"))
 
     Public Sub New()
@@ -27,14 +26,6 @@ Public Class ExternalDataTests
         Maria("DROP TABLE IF EXISTS ext12_meters, ext12_log")
         Directory.Delete(Folder, True)
     End Sub
-
-    Private Function Maria(ByVal Sql As String) As DataTable
-        Dim T As New DataTable
-        Using Cn As New OdbcConnection(MariaDB), Da As New OdbcDataAdapter(Sql, Cn)
-            Da.Fill(T)
-        End Using
-        Return T
-    End Function
 
     ''' <summary>Destination 1 the file folder, 2 a missing folder, 3 MariaDB.</summary>
     Private Sub AddDestinations()

@@ -6,13 +6,6 @@ Imports System.IO
 ''' 3 a leak due today, job 4 a meter read due next week.
 ''' </summary>
 Public Class NewJobsTests
-    ''' <summary>The program's default form instances of the calling (UI) thread.</summary>
-    Private ReadOnly Property Forms As FlowBackOffice.My.MyProject.MyForms
-        Get
-            Return FlowBackOffice.My.MyProject.Forms
-        End Get
-    End Property
-
     Public Sub New()
         NewWorkGroup()
         Exec("INSERT INTO JobTypes (JobTypeID, JobType, SMStemplate, Emailtemplate, Lettertemplate) VALUES (1, 'Meter read', 'Job [JobNo]: we visit [StreetNo] [Street]', 'Visit [JobNo]' || char(13, 10) || 'Dear [ClientName], reading [Reading,0.00].', '<letter><l>Dear [ClientName] at [StreetNo] [Street]</l><l>Reading [Reading,0.00]</l></letter>');")

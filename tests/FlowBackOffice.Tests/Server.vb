@@ -21,6 +21,18 @@ Public Module Server
         If Not Result.StartsWith("1") Then Throw New Exception(Result & " in " & Sql)
     End Sub
 
+    ''' <summary>The MySQL data destination's database on MariaDB, as the program's connection string names it.</summary>
+    Public Const MariaDB As String = "DRIVER={MySQL ODBC 3.51 Driver};SERVER=127.0.0.1;DATABASE=flowtest;UID=flow;PWD=flow"
+
+    ''' <summary>Runs the test's own SQL on MariaDB.</summary>
+    Public Function Maria(ByVal Sql As String) As DataTable
+        Dim T As New DataTable
+        Using Cn As New Odbc.OdbcConnection(MariaDB), Da As New Odbc.OdbcDataAdapter(Sql, Cn)
+            Da.Fill(T)
+        End Using
+        Return T
+    End Function
+
     Public Function Query(ByVal Sql As String) As DataTable
         Return gXMLdbservice.SelectQuery(gGroupname, gUserName, gPassword, Sql).Tables(0)
     End Function

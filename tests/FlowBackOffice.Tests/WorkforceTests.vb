@@ -3,13 +3,6 @@
 ''' their screens against the stand-in server.
 ''' </summary>
 Public Class WorkforceTests
-    ''' <summary>The default form instances of the calling thread, the one the program's code uses.</summary>
-    Private Shared ReadOnly Property Forms As FlowBackOffice.My.MyProject.MyForms
-        Get
-            Return FlowBackOffice.My.MyProject.Forms
-        End Get
-    End Property
-
     Public Sub New()
         NewWorkGroup()
     End Sub
