@@ -29,14 +29,14 @@ Public Class RuleTests
     <Fact>
     Public Sub ParseFormulaComparisons()
         Dim T As New DataTable
-        T.Columns.Add("A") : T.Columns.Add("B") : T.Columns.Add("C")
-        Dim DR As DataRow = T.Rows.Add("Meter", "5", "Broken seal")
+        T.Columns.Add("A") : T.Columns.Add("B") : T.Columns.Add("C") : T.Columns.Add("D")
+        Dim DR As DataRow = T.Rows.Add("Meter", "5", "Broken seal", "2")
         Assert.Equal("Equal", ParseFormula("0=meter;Equal|1>1;More", DR))
         Assert.Equal("More", ParseFormula("0=pipe;Equal|1>1;More", DR))
         Assert.Equal("Less", ParseFormula("1>9;More|1<9;Less", DR))
         Assert.Equal("Has", ParseFormula("2~SEAL;Has", DR))
         ' A column without an operator means the column is more than 0.
-        Assert.Equal("Positive", ParseFormula("1;Positive", DR))
+        Assert.Equal("Positive", ParseFormula("3;Positive", DR))
         Assert.Equal("Otherwise", ParseFormula("1>9;More|Otherwise", DR))
         Assert.Equal("", ParseFormula("1>9;More", DR))
     End Sub
