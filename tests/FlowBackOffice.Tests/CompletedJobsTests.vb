@@ -167,8 +167,7 @@ Public Class CompletedJobsTests
         AddJob(3, 2, "")
         Ui.Run(Sub()
                    Dim f As frmExportvb = Open()
-                   Dim Click As Reflection.MethodInfo = GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                   Click.Invoke(f.Grid1, {New DataGridViewCellEventArgs(1, 1)})
+                   Raise(f.Grid1, "CellContentClick", New DataGridViewCellEventArgs(1, 1))
                    Dim Card As frmShowJob = Forms.frmMDI.MdiChildren.OfType(Of frmShowJob).Single
                    ' The card is drawn when the form paints, which a busy machine may delay.
                    For Wait As Integer = 1 To 50

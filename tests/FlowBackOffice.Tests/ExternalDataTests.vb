@@ -37,7 +37,7 @@ Public Class ExternalDataTests
     <Fact>
     Public Sub DataDestinationsAreSavedAndTested()
         Ui.Run(Sub()
-                   ShowMain()
+                   ShowMainWindow()
                    Forms.frmMDI.DataDestinationsToolStripMenuItem.PerformClick()
                    Dim DV As DataView = CType(Forms.frmDataDest.Grid1.DataSource, DataView)
                    ' Rows as the grid's new row gives them: number, name, type, path, server, database, user, password.
@@ -97,7 +97,7 @@ Public Class ExternalDataTests
     Public Sub ExternalFunctionsAreAddedEditedTestedAndDeleted()
         AddDestinations()
         Ui.Run(Sub()
-                   ShowMain()
+                   ShowMainWindow()
                    Forms.frmMDI.ExternalFunctionsToolStripMenuItem.PerformClick()
                    Dim f As frmFunctions = Forms.frmFunctions
                    For Each Name As String In {"Reading(1)", "ReadingOf", "LogNote"}
@@ -126,7 +126,7 @@ Public Class ExternalDataTests
                    Assert.Equal("Done!  Please check Company Database", Messages.Last)
                    ' The Delete key on the selected row, as the grid gets it.
                    f.Grid1.Rows(0).Selected = True
-                   f.Grid1.GetType().GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.Grid1, New Object() {New KeyEventArgs(Keys.Delete)})
+                   Raise(f.Grid1, "KeyDown", New KeyEventArgs(Keys.Delete))
                    f.Close()
                End Sub)
         Assert.Equal("The name contains illegal characters.", Messages(0))
@@ -141,7 +141,7 @@ Public Class ExternalDataTests
     Public Sub MeasurementDefinitionIsSavedAndTestQueryReadsFilesAndMariaDB()
         AddDestinations()
         Ui.Run(Sub()
-                   ShowMain()
+                   ShowMainWindow()
                    Forms.frmMDI.ToolMeasure.PerformClick()
                    Dim f As frmImportDefs = Forms.frmImportDefs
                    f.cmdAddDef.PerformClick()
@@ -227,16 +227,9 @@ Public Class ExternalDataTests
         Assert.Equal({"P3", "2", "Oak Rd 3", "High reading", "2", "NEW"}, Jobs.Rows(1).ItemArray.Select(Function(v) v.ToString))
     End Sub
 
-    ''' <summary>Shows the main window without its login, so that its menus and the screens' buttons work.</summary>
-    Private Sub ShowMain()
-        If Forms.frmMDI.Visible Then Exit Sub
-        Forms.frmMDI.Show()
-        Forms.frmMDI.Startup.Enabled = False
-    End Sub
-
     ''' <summary>Opens the measurement definitions from the toolbar, selects the first and runs its Test Query.</summary>
     Private Function TestFirstDefinition() As frmImportDefs
-        ShowMain()
+        ShowMainWindow()
         Forms.frmMDI.ToolMeasure.PerformClick()
         Dim f As frmImportDefs = Forms.frmImportDefs
         f.Grid1.CurrentCell = f.Grid1.Rows(0).Cells(1)

@@ -9,10 +9,6 @@ Public Class MapTests
         Exec("INSERT INTO Jobs (JobTypeID, ReqDate, latitude, longitude) VALUES (1, '2025-01-10 00:00:00', 0, 0);")
     End Sub
 
-    Private Shared Sub Raise(ByVal Marker As Control, ByVal EventName As String, ByVal e As EventArgs)
-        GetType(Control).GetMethod("On" & EventName, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Marker, New Object() {e})
-    End Sub
-
     <Fact>
     Public Sub MarkersShowOpenJobsAndTakeUsersAndNewDates()
         Ui.Run(Sub()
@@ -27,7 +23,7 @@ Public Class MapTests
                        ' North up: the job further north sits higher on the map.
                        Assert.True(Markers.Single(Function(m) Split(m.Tag, "|")(4) = "2").Top < Open.Top)
 
-                       Raise(Open, "DragDrop", New DragEventArgs(New DataObject(DataFormats.Text, "ann"), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+                       Drop(Open, "ann")
                        Dim Job As DataRow = Query("Select * from Jobs where JobNo = 1;").Rows(0)
                        Assert.Equal("ann", Job("AssignedTo"))
                        Assert.Equal("tester", Job("IssuedBy"))

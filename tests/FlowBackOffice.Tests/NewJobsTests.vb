@@ -40,7 +40,7 @@ Public Class NewJobsTests
 
     ''' <summary>Clicks a button of an MDI child: the main window is not shown here, so PerformClick would not.</summary>
     Private Sub Press(ByVal Button As Button)
-        GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Button, {EventArgs.Empty})
+        Raise(Button, "Click", EventArgs.Empty)
     End Sub
 
     Private Function JobNos(ByVal G As DataGridView) As String

@@ -15,12 +15,6 @@ Public Class ProjectTests
         G.EndEdit()
     End Sub
 
-    ''' <summary>Raises a control's DragDrop with the text that a drag carries.</summary>
-    Private Shared Sub Drop(ByVal C As Control, ByVal Text As String)
-        Dim e As New DragEventArgs(New DataObject(DataFormats.Text, Text), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
-        C.GetType().GetMethod("OnDragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(C, {e})
-    End Sub
-
     <Fact>
     Public Sub ActivityDefinitionsPrerequisitesAndImportDefinition()
         Exec("INSERT INTO ImportDefs (ImportDefNo, ImportName) VALUES (2, 'Meters');")
@@ -52,8 +46,8 @@ Public Class ProjectTests
                    F.GridPreReqs.Focus()
                    F.GridPreReqs.CurrentCell = F.GridPreReqs.Rows(0).Cells(0)
                    F.GridPreReqs.Rows(0).Selected = True
-                   For Each KeyEvent As String In {"OnKeyDown", "OnKeyUp"}
-                       GetType(DataGridView).GetMethod(KeyEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(F.GridPreReqs, {New KeyEventArgs(Keys.Delete)})
+                   For Each KeyEvent As String In {"KeyDown", "KeyUp"}
+                       Raise(F.GridPreReqs, KeyEvent, New KeyEventArgs(Keys.Delete))
                    Next
                    Assert.Equal(0, Query("SELECT * FROM ActivityPrerequisites WHERE ActivityCode = 'B';").Rows.Count)
                    F.Close()
@@ -96,7 +90,7 @@ Public Class ProjectTests
                                           CType(f.Controls("MonthCalendar1"), MonthCalendar).SetDate(#1/7/2030#)
                                           Ui.Click(f, "OK")
                                       End Sub)
-                   P.TextBox5.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(P.TextBox5, {EventArgs.Empty})
+                   Raise(P.TextBox5, "Click", EventArgs.Empty)
                    Assert.Equal(#1/7/2030#, CDate(P.TextBox5.Text))
                    P.cmdSaveProject.PerformClick()
                    Assert.Contains("1 row updated", Ui.Messages)

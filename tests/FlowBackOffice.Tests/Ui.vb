@@ -98,6 +98,16 @@ Public Module Ui
         Pause(1500)
     End Sub
 
+    ''' <summary>Raises a control's event as Windows Forms does, through its protected On... method.</summary>
+    Public Sub Raise(ByVal Target As Control, ByVal EventName As String, ByVal e As EventArgs)
+        Target.GetType().GetMethod("On" & EventName, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, New Object() {e})
+    End Sub
+
+    ''' <summary>Drops Text on the control, as a drag from another screen ends.</summary>
+    Public Sub Drop(ByVal Target As Control, ByVal Text As String)
+        Raise(Target, "DragDrop", New DragEventArgs(New DataObject(DataFormats.Text, Text), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+    End Sub
+
     ''' <summary>Lets the message loop run, so that timers and posted events are handled.</summary>
     Public Sub Pause(Optional ByVal Milliseconds As Integer = 300)
         Dim Until As Date = Now.AddMilliseconds(Milliseconds)

@@ -215,12 +215,6 @@ Public Class WorkforceTests
         Return Grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = UserName)
     End Function
 
-    ''' <summary>Drops Text on the control, as a drag from another screen ends.</summary>
-    Private Shared Sub Drop(ByVal Target As Control, ByVal Text As String)
-        Dim e As New DragEventArgs(New DataObject(DataFormats.Text, Text), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
-        GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, New Object() {e})
-    End Sub
-
     Private Shared Function DayNumber(ByVal Month As Date, ByVal Day As Integer) As Integer
         Return CInt(Month.AddDays(Day - 1).ToOADate)
     End Function
@@ -237,7 +231,6 @@ Public Class WorkforceTests
 
     ''' <summary>Presses the mouse on a day; its question is answered OK unless a reply is queued.</summary>
     Private Shared Sub ClickDay(ByVal f As frmWorkDayCalender, ByVal Day As Integer)
-        Dim e As New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)
-        GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(DayLabel(f, Day), New Object() {e})
+        Raise(DayLabel(f, Day), "MouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
     End Sub
 End Class
