@@ -122,3 +122,58 @@ Public Class ChoiceListArray
         End If
     End Sub
 End Class
+
+''' <summary>
+''' The grid of a sorted DataView that adds rows through its new row. Mono's DataGridView removes
+''' its new row while the current cell is in it, sets edited values on rows that are not in edit,
+''' and rebuilds its rows when a committed row moves in the sort, in the middle of moving the
+''' current cell: each ends the program. So under Mono the new row only asks the binding for a new
+''' item (UserAddedRow is not raised), a row is put in edit before its cell is, and the edit and
+''' the row that is left are committed (a new row left untouched is cancelled) before the current
+''' cell moves.
+''' </summary>
+Public Class NewRowGrid
+    Inherits DataGridView
+    Private Shared ReadOnly OnMono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing
+    Private Leaving As Boolean
+    Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
+        If OnMono AndAlso Not Leaving AndAlso DataSource IsNot Nothing AndAlso CurrentRow IsNot Nothing Then
+            Dim Item As DataRowView = TryCast(CurrentRow.DataBoundItem, DataRowView)
+            Dim SameRow As Boolean = rowIndex = CurrentCellAddress.Y
+            Leaving = True
+            Try
+                If Not EndEdit() Then Return False
+                If Item Is Nothing Then
+                    ' No bound row was current: nothing is pending.
+                ElseIf SameRow Then
+                    ' A committed row may have moved in the sort: the move follows it.
+                    For Each r As DataGridViewRow In Rows
+                        If TypeOf r.DataBoundItem Is DataRowView AndAlso CType(r.DataBoundItem, DataRowView).Row Is Item.Row Then rowIndex = r.Index
+                    Next
+                ElseIf Item.IsNew AndAlso Item.Row.ItemArray.All(Function(v) IsDBNull(v)) Then
+                    CurrentCell = Nothing
+                    Item.CancelEdit()
+                ElseIf Item.IsNew OrElse Item.IsEdit Then
+                    Item.EndEdit()
+                    CType(BindingContext(DataSource, DataMember), CurrencyManager).Refresh()
+                End If
+            Finally
+                Leaving = False
+            End Try
+            rowIndex = Math.Min(rowIndex, RowCount - 1)
+        End If
+        Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+    End Function
+    Protected Overrides Sub OnCellBeginEdit(ByVal e As DataGridViewCellCancelEventArgs)
+        ' Mono sets a value on a row that is not in edit at once, which moves it in the sort mid-edit.
+        If OnMono AndAlso TypeOf Rows(e.RowIndex).DataBoundItem Is DataRowView Then CType(Rows(e.RowIndex).DataBoundItem, DataRowView).BeginEdit()
+        MyBase.OnCellBeginEdit(e)
+    End Sub
+    Protected Overrides Sub OnUserAddedRow(ByVal e As DataGridViewRowEventArgs)
+        If OnMono AndAlso DataSource IsNot Nothing Then
+            CType(BindingContext(DataSource, DataMember), CurrencyManager).AddNew()
+        Else
+            MyBase.OnUserAddedRow(e)
+        End If
+    End Sub
+End Class

@@ -24,7 +24,7 @@ Partial Class frmActivityDef
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Me.SplitContainer1 = New System.Windows.Forms.SplitContainer()
-        Me.GridActivities = New System.Windows.Forms.DataGridView()
+        Me.GridActivities = New NewRowGrid()
         Me.Column3 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Column4 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Column9 = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -302,7 +302,7 @@ Partial Class frmActivityDef
     Friend WithEvents Header2 As System.Windows.Forms.TextBox
     Friend WithEvents header3 As System.Windows.Forms.TextBox
     Friend WithEvents Header4 As System.Windows.Forms.TextBox
-    Friend WithEvents GridActivities As System.Windows.Forms.DataGridView
+    Friend WithEvents GridActivities As NewRowGrid
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Label5 As System.Windows.Forms.Label

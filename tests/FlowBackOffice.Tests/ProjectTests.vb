@@ -18,20 +18,32 @@ Public Class ProjectTests
     <Fact>
     Public Sub ActivityDefinitionsPrerequisitesAndImportDefinition()
         Exec("INSERT INTO ImportDefs (ImportDefNo, ImportName) VALUES (2, 'Meters');")
-        ' Mono's DataGridView fails when a row is added to a bound grid, so the activities are there.
-        Exec("INSERT INTO ActivityNames (ActivityCode, ActivityName, ImportDefNo) VALUES ('A', 'Design', 1);")
-        Exec("INSERT INTO ActivityNames (ActivityCode, ActivityName, ImportDefNo) VALUES ('B', 'Build', 1);")
         Ui.Run(Sub()
                    Dim F = Forms.frmActivityDef
                    F.Show()
                    Ui.Pause()
                    Dim G As DataGridView = F.GridActivities
-                   Type(G, 0, 1, "Build walls")
+                   ' Activities are typed into the new row; one with a code and no name is not saved yet.
+                   For Each A As String() In {({"B", "Build"}), ({"A", "Design"}), ({"C", ""})}
+                       G.CurrentCell = G.Rows(G.NewRowIndex).Cells(0)
+                       Dim Row As Integer = G.CurrentCell.RowIndex
+                       Type(G, Row, 0, A(0))
+                       If A(1) <> "" Then Type(G, Row, 1, A(1))
+                   Next
+                   Assert.Equal(2, Query("SELECT * FROM ActivityNames;").Rows.Count)
+                   Type(G, G.CurrentCell.RowIndex, 1, "Check")
+                   Assert.Equal(1, CInt(Query("SELECT ImportDefNo FROM ActivityNames WHERE ActivityCode = 'C';").Rows(0)(0)))
+                   ' Renamed, Build moves to the end of the sorted list.
+                   Type(G, 0, 1, "Walls")
                    Type(G, 1, 1, "Design plan")
-                   Assert.Equal("Build walls", Query("SELECT ActivityName FROM ActivityNames WHERE ActivityCode = 'B';").Rows(0)(0))
+                   Assert.Equal("Walls", Query("SELECT ActivityName FROM ActivityNames WHERE ActivityCode = 'B';").Rows(0)(0))
+                   Assert.Equal("Check", Query("SELECT ActivityName FROM ActivityNames WHERE ActivityCode = 'C';").Rows(0)(0))
                    Assert.Equal("Design plan", Query("SELECT ActivityName FROM ActivityNames WHERE ActivityCode = 'A';").Rows(0)(0))
-                   G.CurrentCell = G.Rows(0).Cells(0)
+                   ' The new row entered and left untouched adds nothing.
+                   G.CurrentCell = G.Rows(G.NewRowIndex).Cells(0)
+                   G.CurrentCell = G.Rows(2).Cells(0)
                    Ui.Pause()
+                   Assert.Equal(3, G.RowCount - 1)
                    Assert.Equal("B", F.TextBox1.Text)
                    Drop(F.GridPreReqs, "Activity|A|Design plan")
                    ' The same prerequisite dropped again is not added twice.
