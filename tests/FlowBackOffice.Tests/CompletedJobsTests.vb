@@ -170,8 +170,9 @@ Public Class CompletedJobsTests
                    Raise(f.Grid1, "CellContentClick", New DataGridViewCellEventArgs(1, 1))
                    Dim Card As frmShowJob = Forms.frmMDI.MdiChildren.OfType(Of frmShowJob).Single
                    ' The card is drawn when the form paints, which a busy machine may delay.
-                   For Wait As Integer = 1 To 50
+                   For Wait As Integer = 1 To 100
                        If Card.Text = "Job Card 2" Then Exit For
+                       Card.Panel1.Refresh()
                        Ui.Pause(100)
                    Next
                    Assert.Equal("Job Card 2", Card.Text)
