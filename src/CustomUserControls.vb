@@ -166,7 +166,8 @@ Public Class NewRowGrid
     End Function
     Protected Overrides Sub OnCellBeginEdit(ByVal e As DataGridViewCellCancelEventArgs)
         ' Mono sets a value on a row that is not in edit at once, which moves it in the sort mid-edit.
-        If OnMono AndAlso TypeOf Rows(e.RowIndex).DataBoundItem Is DataRowView Then CType(Rows(e.RowIndex).DataBoundItem, DataRowView).BeginEdit()
+        Dim Item As DataRowView = TryCast(Rows(e.RowIndex).DataBoundItem, DataRowView)
+        If OnMono AndAlso Item IsNot Nothing Then Item.BeginEdit()
         MyBase.OnCellBeginEdit(e)
     End Sub
     Protected Overrides Sub OnUserAddedRow(ByVal e As DataGridViewRowEventArgs)
