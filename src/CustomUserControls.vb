@@ -130,7 +130,8 @@ End Class
 ''' current cell: each ends the program. So under Mono the new row only asks the binding for a new
 ''' item (UserAddedRow is not raised), a row is put in edit before its cell is, and the edit and
 ''' the row that is left are committed (a new row left untouched is cancelled) before the current
-''' cell moves.
+''' cell moves. Its combo columns show and store through DisplayMember and ValueMember, which Mono's
+''' combo cell ignores.
 ''' </summary>
 Public Class NewRowGrid
     Inherits DataGridView
@@ -140,16 +141,12 @@ Public Class NewRowGrid
         If OnMono AndAlso Not Leaving AndAlso DataSource IsNot Nothing AndAlso CurrentRow IsNot Nothing Then
             Dim Item As DataRowView = TryCast(CurrentRow.DataBoundItem, DataRowView)
             Dim SameRow As Boolean = rowIndex = CurrentCellAddress.Y
+            Dim Target As DataRowView = If(SameRow, Item, If(rowIndex >= 0 AndAlso rowIndex < RowCount, TryCast(Rows(rowIndex).DataBoundItem, DataRowView), Nothing))
             Leaving = True
             Try
                 If Not EndEdit() Then Return False
-                If Item Is Nothing Then
-                    ' No bound row was current: nothing is pending.
-                ElseIf SameRow Then
-                    ' A committed row may have moved in the sort: the move follows it.
-                    For Each r As DataGridViewRow In Rows
-                        If TypeOf r.DataBoundItem Is DataRowView AndAlso CType(r.DataBoundItem, DataRowView).Row Is Item.Row Then rowIndex = r.Index
-                    Next
+                If Item Is Nothing OrElse SameRow Then
+                    ' No bound row was current, or the move stays in the row: nothing is committed.
                 ElseIf Item.IsNew AndAlso Item.Row.ItemArray.All(Function(v) IsDBNull(v)) Then
                     CurrentCell = Nothing
                     Item.CancelEdit()
@@ -157,6 +154,10 @@ Public Class NewRowGrid
                     Item.EndEdit()
                     CType(BindingContext(DataSource, DataMember), CurrencyManager).Refresh()
                 End If
+                ' A committed row may have moved in the sort: the move follows the row it was aimed at.
+                For Each r As DataGridViewRow In Rows
+                    If Target IsNot Nothing AndAlso TypeOf r.DataBoundItem Is DataRowView AndAlso CType(r.DataBoundItem, DataRowView).Row Is Target.Row Then rowIndex = r.Index
+                Next
             Finally
                 Leaving = False
             End Try
@@ -170,6 +171,10 @@ Public Class NewRowGrid
         If OnMono AndAlso Item IsNot Nothing Then Item.BeginEdit()
         MyBase.OnCellBeginEdit(e)
     End Sub
+    Protected Overrides Sub OnColumnAdded(ByVal e As DataGridViewColumnEventArgs)
+        If OnMono AndAlso TypeOf e.Column Is DataGridViewComboBoxColumn Then e.Column.CellTemplate = New MemberComboCell
+        MyBase.OnColumnAdded(e)
+    End Sub
     Protected Overrides Sub OnUserAddedRow(ByVal e As DataGridViewRowEventArgs)
         If OnMono AndAlso DataSource IsNot Nothing Then
             CType(BindingContext(DataSource, DataMember), CurrencyManager).AddNew()
@@ -177,4 +182,37 @@ Public Class NewRowGrid
             MyBase.OnUserAddedRow(e)
         End If
     End Sub
+    ''' <summary>
+    ''' Mono's combo cell shows the value itself and stores the chosen item's text: this one shows the
+    ''' item's DisplayMember and stores its ValueMember, as .NET's does, and opens on the cell's item.
+    ''' </summary>
+    Private Class MemberComboCell
+        Inherits DataGridViewComboBoxCell
+        ''' <summary>The Wanted member of the list item whose Known member reads as Value, or Nothing.</summary>
+        Private Function Lookup(ByVal Known As String, ByVal Value As Object, ByVal Wanted As String) As Object
+            For Each Entry As Object In CType(ListBindingHelper.GetList(DataSource), IList)
+                Dim Fields As ComponentModel.PropertyDescriptorCollection = ComponentModel.TypeDescriptor.GetProperties(Entry)
+                If Convert.ToString(Fields(Known).GetValue(Entry)) = Convert.ToString(Value) Then Return Fields(Wanted).GetValue(Entry)
+            Next
+            Return Nothing
+        End Function
+        Private ReadOnly Property Bound As Boolean
+            Get
+                Return DataSource IsNot Nothing AndAlso ValueMember <> "" AndAlso DisplayMember <> ""
+            End Get
+        End Property
+        Protected Overrides Function GetFormattedValue(ByVal value As Object, ByVal rowIndex As Integer, ByRef cellStyle As DataGridViewCellStyle, ByVal valueTypeConverter As ComponentModel.TypeConverter, ByVal formattedValueTypeConverter As ComponentModel.TypeConverter, ByVal context As DataGridViewDataErrorContexts) As Object
+            Return If(If(Bound, Lookup(ValueMember, value, DisplayMember), Nothing), MyBase.GetFormattedValue(value, rowIndex, cellStyle, valueTypeConverter, formattedValueTypeConverter, context))
+        End Function
+        Public Overrides Function ParseFormattedValue(ByVal formattedValue As Object, ByVal cellStyle As DataGridViewCellStyle, ByVal formattedValueTypeConverter As ComponentModel.TypeConverter, ByVal valueTypeConverter As ComponentModel.TypeConverter) As Object
+            If Not Bound Then Return MyBase.ParseFormattedValue(formattedValue, cellStyle, formattedValueTypeConverter, valueTypeConverter)
+            ' No item chosen stores the null value.
+            Return If(Lookup(DisplayMember, formattedValue, ValueMember), cellStyle.DataSourceNullValue)
+        End Function
+        Public Overrides Sub InitializeEditingControl(ByVal rowIndex As Integer, ByVal initialFormattedValue As Object, ByVal dataGridViewCellStyle As DataGridViewCellStyle)
+            MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
+            Dim Box As ComboBox = CType(DataGridView.EditingControl, ComboBox)
+            Box.SelectedIndex = Box.FindStringExact(Convert.ToString(initialFormattedValue))
+        End Sub
+    End Class
 End Class

@@ -43,19 +43,19 @@ Partial Class Form1
         Me.SplitContainer3 = New System.Windows.Forms.SplitContainer()
         Me.SplitContainer5 = New System.Windows.Forms.SplitContainer()
         Me.SplitContainer6 = New System.Windows.Forms.SplitContainer()
-        Me.GridTemplate = New System.Windows.Forms.DataGridView()
+        Me.GridTemplate = New NewRowGrid()
         Me.Column9 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Column15 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Column10 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Column12 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Column11 = New System.Windows.Forms.DataGridViewComboBoxColumn()
         Me.Column16 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.GridOptions = New System.Windows.Forms.DataGridView()
+        Me.GridOptions = New NewRowGrid()
         Me.TextBox4 = New System.Windows.Forms.TextBox()
         Me.TextBox2 = New System.Windows.Forms.TextBox()
         Me.SplitContainer4 = New System.Windows.Forms.SplitContainer()
         Me.cmdNewRule = New System.Windows.Forms.Button()
-        Me.GridRules = New System.Windows.Forms.DataGridView()
+        Me.GridRules = New NewRowGrid()
         Me.Column1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Column3 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Column2 = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -550,14 +550,14 @@ Partial Class Form1
     Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
     Friend WithEvents TextBox3 As System.Windows.Forms.TextBox
     Friend WithEvents SplitContainer4 As System.Windows.Forms.SplitContainer
-    Friend WithEvents GridRules As System.Windows.Forms.DataGridView
+    Friend WithEvents GridRules As NewRowGrid
     Friend WithEvents cmdNewRule As System.Windows.Forms.Button
     Friend WithEvents SplitContainer5 As System.Windows.Forms.SplitContainer
     Friend WithEvents GridJT As System.Windows.Forms.DataGridView
     Friend WithEvents SplitContainer6 As System.Windows.Forms.SplitContainer
-    Friend WithEvents GridTemplate As System.Windows.Forms.DataGridView
+    Friend WithEvents GridTemplate As NewRowGrid
     Friend WithEvents TextBox4 As System.Windows.Forms.TextBox
-    Friend WithEvents GridOptions As System.Windows.Forms.DataGridView
+    Friend WithEvents GridOptions As NewRowGrid
     Friend WithEvents cmdAddHeader As System.Windows.Forms.Button
     Friend WithEvents cmdAddOption As System.Windows.Forms.Button
     Friend WithEvents cmdSaveJobTypes As System.Windows.Forms.Button

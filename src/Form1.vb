@@ -474,6 +474,10 @@ Public Class Form1
         Dim FoundChanges As Boolean
         Try
             FoundChanges = False
+            ' Each grid holds its current row in an open edit; ending it puts that row's changes in its DataSet.
+            Me.BindingContext(DVTemplates).EndCurrentEdit()
+            Me.BindingContext(DVOptions).EndCurrentEdit()
+            Me.BindingContext(DVrules).EndCurrentEdit()
             ' This runs first so that its renames count as modifications and are saved.
             CheckInfoHeaders()
 

@@ -29,7 +29,7 @@ Partial Class frmDataDest
         Me.RadioButton2 = New System.Windows.Forms.RadioButton
         Me.RadioButton1 = New System.Windows.Forms.RadioButton
         Me.cmdTest = New System.Windows.Forms.Button
-        Me.Grid1 = New System.Windows.Forms.DataGridView
+        Me.Grid1 = New NewRowGrid
         Me.ColDataDestID = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.ColDataDestName = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.ColDataDestTypeID = New System.Windows.Forms.DataGridViewComboBoxColumn
@@ -197,7 +197,7 @@ Partial Class frmDataDest
 
     End Sub
     Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
-    Friend WithEvents Grid1 As System.Windows.Forms.DataGridView
+    Friend WithEvents Grid1 As NewRowGrid
     Friend WithEvents ColDataDestID As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents ColDataDestName As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents ColDataDestTypeID As System.Windows.Forms.DataGridViewComboBoxColumn

@@ -139,9 +139,13 @@ Public Class frmDataDest
             "DataDestTypeID, Filepath, Servername, Databasename, " & _
             "Username, Password FROM DataDestinations;"
 
-            ' Grid edits go through DV into DS.Tables(0), so DS carries the pending changes. The
-            ' SELECT tells the service which table and columns they belong to.
+            ' Grid edits go through DV into DS.Tables(0), so DS carries the pending changes once the
+            ' grid has left its current row (an untouched new row is dropped). The SELECT tells the
+            ' service which table and columns they belong to.
+            Grid1.CurrentCell = Nothing
             Dim result As Integer = gXMLdbservice.UpdateData(gGroupname, gUserName, gPassword, sCommand, DS)
+            ' The saved rows are no longer pending, so the next save does not send them again.
+            DS.AcceptChanges()
 
             Dim s As String
             If result = 1 Then

@@ -33,7 +33,7 @@ Partial Class frmJobPersons
         Me.Grid1 = New System.Windows.Forms.DataGridView
         Me.Column1 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.Column2 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.Grid2 = New System.Windows.Forms.DataGridView
+        Me.Grid2 = New NewRowGrid
         Me.Column3 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.Column4 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.Column6 = New System.Windows.Forms.DataGridViewTextBoxColumn
@@ -231,7 +231,7 @@ Partial Class frmJobPersons
     Friend WithEvents cmdAddPerson As System.Windows.Forms.Button
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents PersonList As System.Windows.Forms.ComboBox
-    Friend WithEvents Grid2 As System.Windows.Forms.DataGridView
+    Friend WithEvents Grid2 As NewRowGrid
     Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents LblArea As System.Windows.Forms.Label

@@ -72,6 +72,8 @@ Public Class frmJobPersons
         'Attempt to save user personnel responsibilities.
         SQL = "Select UserName, JobTypeID, ZoneID, RankNo From PersonJobTypes"
         Try
+            ' The grid holds its current row in an open edit; ending it puts that row's changes in DSMain.
+            Me.BindingContext(DVMain).EndCurrentEdit()
             RowsChanged = gXMLdbservice.UpdateData(gGroupname, gUserName, gPassWord, SQL, DSMain)
             SQL = RowsChanged.ToString & " rows updated."
             MsgBox(SQL)

@@ -39,22 +39,29 @@ Public Class ExternalDataTests
         Ui.Run(Sub()
                    ShowMainWindow()
                    Forms.frmMDI.DataDestinationsToolStripMenuItem.PerformClick()
-                   Dim DV As DataView = CType(Forms.frmDataDest.Grid1.DataSource, DataView)
-                   ' Rows as the grid's new row gives them: number, name, type, path, server, database, user, password.
-                   DV.Table.Rows.Add(1, "Files", 0, Folder)
-                   DV.Table.Rows.Add(2, "Gone", 0, Folder & "-gone")
-                   DV.Table.Rows.Add(3, "Sql", 1, "", "sqlhost", "flow", "sa", "x")
-                   DV.Table.Rows.Add(4, "Access", 2, "", "-", "/tmp/flow.mdb", "-", "-")
-                   DV.Table.Rows.Add(5, "Meters", 3, "", "127.0.0.1", "flowtest", "flow", "flow")
+                   Dim G As DataGridView = Forms.frmDataDest.Grid1
+                   ' Typed into the new row: number, name, type by name, path, server, database, user, password.
+                   For Each D As String() In {({"1", "Files", "File Path", Folder}), ({"2", "Gone", "File Path", Folder & "-gone"}),
+                                              ({"3", "Sql", "SQL Server", "", "sqlhost", "flow", "sa", "x"}),
+                                              ({"4", "Access", "MS Access", "", "-", "/tmp/flow.mdb", "-", "-"}),
+                                              ({"5", "Meters", "MYSQL", "", "127.0.0.1", "flowtest", "flow", "flow"})}
+                       G.CurrentCell = G.Rows(G.NewRowIndex).Cells(0)
+                       Dim Row As Integer = G.CurrentCell.RowIndex
+                       For Col As Integer = 0 To D.Length - 1
+                           If D(Col) <> "" Then Ui.Type(G, Row, Col, D(Col), Open:=True)
+                           Ui.Press(G, Keys.Tab)
+                       Next
+                   Next
                    Forms.frmDataDest.cmdSave.PerformClick()
                    Assert.Equal("5 rows updated.", Messages.Last)
-                   ' Mono's grid can't select rows added to its table behind it, so the screen is opened anew.
-                   Forms.frmDataDest.Close()
-                   Forms.frmMDI.DataDestinationsToolStripMenuItem.PerformClick()
                    For i As Integer = 0 To 4
-                       Forms.frmDataDest.Grid1.CurrentCell = Forms.frmDataDest.Grid1.Rows(i).Cells(1)
+                       G.CurrentCell = G.Rows(i).Cells(1)
                        Forms.frmDataDest.cmdTest.PerformClick()
                    Next
+                   Forms.frmDataDest.Close()
+                   ' Opened again, the screen shows the types by name.
+                   Forms.frmMDI.DataDestinationsToolStripMenuItem.PerformClick()
+                   Assert.Equal("MYSQL", Forms.frmDataDest.Grid1.Rows(4).Cells(2).FormattedValue)
                    Forms.frmDataDest.Close()
                End Sub)
         Assert.Equal(Folder & " found OK.", Messages(1))
@@ -62,7 +69,8 @@ Public Class ExternalDataTests
         Assert.Contains("SQLOLEDB has no engine", Messages(3))
         Assert.Contains("Jet.OLEDB.4.0 has no engine", Messages(4))
         Assert.Equal("Database opened successfully", Messages(5))
-        Assert.Equal("flowtest", Query("Select Databasename from DataDestinations where DataDestNo = 5;").Rows(0)(0))
+        ' Five rows, no empty one, each with the type chosen by name.
+        Assert.Equal({"0", "0", "1", "2", "3"}, Query("Select DataDestTypeID from DataDestinations order by DataDestNo;").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
     End Sub
 
     <Fact>
@@ -110,10 +118,10 @@ Public Class ExternalDataTests
                        Ui.Pause(100)
                    Next
                    Assert.Equal(2, f.Grid1.RowCount)
-                   Edit(f.Grid1, 0, 1, "INSERT INTO ext12_log VALUES ('@Parameter1', '@Parameter2')")
-                   Edit(f.Grid1, 0, 2, "3")
-                   Edit(f.Grid1, 1, 1, "SELECT PremiseID, Reading FROM ext12_meters WHERE PremiseID = '@Parameter1'")
-                   Edit(f.Grid1, 1, 2, "3")
+                   Ui.Type(f.Grid1, 0, 1, "INSERT INTO ext12_log VALUES ('@Parameter1', '@Parameter2')")
+                   Ui.Type(f.Grid1, 0, 2, "3")
+                   Ui.Type(f.Grid1, 1, 1, "SELECT PremiseID, Reading FROM ext12_meters WHERE PremiseID = '@Parameter1'")
+                   Ui.Type(f.Grid1, 1, 2, "3")
                    f.Grid1.CurrentCell = f.Grid1.Rows(1).Cells(0)
                    f.ParameterBox.Text = "P3"
                    f.cmdExecute.PerformClick()
@@ -236,12 +244,4 @@ Public Class ExternalDataTests
         f.cmdTest.PerformClick()
         Return f
     End Function
-
-    ''' <summary>Types a value into a grid cell the way the user does, ending with CellEndEdit.</summary>
-    Private Sub Edit(ByVal Grid As DataGridView, ByVal Row As Integer, ByVal Col As Integer, ByVal Value As String)
-        Grid.CurrentCell = Grid.Rows(Row).Cells(Col)
-        Grid.BeginEdit(True)
-        Grid.EditingControl.Text = Value
-        Grid.EndEdit()
-    End Sub
 End Class

@@ -6,15 +6,6 @@ Public Class ProjectTests
         NewWorkGroup()
     End Sub
 
-    ''' <summary>Types into a grid cell as a user does: the cell is entered, edited and left.</summary>
-    Private Shared Sub Type(ByVal G As DataGridView, ByVal Row As Integer, ByVal Col As Integer, ByVal Text As String)
-        G.CurrentCell = G.Rows(Row).Cells(Col)
-        Assert.True(G.BeginEdit(True), "no edit")
-        Assert.NotNull(G.EditingControl)
-        G.EditingControl.Text = Text
-        G.EndEdit()
-    End Sub
-
     <Fact>
     Public Sub ActivityDefinitionsPrerequisitesAndImportDefinition()
         Exec("INSERT INTO ImportDefs (ImportDefNo, ImportName) VALUES (2, 'Meters');")
@@ -27,15 +18,15 @@ Public Class ProjectTests
                    For Each A As String() In {({"B", "Build"}), ({"A", "Design"}), ({"C", ""})}
                        G.CurrentCell = G.Rows(G.NewRowIndex).Cells(0)
                        Dim Row As Integer = G.CurrentCell.RowIndex
-                       Type(G, Row, 0, A(0))
-                       If A(1) <> "" Then Type(G, Row, 1, A(1))
+                       Ui.Type(G, Row, 0, A(0))
+                       If A(1) <> "" Then Ui.Type(G, Row, 1, A(1))
                    Next
                    Assert.Equal(2, Query("SELECT * FROM ActivityNames;").Rows.Count)
-                   Type(G, G.CurrentCell.RowIndex, 1, "Check")
+                   Ui.Type(G, G.CurrentCell.RowIndex, 1, "Check")
                    Assert.Equal(1, CInt(Query("SELECT ImportDefNo FROM ActivityNames WHERE ActivityCode = 'C';").Rows(0)(0)))
                    ' Renamed, Build moves to the end of the sorted list.
-                   Type(G, 0, 1, "Walls")
-                   Type(G, 1, 1, "Design plan")
+                   Ui.Type(G, 0, 1, "Walls")
+                   Ui.Type(G, 1, 1, "Design plan")
                    Assert.Equal("Walls", Query("SELECT ActivityName FROM ActivityNames WHERE ActivityCode = 'B';").Rows(0)(0))
                    Assert.Equal("Check", Query("SELECT ActivityName FROM ActivityNames WHERE ActivityCode = 'C';").Rows(0)(0))
                    Assert.Equal("Design plan", Query("SELECT ActivityName FROM ActivityNames WHERE ActivityCode = 'A';").Rows(0)(0))
@@ -124,7 +115,7 @@ Public Class ProjectTests
                    ' A from 3 to 4 work days: on from Monday 7 January 2030, A ends Friday, B on
                    ' Thursday 17th, C on Tuesday 22nd.
                    Dim Row As Integer = P.GridActivities.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "A").Index
-                   Type(P.GridActivities, Row, 4, "4")
+                   Ui.Type(P.GridActivities, Row, 4, "4")
                    Assert.Equal(4, CInt(Query("SELECT Workdays FROM ProjectActivities WHERE ActivityCode = 'A';").Rows(0)(0)))
                    P.cmdGantt.PerformClick()
                    Ui.Pause(1000)

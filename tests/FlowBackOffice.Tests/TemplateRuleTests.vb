@@ -100,6 +100,38 @@ Public Class TemplateRuleTests
         Assert.Equal("Meter Field 1", Query("Select InfoHeader from JobTemplates where JobTypeID = 6 and HeaderID = 1 and PageNo = 1;").Rows(0)(0))
     End Sub
 
+    ''' <summary>The grid row of a header, wherever the sort has put it.</summary>
+    Private Shared Function HeaderRow(ByVal Grid As DataGridView, ByVal Header As String) As Integer
+        Return Grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(2).Value) = Header).Index
+    End Function
+
+    <Fact>
+    Public Sub HeaderMovedInThePageOrderTakesTheNextRankOfItsPage()
+        Exec("INSERT INTO JobTypes (JobTypeID, JobType) VALUES (1, 'Meter');")
+        For Each H As String In {"1, 'address1', 1, 1", "2, 'Owner', 1, 2", "3, 'Reading', 2, 1", "4, 'Seal', 3, 1"}
+            Exec("INSERT INTO JobTemplates (JobTypeID, HeaderID, InfoHeader, PageNo, RankNo, InputboxType) VALUES (1, " & H & ", 'T');")
+        Next
+        Ui.Run(Sub()
+                   Dim F As New Form1
+                   F.Show()
+                   Pick(F.GridJT, 0)
+                   Dim G As DataGridView = F.GridTemplate
+                   ' The first three edits move their header in the grid's page and rank order and are
+                   ' left with Enter, Tab and a click on another row; the last is not left before Save.
+                   Ui.Type(G, HeaderRow(G, "Owner"), 3, "2", Open:=True)
+                   Ui.Press(G, Keys.Enter)
+                   Ui.Type(G, HeaderRow(G, "Reading"), 5, "3", Open:=True)
+                   Ui.Press(G, Keys.Tab)
+                   Ui.Type(G, HeaderRow(G, "address1"), 3, "2", Open:=True)
+                   G.CurrentCell = G.Rows(0).Cells(2)
+                   Ui.Type(G, HeaderRow(G, "Seal"), 5, "5")
+                   F.cmdSaveJobTypes.PerformClick()
+                   F.Close()
+               End Sub)
+        Dim Saved = Query("Select InfoHeader, PageNo, RankNo from JobTemplates order by HeaderID;").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1) & "/" & r(2))
+        Assert.Equal({"address1 2/4", "Owner 2/2", "Reading 2/3", "Seal 3/5"}, Saved)
+    End Sub
+
     <Fact>
     Public Sub LetterTemplatesAreSavedAndTested()
         TwoJobTypes()
@@ -159,11 +191,16 @@ Public Class TemplateRuleTests
                    Assert.Contains("2 rows updated.", Ui.Messages)
                    Assert.Equal(2, P.Grid2.RowCount)
                    Assert.Equal("ann", P.Grid2.Rows(1).Cells(0).Value)
+                   ' Ranks that reorder the list: one left by a click on the other row, one not left before Save.
+                   Ui.Type(P.Grid2, 0, 3, "3", Open:=True)
+                   P.Grid2.CurrentCell = P.Grid2.Rows(1).Cells(0)
+                   Ui.Type(P.Grid2, 0, 3, "1")
+                   P.cmdSave.PerformClick()
                    P.Close()
                End Sub)
         Dim Rows As DataTable = Query("Select UserName, JobTypeID, ZoneID, RankNo from PersonJobTypes order by RankNo;")
-        Assert.Equal({"bob", 2, 3, 1}, Rows.Rows(0).ItemArray)
-        Assert.Equal({"ann", 2, 3, 2}, Rows.Rows(1).ItemArray)
+        Assert.Equal({"ann", 2, 3, 1}, Rows.Rows(0).ItemArray)
+        Assert.Equal({"bob", 2, 3, 3}, Rows.Rows(1).ItemArray)
     End Sub
 
     ''' <summary>
@@ -185,14 +222,6 @@ Public Class TemplateRuleTests
                                    If Dialog.Visible Then Ui.Click(Dialog, "Cancel")
                                End Try
                            End Sub)))
-    End Sub
-
-    Private Shared Sub EditCell(ByVal Grid As DataGridView, ByVal Row As Integer, ByVal Column As Integer, ByVal Text As String)
-        Grid.CurrentCell = Grid.Rows(Row).Cells(Column)
-        Grid.BeginEdit(True)
-        Grid.EditingControl.Text = Text
-        Grid.EndEdit()
-        Grid.ClearSelection()
     End Sub
 
     ''' <summary>Answers DialogNewBrule: from and to job type rows, the first header, method and value.</summary>
@@ -220,7 +249,8 @@ Public Class TemplateRuleTests
                    B.cmdNew.PerformClick()
                    Assert.Equal(2, B.Grid1.RowCount)
                    Assert.Equal("Meter Repair", B.Grid1.Rows(0).Cells(3).Value)
-                   EditCell(B.Grid1, 0, 6, "Cracked")
+                   Ui.Type(B.Grid1, 0, 6, "Cracked")
+                   B.Grid1.ClearSelection()
                    B.Grid1.Rows(1).Selected = True
                    B.cmdRemove.PerformClick()
                    Assert.Equal(1, B.Grid1.RowCount)
@@ -290,7 +320,8 @@ Public Class TemplateRuleTests
                    E.cmdNew.PerformClick()
                    Assert.Equal(2, E.Grid1.RowCount)
                    Assert.Equal("Seal", E.Grid1.Rows(1).Cells(5).Value)
-                   EditCell(E.Grid1, 1, 7, "Cracked")
+                   Ui.Type(E.Grid1, 1, 7, "Cracked")
+                   E.Grid1.ClearSelection()
                    E.Grid1.Rows(0).Selected = True
                    E.cmdRemove.PerformClick()
                    Assert.Equal(1, E.Grid1.RowCount)

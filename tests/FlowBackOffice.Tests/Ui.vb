@@ -108,6 +108,23 @@ Public Module Ui
         Raise(Target, "DragDrop", New DragEventArgs(New DataObject(DataFormats.Text, Text), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
     End Sub
 
+    ''' <summary>
+    ''' Types Text into a grid cell as a user does: the cell is entered, edited (a combo box's item of
+    ''' that text is chosen) and, unless Open, its edit is ended; the row is not left.
+    ''' </summary>
+    Public Sub Type(ByVal Grid As DataGridView, ByVal Row As Integer, ByVal Col As Integer, ByVal Text As String, Optional ByVal Open As Boolean = False)
+        Grid.CurrentCell = Grid.Rows(Row).Cells(Col)
+        Assert.True(Grid.BeginEdit(True), "no edit")
+        Dim Box As ComboBox = TryCast(Grid.EditingControl, ComboBox)
+        If Box Is Nothing Then Grid.EditingControl.Text = Text Else Box.SelectedIndex = Box.FindStringExact(Text)
+        If Not Open Then Grid.EndEdit()
+    End Sub
+
+    ''' <summary>Presses a key such as Enter or Tab in a grid, as the grid gets it from its cell's editor.</summary>
+    Public Sub Press(ByVal Grid As DataGridView, ByVal Key As Keys)
+        Grid.GetType().GetMethod("ProcessDialogKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, New Object() {Key})
+    End Sub
+
     ''' <summary>Lets the message loop run, so that timers and posted events are handled.</summary>
     Public Sub Pause(Optional ByVal Milliseconds As Integer = 300)
         Dim Until As Date = Now.AddMilliseconds(Milliseconds)

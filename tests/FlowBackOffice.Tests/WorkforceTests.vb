@@ -53,10 +53,7 @@ Public Class WorkforceTests
                        Next
                        Assert.Contains("Username exists!", Messages)
                        Assert.Equal(2, f.Grid1.Rows.Count)
-                       f.Grid1.CurrentCell = PersonRow(f.Grid1, "bob").Cells(1)
-                       f.Grid1.BeginEdit(True)
-                       f.Grid1.EditingControl.Text = "Bob Baker"
-                       f.Grid1.EndEdit()
+                       Ui.Type(f.Grid1, PersonRow(f.Grid1, "bob").Index, 1, "Bob Baker")
                        f.Grid1.CurrentCell = PersonRow(f.Grid1, "ann").Cells(1)
                        f.cmdDelete.PerformClick()
                        Assert.Equal(1, f.Grid1.Rows.Count)
