@@ -413,8 +413,12 @@ Public Class FrmProjectDesign
         End Try
     End Sub
 
+    Private Sub GridActivities_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridActivities.KeyUp
+        ' Mono's grid deletes a row on the Delete key without raising UserDeletedRow.
+        If e.KeyCode = Keys.Delete Then GridActivities_UserDeletedRow(sender, Nothing)
+    End Sub
+
     Private Sub GridActivities_UserDeletedRow(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs) Handles GridActivities.UserDeletedRow
-        ' something is wrong here. There may be an issue with the deletion itself, does not complete deletion.
         Dim SQL As String
         Dim rows As Integer
         Dim ProjectNumber As Integer

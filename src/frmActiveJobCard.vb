@@ -234,7 +234,7 @@ Public Class frmActiveJobCard
                             Exit For
                         End If
                     Next
-                    If Kc < frmNewJobs.Grid1.SelectedRows.Count Then CType(frmNewJobs.Grid1.SelectedRows(Kc).DataBoundItem, DataRowView).Delete()
+                    If Kc < frmNewJobs.Grid1.SelectedRows.Count Then frmNewJobs.DeleteRow(frmNewJobs.Grid1.SelectedRows(Kc))
                     ' After removal the following selected row takes index Kc. If there is none,
                     ' it wraps to the first one.
                     If frmNewJobs.Grid1.SelectedRows.Count > Kc Then

@@ -15,8 +15,8 @@ Public Class frmActivityDef
     Private DSPreReqs As DataSet
     Private DVPreReqs As DataView
     ''' <summary>
-    ''' Set after a prerequisite drop, so the next RowEnter skips ShowActivity and starts Timer1
-    ''' instead.
+    ''' Set while an activity is dragged, so that RowEnter skips ShowActivity and starts Timer1
+    ''' instead: the drop goes to the activity shown before the drag, which Timer1 selects again.
     ''' </summary>
     Private DontShowRow As Boolean
 
@@ -106,8 +106,9 @@ Public Class frmActivityDef
         End Try
     End Sub
     ''' <summary>
-    ''' Sets every null ImportDefNo to 1, then saves all pending activity changes. AcceptChanges
-    ''' marks the rows unchanged, so they are not sent again on the next save.
+    ''' Sets every null ImportDefNo to 1, except on a new row still being typed, then saves all
+    ''' pending activity changes. AcceptChanges marks the rows unchanged, so they are not sent again
+    ''' on the next save.
     ''' </summary>
     Private Function UpdateActivities() As String
         Dim Rows As Integer
@@ -115,7 +116,7 @@ Public Class frmActivityDef
         Dim Msg As String = ""
         Try
             For i = 0 To DVActivities.Count - 1
-                If IsDBNull(DVActivities(i)(2)) Then
+                If IsDBNull(DVActivities(i)(2)) And Not DVActivities(i).IsNew Then
                     DVActivities(i)(2) = 1
                 End If
             Next
@@ -153,6 +154,10 @@ Public Class frmActivityDef
     End Sub
     Private Sub GridActivities_UserAddedRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs) Handles GridActivities.UserAddedRow
         e.Row.Cells(2).Value = 1
+    End Sub
+    Private Sub GridActivities_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridActivities.KeyUp
+        ' Mono's grid deletes a row on the Delete key without raising UserDeletedRow.
+        If e.KeyCode = Keys.Delete Then UpdateActivities()
     End Sub
     Private Sub GridActivities_UserDeletedRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs) Handles GridActivities.UserDeletedRow
         ' Mono raises this while the grid is first laid out, before Load has read the activities.
@@ -216,7 +221,10 @@ Public Class frmActivityDef
         DVRow = RowCount + GridActivities.FirstDisplayedScrollingRowIndex
         If DVRow < DVActivities.Count Then
             DragInfo = "Activity|" + GridActivities.Rows(DVRow).Cells(0).Value + "|" + GridActivities.Rows(DVRow).Cells(1).Value
-            Me.GridActivities.DoDragDrop(DragInfo, DragDropEffects.Copy)
+            ' The pressed row becomes current after this event, and under Mono the drop may come
+            ' later still; a press without a drag shows its row.
+            DontShowRow = True
+            If Me.GridActivities.DoDragDrop(DragInfo, DragDropEffects.Copy) = DragDropEffects.None Then DontShowRow = False
         End If
     End Sub
     Private Sub TextBox4_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TextBox4.DragDrop
@@ -330,9 +338,6 @@ Public Class frmActivityDef
                         DSPreReqs.Tables(0).Rows.Add(NewRow)
                         SavePreReqs()
                     End If
-                    ' Set even when nothing is added, so the next RowEnter re-selects the shown
-                    ' activity through Timer1.
-                    DontShowRow = True
                 End If
             End If
         Catch ex As Exception
@@ -383,7 +388,6 @@ Public Class frmActivityDef
     Private Sub GridActivities_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles GridActivities.RowEnter
         Dim D_Code As String
         If DontShowRow Then
-            DontShowRow = False
             Timer1.Enabled = True
         Else
             If GridActivities.Rows(e.RowIndex).Cells(0).Value Is Nothing Then Exit Sub
@@ -422,7 +426,6 @@ Public Class frmActivityDef
                         DSPreReqs.Tables(0).Rows.Add(NewRow)
                         SavePreReqs()
                     End If
-                    DontShowRow = True
                 End If
             End If
         Catch ex As Exception
@@ -448,8 +451,9 @@ Public Class frmActivityDef
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        ' Disabled first, so it fires once per drop.
+        ' Disabled first, so it fires once per drag.
         Timer1.Enabled = False
+        DontShowRow = False
         SelectActivity(TextBox1.Text)
     End Sub
 End Class

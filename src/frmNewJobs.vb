@@ -484,14 +484,25 @@ Public Class frmNewJobs
                 ' The job is deleted on the server before its row leaves the grid. If ExecuteXML
                 ' raises, that row stays and the loop stops.
                 ExecuteXML(SQL)
-                ' The row is deleted through its DataRowView (Mono's Rows.Remove on a bound grid drops
-                ' another row), which also deletes it from DS, so it stays gone until Reload.
-                CType(Grid1.SelectedRows(0).DataBoundItem, DataRowView).Delete()
+                DeleteRow(Grid1.SelectedRows(0))
             End While
 
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Takes a job's row out of the grid through its DataRowView (Mono's Rows.Remove on a bound grid
+    ''' drops another row), which also deletes it from DS, so it stays gone until Reload. Mono's grid
+    ''' then selects only its new current row, so the other selected rows are selected again.
+    ''' </summary>
+    Friend Sub DeleteRow(ByVal Row As DataGridViewRow)
+        Dim Others As List(Of DataRow) = Grid1.SelectedRows.Cast(Of DataGridViewRow).Where(Function(r) r IsNot Row).Select(Function(r) CType(r.DataBoundItem, DataRowView).Row).ToList()
+        CType(Row.DataBoundItem, DataRowView).Delete()
+        For Each r As DataGridViewRow In Grid1.Rows
+            r.Selected = Others.Contains(CType(r.DataBoundItem, DataRowView).Row)
+        Next
     End Sub
 
     Private Sub cmdPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdPrint.Click
@@ -881,7 +892,7 @@ FinishHere:
                 End If
                 ' The row is removed even when no job was found, since the screen lists only open
                 ' jobs.
-                CType(Grid1.SelectedRows(0).DataBoundItem, DataRowView).Delete()
+                DeleteRow(Grid1.SelectedRows(0))
             End While
         Catch ex As Exception
             MsgBox(ex.Message)

@@ -24,13 +24,13 @@ Public Class NewJobsTests
         Next
     End Sub
 
-    ''' <summary>Opens New Jobs afresh and selects the rows of these jobs, the first one current.</summary>
+    ''' <summary>Opens New Jobs afresh and selects the rows of these jobs, the last one current, as a user's clicks leave them.</summary>
     Private Function OpenNewJobs(ParamArray JobNos() As Integer) As DataGridView
         Forms.frmNewJobs.Close()
         Forms.frmNewJobs.Show()
         Ui.Pause()
         Dim G As DataGridView = Forms.frmNewJobs.Grid1
-        If JobNos.Length > 0 Then G.CurrentCell = G.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("JobNo").Value) = JobNos(0)).Cells("JobNo")
+        If JobNos.Length > 0 Then G.CurrentCell = G.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("JobNo").Value) = JobNos.Last).Cells("JobNo")
         G.ClearSelection()
         For Each JobNo As Integer In JobNos
             G.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(r.Cells("JobNo").Value) = JobNo).Selected = True
@@ -104,25 +104,29 @@ Public Class NewJobsTests
 
     <Fact>
     Public Sub DeleteOnlyTheSelectedJobs()
+        Exec("INSERT INTO Jobs (JobTypeID, ReqDate) VALUES (2, '" & Format(Today, "yyyy-MM-dd") & " 11:00:00');")
+        Exec("INSERT INTO Jobs (JobTypeID, ReqDate) VALUES (2, '" & Format(Today, "yyyy-MM-dd") & " 12:00:00');")
         Ui.Run(Sub()
                    Dim G As DataGridView = OpenNewJobs(1, 3)
                    Ui.Replies.Enqueue(Sub(f) Ui.Click(f, "No"))
                    Forms.frmNewJobs.cmdDelete.PerformClick()
                    Forms.frmNewJobs.cmdDelete.PerformClick()
-                   Assert.Equal("2", JobNos(G))
+                   Assert.Equal("2,5,6", JobNos(G))
+                   OpenNewJobs(2, 6, 5)
+                   Forms.frmNewJobs.cmdDelete.PerformClick()
                End Sub)
-        Assert.Equal("2,4", String.Join(",", Query("Select JobNo from Jobs;").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
+        Assert.Equal("4", String.Join(",", Query("Select JobNo from Jobs;").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
     End Sub
 
     <Fact>
     Public Sub SetCompletedTheSelectedJobs()
         Ui.Run(Sub()
-                   Dim G As DataGridView = OpenNewJobs(2, 3)
+                   Dim G As DataGridView = OpenNewJobs(1, 2)
                    Forms.frmNewJobs.cmdComplete.PerformClick()
-                   Assert.Equal("1", JobNos(G))
+                   Assert.Equal("3", JobNos(G))
                End Sub)
         Dim Done As DataTable = Query("Select JobNo, JobStatus, DoneBy from Jobs where (CompleteDate > 2);")
-        Assert.Equal("2 Completed tester,3 Completed tester", String.Join(",", Done.Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1) & " " & r(2))))
+        Assert.Equal("1 Completed tester,2 Completed tester", String.Join(",", Done.Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1) & " " & r(2))))
     End Sub
 
     <Fact>
@@ -196,36 +200,37 @@ Public Class NewJobsTests
     End Sub
 
     <Fact>
-    Public Sub ActiveJobCardSavesTheAnswersAndLoadsTheNextJob()
+    Public Sub ActiveJobCardSavesTheAnswersAndStepsThroughTheSelectedJobs()
         Ui.Run(Sub()
-                   Dim G As DataGridView = OpenNewJobs(1, 2)
+                   Dim G As DataGridView = OpenNewJobs(3, 2, 1)
                    Forms.frmActiveJobCard.Show()
                    Forms.frmNewJobs.cmdActiveJobcard.PerformClick()
                    Dim Card As frmActiveJobCard = Forms.frmActiveJobCard
-                   Press(Card.cmdShow)
-                   Assert.Equal("2", Card.TextBox1.Text)
-                   Press(Card.cmdShow)
-                   Assert.Equal("1", Card.TextBox1.Text)
+                   Dim Shown As New List(Of String) From {Card.TextBox1.Text}
+                   For i As Integer = 1 To 3
+                       Press(Card.cmdShow)
+                       Shown.Add(Card.TextBox1.Text)
+                   Next
+                   Assert.Equal("1 2 3 1", String.Join(" ", Shown))
                    Dim Reading As TextBox = Card.Panel2.Controls.OfType(Of TextBox).Single(Function(b) CStr(b.Tag) = "1")
                    Dim Seal As ComboBox = Card.Panel2.Controls.OfType(Of ComboBox).Single
                    Assert.Equal("1234.5 Intact", Reading.Text & " " & Seal.Text)
                    Reading.Text = "1300"
                    Seal.SelectedIndex = 1
                    Press(Card.cmdSave)
-                   Assert.Equal("2,3 2", JobNos(G) & " " & Card.TextBox1.Text)
-                   Card.TextBox1.Text = "2"
-                   Press(Card.cmdShow)
+                   Assert.Equal("2,3 3", JobNos(G) & " " & Card.TextBox1.Text)
+                   Press(Card.cmdSave)
+                   Assert.Equal("2 2", JobNos(G) & " " & Card.TextBox1.Text)
                    Press(Card.cmdSave)
                    Assert.Equal("Please choose an option in the selection boxes.", Messages.Last)
-                   Card.TextBox1.Text = "1"
-                   Press(Card.cmdShow)
-                   Assert.Equal("1300", Card.Panel2.Controls.OfType(Of TextBox).Single(Function(b) CStr(b.Tag) = "1").Text)
-                   Card.Close()
+                   Card.Panel2.Controls.OfType(Of ComboBox).Single.SelectedIndex = 0
+                   Press(Card.cmdSave)
+                   Assert.False(Card.Visible)
                End Sub)
         Dim Job As DataRow = Query("Select JobInfo, CompleteDate, DoneBy, JobStatus from Jobs where JobNo = 1;").Rows(0)
         Assert.Equal("1300 Broken", GetInfoVal(Job("JobInfo"), 1) & " " & GetInfoVal(Job("JobInfo"), 2))
         Assert.Equal(Today & " tester COMPLETED", CDate(Job("CompleteDate")).Date & " " & Job("DoneBy") & " " & Job("JobStatus"))
-        Assert.True(IsDBNull(Query("Select CompleteDate from Jobs where JobNo = 2;").Rows(0)(0)))
+        Assert.Equal("1,2,3", String.Join(",", Query("Select JobNo from Jobs where JobStatus = 'COMPLETED';").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString)))
     End Sub
 
     <Fact>

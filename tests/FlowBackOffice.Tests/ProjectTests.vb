@@ -36,7 +36,16 @@ Public Class ProjectTests
                    Ui.Pause()
                    Assert.Equal(3, G.RowCount - 1)
                    Assert.Equal("B", F.TextBox1.Text)
-                   Drop(F.GridPreReqs, "Activity|A|Design plan")
+                   ' Design plan, dragged by its name cell, becomes a prerequisite of Walls, which
+                   ' stays shown; the next click shows the activity clicked.
+                   F.BringToFront()
+                   MouseDrag(G.Rows(1).Cells(1), F.GridPreReqs)
+                   Assert.Equal("B", F.TextBox1.Text)
+                   G.CurrentCell = ActivityRow(G, "C").Cells(1)
+                   Ui.Pause()
+                   Assert.Equal("C", F.TextBox1.Text)
+                   G.CurrentCell = ActivityRow(G, "B").Cells(1)
+                   Ui.Pause()
                    ' The same prerequisite dropped again is not added twice.
                    Drop(F.Header4, "Activity|A|Design plan")
                    Drop(F.TextBox4, "ImportDef|2")
@@ -45,17 +54,18 @@ Public Class ProjectTests
                    Assert.Equal(2, CInt(Query("SELECT ImportDefNo FROM ActivityNames WHERE ActivityCode = 'B';").Rows(0)(0)))
                    Assert.Equal("Meters", F.TextBox6.Text)
                    Assert.Equal(1, F.GridPreReqs.RowCount - If(F.GridPreReqs.AllowUserToAddRows, 1, 0))
-                   ' The Delete key takes the prerequisite away again.
-                   F.GridPreReqs.Focus()
-                   F.GridPreReqs.CurrentCell = F.GridPreReqs.Rows(0).Cells(0)
-                   F.GridPreReqs.Rows(0).Selected = True
-                   For Each KeyEvent As String In {"KeyDown", "KeyUp"}
-                       Raise(F.GridPreReqs, KeyEvent, New KeyEventArgs(Keys.Delete))
-                   Next
+                   ' The Delete key takes the prerequisite away again, and an activity too.
+                   PressDelete(F.GridPreReqs.Rows(0))
                    Assert.Equal(0, Query("SELECT * FROM ActivityPrerequisites WHERE ActivityCode = 'B';").Rows.Count)
+                   PressDelete(ActivityRow(G, "C"))
+                   Assert.Equal("A,B", String.Join(",", Query("SELECT ActivityCode FROM ActivityNames ORDER BY ActivityCode;").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
                    F.Close()
                End Sub)
     End Sub
+
+    Private Shared Function ActivityRow(ByVal G As DataGridView, ByVal Code As String) As DataGridViewRow
+        Return G.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = Code)
+    End Function
     ''' <summary>Answers an InputBox with Text.</summary>
     Private Shared Function Answer(ByVal Text As String) As Action(Of Form)
         Return Sub(f)
@@ -121,6 +131,9 @@ Public Class ProjectTests
                    Ui.Pause(1000)
                    Assert.Equal("Bridge", Forms.frmGantt.lblProjectName.Text)
                    Assert.Equal(#1/22/2030#.ToShortDateString, Forms.frmGantt.lblEnd.Text)
+                   ' The Delete key removes an activity from the project.
+                   PressDelete(P.GridActivities.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "D"))
+                   P.cmdSaveProject.PerformClick()
                    ' Opened again, the screen lists the saved projects with their names.
                    P.Close()
                    Forms.frmMDI.ToolProjectDesign.PerformClick()
@@ -130,6 +143,7 @@ Public Class ProjectTests
                    Forms.frmActivityDef.Close()
                    Forms.frmGantt.Close()
                End Sub)
+        Assert.Equal("A,B,C", String.Join(",", Query("SELECT ActivityCode FROM ProjectActivities ORDER BY ActivityCode;").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
     End Sub
     ''' <summary>
     ''' frmGantt's schedule: a weekend start moves to Monday, an activity starts where its latest

@@ -125,6 +125,30 @@ Public Module Ui
         Grid.GetType().GetMethod("ProcessDialogKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, New Object() {Key})
     End Sub
 
+    ''' <summary>Selects a grid row and presses the Delete key on it, as the grid gets the key.</summary>
+    Public Sub PressDelete(ByVal Row As DataGridViewRow)
+        Dim Grid As DataGridView = Row.DataGridView
+        Grid.Focus()
+        Grid.CurrentCell = Row.Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+        Row.Selected = True
+        For Each KeyEvent As String In {"KeyDown", "KeyUp"}
+            Raise(Grid, KeyEvent, New KeyEventArgs(Keys.Delete))
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Drags with the mouse from a grid cell onto the middle of a control, as a user does: the real
+    ''' pointer is moved by xdotool while the message loop runs.
+    ''' </summary>
+    Public Sub MouseDrag(ByVal From As DataGridViewCell, ByVal Onto As Control)
+        Dim R As Rectangle = From.DataGridView.GetCellDisplayRectangle(From.ColumnIndex, From.RowIndex, False)
+        Dim A As Point = From.DataGridView.PointToScreen(New Point(R.X + R.Width \ 2, R.Y + R.Height \ 2))
+        Dim B As Point = Onto.PointToScreen(New Point(Onto.Width \ 2, Onto.Height \ 2))
+        Dim Moves As String = String.Join(" ", Enumerable.Range(1, 8).Select(Function(i) "mousemove " & (A.X + (B.X - A.X) * i \ 8) & " " & (A.Y + (B.Y - A.Y) * i \ 8) & " sleep 0.1"))
+        Process.Start("xdotool", "mousemove " & A.X & " " & A.Y & " sleep 0.3 mousedown 1 sleep 0.3 " & Moves & " sleep 0.3 mouseup 1")
+        Pause(4000)
+    End Sub
+
     ''' <summary>Lets the message loop run, so that timers and posted events are handled.</summary>
     Public Sub Pause(Optional ByVal Milliseconds As Integer = 300)
         Dim Until As Date = Now.AddMilliseconds(Milliseconds)
