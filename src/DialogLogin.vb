@@ -11,13 +11,13 @@ Public Class DialogLogin
         gUserName = TxtUser.Text
         gPassword = TxtPassword.Text
         Try
-            ' The work group's defaults set the modes that the screens read; a service that can't
-            ' be reached shows its error and the dialog stays open.
+            ' The work group's defaults set the modes that the screens read. A service that can't
+            ' be reached shows its error, and the main window opens so that its address can be
+            ' corrected in File > Settings.
             IsAccess = (LCase(GetWorkGroupDefault("IsAccess")) = "true")
             IsPowerMap = (LCase(GetWorkGroupDefault("IsPowerMap")) = "true")
         Catch ex As Exception
-            MsgBox(ex.Message)
-            Exit Sub
+            MsgBox(ex.Message & vbCrLf & "Please check the Web Service address in File > Settings.")
         End Try
         Settings1.Default.GroupName = gGroupname
         Settings1.Default.UserName = gUserName

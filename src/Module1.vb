@@ -959,7 +959,9 @@ Module Module1
             If gDataDestNo = DataDestNo Then
                 OpenDataDestination = True
             Else
-
+                ' Trying another destination replaces the connection and the file flag of the one
+                ' open, so that one is opened again when it is next asked for.
+                gDataDestNo = 0
                 filter = "DataDestNo = " & DataDestNo.ToString
                 DS = New DataSet
                 sSQL = "SELECT DataDestNo, DataDestName, DataDestTypeID, Filepath, Servername, Databasename, Username, Password FROM DataDestinations;"

@@ -672,6 +672,9 @@ ExitRoutine:
                         '=============================
                         If EmailTemplate <> "" And EmailAdd <> "" And gEmailOK = True Then
                             msgbody = ReplaceFields(EmailTemplate, DV)
+                            ' Line ends become CR LF first: a template typed in this program under
+                            ' Mono holds LF alone.
+                            msgbody = Replace(Replace(msgbody, vbCrLf, vbLf), vbLf, vbCrLf)
                             ' The first line of the filled template becomes the subject, cut to
                             ' 100 characters, and the rest is the body. vPos + 2 skips the CR LF.
                             ' If the first line has fewer than two characters, the first 60

@@ -287,9 +287,12 @@ Public Class frmShowJob
                     TheText = JobInfoDV(0).Item("JobInfo")
                 End If
                 If TheText <> "" Then
-                    ' JobInfo holds "Title=Value" entries separated by "|". The loop stops one
-                    ' short of the last piece, so only entries followed by a "|" are drawn:
-                    ' "Colour=Red|Size=2|" gives two items.
+                    ' JobInfo holds "HeaderID=Value" entries separated by "|", and each value is
+                    ' drawn under its header's name from the job type's JobTemplates (the ID where
+                    ' none is found). The loop stops one short of the last piece, so only entries
+                    ' followed by a "|" are drawn: "1=Red|2=2|" gives two items.
+                    Dim Headers As New DataView
+                    OpenRSreadOnly(Headers, "Select JobTypeID, HeaderID, InfoHeader From JobTemplates;")
                     LineDividers = Split(TheText, "|")
                     For x = 0 To UBound(LineDividers) - 1
                         EqualsPosn = InStr(1, LineDividers(x), "=", CompareMethod.Text)
@@ -297,6 +300,8 @@ Public Class frmShowJob
                         ' use up their index, which sets the column parity.
                         If EqualsPosn > 1 Then
                             CurrentItemTitle = Mid(LineDividers(x), 1, EqualsPosn - 1)
+                            Headers.RowFilter = "(JobTypeID = " & JobInfoDV(0).Item("JobTypeID").ToString & ") AND (HeaderID = " & Val(CurrentItemTitle).ToString & ")"
+                            If Headers.Count > 0 Then CurrentItemTitle = Headers(0)("InfoHeader")
                             CurrentItemValue = Mid(LineDividers(x), EqualsPosn + 1)
                             ' Even indexes go to the left column and odd ones to the right. The
                             ' row only advances after a right-column item.

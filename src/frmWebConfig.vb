@@ -1,4 +1,6 @@
 Public Class frmWebConfig
+    ''' <summary>Set once the work group defaults are read, so that Save never overwrites them with fields left empty.</summary>
+    Private DefaultsRead As Boolean
 
     Private Sub frmWebConfig_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         TxtWebSite.Text = My.Settings.WebSite
@@ -9,6 +11,7 @@ Public Class frmWebConfig
             TxtCountryRef.Text = GetWorkGroupDefault("CountryRef")
             ChkIsAccess.Checked = (LCase(GetWorkGroupDefault("IsAccess")) = "true")
             ChkIsPowerMap.Checked = (LCase(GetWorkGroupDefault("IsPowerMap")) = "true")
+            DefaultsRead = True
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -21,12 +24,14 @@ Public Class frmWebConfig
         My.Settings.Save()
         gXMLdbservice.Url = TxtWebService.Text
         Try
-            SetWorkGroupDefault("Company", TxtCompany.Text)
-            SetWorkGroupDefault("CountryRef", TxtCountryRef.Text)
-            SetWorkGroupDefault("IsAccess", ChkIsAccess.Checked.ToString)
-            SetWorkGroupDefault("IsPowerMap", ChkIsPowerMap.Checked.ToString)
-            IsAccess = ChkIsAccess.Checked
-            IsPowerMap = ChkIsPowerMap.Checked
+            If DefaultsRead Then
+                SetWorkGroupDefault("Company", TxtCompany.Text)
+                SetWorkGroupDefault("CountryRef", TxtCountryRef.Text)
+                SetWorkGroupDefault("IsAccess", ChkIsAccess.Checked.ToString)
+                SetWorkGroupDefault("IsPowerMap", ChkIsPowerMap.Checked.ToString)
+                IsAccess = ChkIsAccess.Checked
+                IsPowerMap = ChkIsPowerMap.Checked
+            End If
             MsgBox("Settings saved.")
         Catch ex As Exception
             MsgBox(ex.Message)

@@ -160,23 +160,36 @@ Public Class CompletedJobsTests
         Assert.Equal(3, Query("Select JobNo From Jobs;").Rows.Count)
     End Sub
 
+    ''' <summary>Opens the job card from a job number cell of the list: its caption and its drawing, once painted.</summary>
+    Private Function CardOf(ByVal f As frmExportvb, ByVal Row As Integer) As String
+        Raise(f.Grid1, "CellContentClick", New DataGridViewCellEventArgs(1, Row))
+        Dim Card As frmShowJob = Forms.frmMDI.MdiChildren.OfType(Of frmShowJob).Last
+        ' The card is drawn when the form paints, which a busy machine may delay.
+        For Wait As Integer = 1 To 100
+            If Card.Panel1.BackgroundImage IsNot Nothing Then Exit For
+            Card.Panel1.Refresh()
+            Ui.Pause(100)
+        Next
+        Using Picture As New MemoryStream
+            Card.Panel1.BackgroundImage.Save(Picture, Imaging.ImageFormat.Png)
+            Card.Close()
+            Return Card.Text & " " & Convert.ToBase64String(Picture.ToArray)
+        End Using
+    End Function
+
     <Fact>
-    Public Sub AJobNumberCellShowsTheJobCard()
+    Public Sub AJobNumberCellShowsTheJobCardWithItsHeaderNames()
         SetWorkGroupDefault("Company", "Acme")
         AddJob(1, 1, "1=M1|2=10|")
         AddJob(3, 2, "")
         Ui.Run(Sub()
                    Dim f As frmExportvb = Open()
-                   Raise(f.Grid1, "CellContentClick", New DataGridViewCellEventArgs(1, 1))
-                   Dim Card As frmShowJob = Forms.frmMDI.MdiChildren.OfType(Of frmShowJob).Single
-                   ' The card is drawn when the form paints, which a busy machine may delay.
-                   For Wait As Integer = 1 To 100
-                       If Card.Text = "Job Card 2" Then Exit For
-                       Card.Panel1.Refresh()
-                       Ui.Pause(100)
-                   Next
-                   Assert.Equal("Job Card 2", Card.Text)
-                   Assert.NotNull(Card.Panel1.BackgroundImage)
+                   Assert.StartsWith("Job Card 2 ", CardOf(f, 1))
+                   ' The answers are drawn under their headers' names: a renamed header changes the card.
+                   Dim Drawn As String = CardOf(f, 0)
+                   Assert.StartsWith("Job Card 1 ", Drawn)
+                   Exec("UPDATE JobTemplates SET InfoHeader = 'Register' WHERE JobTypeID = 1 AND HeaderID = 1;")
+                   Assert.NotEqual(Drawn, CardOf(f, 0))
                    Assert.Empty(Messages)
                End Sub)
     End Sub

@@ -85,8 +85,14 @@ Public Class ExternalDataTests
                    Assert.False(gDataDestIsFile)
                    Assert.Equal(ADODB.ObjectStateEnum.adStateOpen, ConRemote.State)
                    Assert.False(OpenDataDestination(4))
+                   ' After a destination that fails to open, the one before opens again.
+                   Exec("INSERT INTO DataDestinations VALUES (5, 'Wrong', 3, '', '127.0.0.1', 'flowtest', 'flow', 'wrong');")
+                   Assert.False(OpenDataDestination(5))
+                   Assert.True(OpenDataDestination(3))
+                   Assert.Equal(ADODB.ObjectStateEnum.adStateOpen, ConRemote.State)
                End Sub)
-        Assert.Equal({"Data destination 4 does not exist."}, Messages)
+        Assert.Equal("Data destination 4 does not exist.", Messages(0))
+        Assert.Equal(2, Messages.Count)
     End Sub
 
     <Fact>

@@ -8,7 +8,7 @@ Imports System.IO
 Public Class NewJobsTests
     Public Sub New()
         NewWorkGroup()
-        Exec("INSERT INTO JobTypes (JobTypeID, JobType, SMStemplate, Emailtemplate, Lettertemplate) VALUES (1, 'Meter read', 'Job [JobNo]: we visit [StreetNo] [Street]', 'Visit [JobNo]' || char(13, 10) || 'Dear [ClientName], reading [Reading,0.00].', '<letter><l>Dear [ClientName] at [StreetNo] [Street]</l><l>Reading [Reading,0.00]</l></letter>');")
+        Exec("INSERT INTO JobTypes (JobTypeID, JobType, SMStemplate, Emailtemplate, Lettertemplate) VALUES (1, 'Meter read', 'Job [JobNo]: we visit [StreetNo] [Street]', 'Visit [JobNo]' || char(10) || 'Dear [ClientName], reading [Reading,0.00].', '<letter><l>Dear [ClientName] at [StreetNo] [Street]</l><l>Reading [Reading,0.00]</l></letter>');")
         Exec("INSERT INTO JobTypes (JobTypeID, JobType, Lettertemplate) VALUES (2, 'Leak', '<letter><l>Leak at [Street]</l></letter>');")
         Exec("INSERT INTO JobTemplates VALUES (1, 1, 'Reading', 1, 1, 'T');")
         Exec("INSERT INTO JobTemplates VALUES (1, 2, 'Seal', 1, 2, 'C');")
@@ -191,8 +191,9 @@ Public Class NewJobsTests
                End Sub)
         Dim Mails As String() = Directory.GetFiles(Outbox).Except(Before).Select(Function(f) File.ReadAllText(f)).OrderBy(Function(m) m).ToArray
         Assert.Equal(2, Mails.Length)
-        Assert.StartsWith("To: ann@example.com" & vbCrLf & "Subject: Visit 1" & vbCrLf, Mails(0).Replace(vbLf, vbCrLf).Replace(vbCr & vbCrLf, vbCrLf))
-        Assert.Contains("Dear Ann, reading 1234.50.", Mails(0))
+        ' The template's first line, ended by LF as typed in this program, is the subject; the rest is the body.
+        Assert.StartsWith("To: ann@example.com" & vbCrLf & "Subject: Visit 1" & vbCrLf & "Importance: ", Mails(0).Replace(vbLf, vbCrLf).Replace(vbCr & vbCrLf, vbCrLf))
+        Assert.EndsWith(vbLf & vbLf & "Dear Ann, reading 1234.50.", Mails(0))
         Assert.StartsWith("To: sms@smsgateway.example", Mails(1))
         Dim Sms As String = File.ReadAllText(Mails(1).Split({"Attachment: "}, StringSplitOptions.None)(1).Split({vbCr, vbLf}, StringSplitOptions.None)(0))
         Assert.Contains("<CELLNO>0821234567" & vbCrLf & "<NAME>Ann" & vbCrLf & "<MSG>Job 1: we visit 12 Main Road", Sms.Replace(vbCrLf, vbLf).Replace(vbLf, vbCrLf))

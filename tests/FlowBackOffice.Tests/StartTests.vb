@@ -10,6 +10,8 @@ Public Class StartTests
                                Forms.DialogLogin.TxtUser.Text = "tester"
                                Forms.DialogLogin.TxtPassword.Text = "secret"
                                Ui.Click(f, "OK")
+                               ' A login that stays open is cancelled, so that the test fails instead of waiting.
+                               If f.Visible Then Ui.Click(f, "Cancel")
                            End Sub)
     End Sub
 
@@ -31,22 +33,32 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub LoginStaysOpenWhenTheServiceCannotBeReached()
+    Public Sub AMistypedServiceAddressIsCorrectedInTheSettings()
+        SetWorkGroupDefault("Company", "Acme")
+        SetWorkGroupDefault("IsPowerMap", "True")
         Dim Url As String = gXMLdbservice.Url
-        gXMLdbservice.Url = "http://127.0.0.1:9/Service1.asmx"
+        Dim Group As String = gGroupname
         Try
             Ui.Run(Sub()
-                       Ui.Replies.Enqueue(Sub(f)
-                                              Ui.Click(f, "OK")
-                                              Assert.True(f.Visible)
-                                              Ui.Click(f, "Cancel")
-                                          End Sub)
-                       Assert.Equal(DialogResult.Cancel, Forms.DialogLogin.ShowDialog())
-                       Assert.Single(Ui.Messages)
+                       ShowMainWindow()
+                       gXMLdbservice.Url = "http://127.0.0.1:9/Service1.asmx"
+                       AnswerLogin(Group)
+                       Assert.Equal(DialogResult.OK, Forms.DialogLogin.ShowDialog())
+                       Assert.Contains("File > Settings", Ui.Messages.Single)
+                       Forms.frmMDI.SettingsToolStripMenuItem.PerformClick()
+                       Forms.frmWebConfig.TxtWebService.Text = Url
+                       Forms.frmWebConfig.cmdSave.PerformClick()
+                       Forms.frmWebConfig.Close()
+                       AnswerLogin(Group)
+                       IsPowerMap = False
+                       Assert.Equal(DialogResult.OK, Forms.DialogLogin.ShowDialog())
+                       Assert.True(IsPowerMap)
                    End Sub)
         Finally
             gXMLdbservice.Url = Url
         End Try
+        Assert.Equal(Url, FlowBackOffice.My.MySettings.Default.FlowBackOffice_dbwebservice_Service1)
+        Assert.Equal("Acme", GetWorkGroupDefault("Company"))
     End Sub
 
     <Fact>
