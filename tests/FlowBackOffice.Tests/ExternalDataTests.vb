@@ -139,8 +139,7 @@ Public Class ExternalDataTests
                    f.cmdExecute.PerformClick()
                    Assert.Equal("Done!  Please check Company Database", Messages.Last)
                    ' The Delete key on the selected row, as the grid gets it.
-                   f.Grid1.Rows(0).Selected = True
-                   Raise(f.Grid1, "KeyDown", New KeyEventArgs(Keys.Delete))
+                   PressDelete(f.Grid1.Rows(0))
                    f.Close()
                End Sub)
         Assert.Equal("The name contains illegal characters.", Messages(0))
