@@ -124,6 +124,22 @@ Public Class ChoiceListArray
 End Class
 
 ''' <summary>
+''' Under Mono, a modal window (a message box, an InputBox) that closes leaves no window with the
+''' keyboard, as no window manager activates its owner again, and a click on a grid gives the grid the
+''' keyboard only while its window has it. The main window adds this filter so that a clicked grid
+''' takes the keyboard, as it does under .NET.
+''' </summary>
+Public Class GridClickFocus
+    Implements IMessageFilter
+    Public Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
+        Const WM_LBUTTONDOWN As Integer = &H201
+        Dim Clicked As DataGridView = If(m.Msg = WM_LBUTTONDOWN, TryCast(Control.FromHandle(m.HWnd), DataGridView), Nothing)
+        If Clicked IsNot Nothing AndAlso Not Clicked.Focused Then Clicked.Focus()
+        Return False
+    End Function
+End Class
+
+''' <summary>
 ''' The grid of a sorted DataView that adds rows through its new row. Mono's DataGridView removes
 ''' its new row while the current cell is in it, sets edited values on rows that are not in edit,
 ''' and rebuilds its rows when a committed row moves in the sort, in the middle of moving the
@@ -138,8 +154,16 @@ Public Class NewRowGrid
     Private Shared ReadOnly OnMono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing
     Private Leaving As Boolean
     Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
+        ' Mono counts hidden columns' widths when it scrolls the current cell into view, and so
+        ' scrolls the columns before a hidden one out of sight: a hidden column takes its least width.
+        For Each Column As DataGridViewColumn In Columns
+            If OnMono AndAlso Not Column.Visible Then Column.Width = Column.MinimumWidth
+        Next
         If OnMono AndAlso Not Leaving AndAlso DataSource IsNot Nothing AndAlso CurrentRow IsNot Nothing Then
             Dim Item As DataRowView = TryCast(CurrentRow.DataBoundItem, DataRowView)
+            ' The last row's delete has taken its item from the list, and Mono moves the current cell
+            ' onto the new row, which would add a row in the middle of the delete: it goes up a row.
+            If Item Is Nothing AndAlso Not CurrentRow.IsNewRow AndAlso rowIndex = NewRowIndex Then rowIndex = CurrentRow.Index - 1
             Dim SameRow As Boolean = rowIndex = CurrentCellAddress.Y
             Dim Target As DataRowView = If(SameRow, Item, If(rowIndex >= 0 AndAlso rowIndex < RowCount, TryCast(Rows(rowIndex).DataBoundItem, DataRowView), Nothing))
             Leaving = True

@@ -476,7 +476,7 @@ Public Class FrmProjectDesign
         ' Column 0 of the activities grid is ProjectNumber, so the chart receives the project
         ' number rather than the activity.
         frmGantt.TextBox1.Text = GridActivities.CurrentRow.Cells(0).Value.ToString
-        ' Forces the chart panel to repaint for the newly set project.
-        frmGantt.Panel1.Invalidate()
+        ' Loads the chart for the newly set project, as its Load Project button does.
+        frmGantt.cmdLoad.PerformClick()
     End Sub
 End Class

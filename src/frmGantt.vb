@@ -6,6 +6,8 @@ Public Class frmGantt
     Dim SmallFont As Font
     Dim MaxEnd As Integer
     Dim PlannedStartDate As Date
+    ''' <summary>Set once a load has shown its message, as DrawProject runs again on the repaint after it.</summary>
+    Dim Told As Boolean
 
     Private Sub frmGantt_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SmallFont = New Font("Arial", 12, FontStyle.Regular, GraphicsUnit.Pixel)
@@ -45,7 +47,7 @@ Public Class frmGantt
             DSproject = gXMLdbservice.SelectQuery(gGroupname, gUserName, gPassword, strSQL)
             If DSproject.Tables(0).Rows.Count < 1 Then
                 lblProjectName.Text = ""
-                MsgBox("Project not found")
+                TellOnce("Project not found")
                 Exit Sub
             End If
             ' A project without a planned start is scheduled from today.
@@ -71,7 +73,7 @@ Public Class frmGantt
             strSQL = strSQL & " WHERE (((ProjectActivities.ProjectNumber)=" & ProjectNumber.ToString & "));"
             DSactivities = gXMLdbservice.SelectQuery(gGroupname, gUserName, gPassword, strSQL)
             If DSactivities.Tables(0).Rows.Count < 1 Then
-                MsgBox("Project has no activities")
+                TellOnce("Project has no activities")
                 Exit Sub
             End If
             DVactivities = New DataView(DSactivities.Tables(0), "", "ActivityCode", DataViewRowState.CurrentRows)
@@ -205,7 +207,7 @@ Public Class frmGantt
             lblEnd.Left = TextIndent + MaxEnd * 10
             lblEnd.Top = NVActivities * ActivityHeight + 50
         Catch ex As Exception
-            MsgBox(ex.Message)
+            TellOnce(ex.Message)
         End Try
 
     End Sub
@@ -346,10 +348,18 @@ Public Class frmGantt
     End Sub
 
     ''' <summary>
-    ''' Only invalidates; loading happens in the next paint, using the text box value.
+    ''' Only invalidates; loading happens in the next paint, using the text box value, and its
+    ''' message is shown once.
     ''' </summary>
     Private Sub cmdLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdLoad.Click
+        Told = False
         Panel1.Invalidate()
+    End Sub
+
+    Private Sub TellOnce(ByVal Message As String)
+        If Told Then Exit Sub
+        Told = True
+        MsgBox(Message)
     End Sub
 
 End Class

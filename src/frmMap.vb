@@ -54,6 +54,11 @@ Public Class frmMap
         End Try
     End Sub
 
+    Private Sub Panel1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Panel1.Resize
+        ' The markers are placed for the panel's size, so a new size places them again.
+        If Markers IsNot Nothing Then LoadMarkers()
+    End Sub
+
     Private Function MapPos(ByVal Value As Double, ByVal MinValue As Double, ByVal MaxValue As Double, ByVal Room As Integer) As Integer
         ' A single position, or a single row or column of them, sits in the middle.
         If MaxValue <= MinValue Then Return Math.Max(Room, 0) \ 2

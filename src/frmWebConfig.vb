@@ -6,11 +6,18 @@ Public Class frmWebConfig
         TxtWebSite.Text = My.Settings.WebSite
         TxtGeoCodeURL.Text = My.Settings.GeoCodeURL
         TxtWebService.Text = My.Settings.FlowBackOffice_dbwebservice_Service1
+        ReadDefaults()
+    End Sub
+
+    ''' <summary>Shows the work group defaults and sets the session's modes from them.</summary>
+    Private Sub ReadDefaults()
         Try
             TxtCompany.Text = GetWorkGroupDefault("Company")
             TxtCountryRef.Text = GetWorkGroupDefault("CountryRef")
             ChkIsAccess.Checked = (LCase(GetWorkGroupDefault("IsAccess")) = "true")
             ChkIsPowerMap.Checked = (LCase(GetWorkGroupDefault("IsPowerMap")) = "true")
+            IsAccess = ChkIsAccess.Checked
+            IsPowerMap = ChkIsPowerMap.Checked
             DefaultsRead = True
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -23,15 +30,20 @@ Public Class frmWebConfig
         My.Settings.FlowBackOffice_dbwebservice_Service1 = TxtWebService.Text
         My.Settings.Save()
         gXMLdbservice.Url = TxtWebService.Text
+        If Not DefaultsRead Then
+            ' The defaults could not be read through the address before: they are read through this
+            ' one now, and the next Save writes them.
+            ReadDefaults()
+            MsgBox("Addresses saved. " & If(DefaultsRead, "The work group defaults were read; a change to them is saved by the next Save.", "The work group defaults were not saved."))
+            Exit Sub
+        End If
         Try
-            If DefaultsRead Then
-                SetWorkGroupDefault("Company", TxtCompany.Text)
-                SetWorkGroupDefault("CountryRef", TxtCountryRef.Text)
-                SetWorkGroupDefault("IsAccess", ChkIsAccess.Checked.ToString)
-                SetWorkGroupDefault("IsPowerMap", ChkIsPowerMap.Checked.ToString)
-                IsAccess = ChkIsAccess.Checked
-                IsPowerMap = ChkIsPowerMap.Checked
-            End If
+            SetWorkGroupDefault("Company", TxtCompany.Text)
+            SetWorkGroupDefault("CountryRef", TxtCountryRef.Text)
+            SetWorkGroupDefault("IsAccess", ChkIsAccess.Checked.ToString)
+            SetWorkGroupDefault("IsPowerMap", ChkIsPowerMap.Checked.ToString)
+            IsAccess = ChkIsAccess.Checked
+            IsPowerMap = ChkIsPowerMap.Checked
             MsgBox("Settings saved.")
         Catch ex As Exception
             MsgBox(ex.Message)

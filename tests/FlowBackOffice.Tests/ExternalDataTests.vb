@@ -138,8 +138,8 @@ Public Class ExternalDataTests
                    Ui.Replies.Enqueue(Sub(Box) Ui.Click(Box, "No"))
                    f.cmdExecute.PerformClick()
                    Assert.Equal("Done!  Please check Company Database", Messages.Last)
-                   ' The Delete key on the selected row, as the grid gets it.
-                   PressDelete(f.Grid1.Rows(0))
+                   ' After that message, a click on the row and the Delete key.
+                   ClickAndPress(f.Grid1.Rows(0), "Delete")
                    f.Close()
                End Sub)
         Assert.Equal("The name contains illegal characters.", Messages(0))
@@ -169,6 +169,11 @@ Public Class ExternalDataTests
                    f.FieldList.SelectedItem = "PremiseID"
                    f.cmdAddField.PerformClick()
                    CType(f.Grid2.DataSource, DataView)(0)("SetColNo") = 0
+                   f.FieldList.SelectedItem = "JobTypeID"
+                   f.cmdAddField.PerformClick()
+                   f.cmdSave.PerformClick()
+                   ' A field map line added by mistake: after the save's messages, a click on it and Delete.
+                   ClickAndPress(f.Grid2.Rows(1), "Delete")
                    f.cmdSave.PerformClick()
                    f.cmdTest.PerformClick()
                    Assert.Equal("3", f.lblCount.Text)
@@ -186,7 +191,7 @@ Public Class ExternalDataTests
                    f.Close()
                End Sub)
         Assert.Equal("No Query specified", Messages.Last)
-        Assert.Equal("PremiseID", Query("Select JobsFieldName from ImportDefFields where ImportDefNo = 1 and SetColNo = 0;").Rows(0)(0))
+        Assert.Equal("PremiseID", Query("Select JobsFieldName from ImportDefFields where ImportDefNo = 1;").Rows.Cast(Of DataRow).Single()(0))
     End Sub
 
     <Fact>

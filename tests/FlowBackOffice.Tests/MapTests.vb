@@ -22,6 +22,15 @@ Public Class MapTests
                        Assert.NotNull(Open.Image)
                        ' North up: the job further north sits higher on the map.
                        Assert.True(Markers.Single(Function(m) Split(m.Tag, "|")(4) = "2").Top < Open.Top)
+                       ' Made larger, as when maximised, the map places its markers again by position:
+                       ' the north-east job at the top right, the other at the bottom left.
+                       Forms.frmMap.Size = New Size(1000, 800)
+                       Ui.Pause()
+                       Dim Room As Size = Forms.frmMap.Panel1.ClientSize
+                       Dim Placed = Forms.frmMap.Panel1.Controls.OfType(Of PictureBox).ToDictionary(Function(m) Split(m.Tag, "|")(4), Function(m) m.Bounds)
+                       Assert.Equal(New Rectangle(Room.Width - 100, 0, 100, 40), Placed("2"))
+                       Assert.Equal(New Rectangle(0, Room.Height - 40, 100, 40), Placed("1"))
+                       Open = Forms.frmMap.Panel1.Controls.OfType(Of PictureBox).Single(Function(m) Split(m.Tag, "|")(4) = "1")
 
                        Drop(Open, "ann")
                        Dim Job As DataRow = Query("Select * from Jobs where JobNo = 1;").Rows(0)

@@ -59,6 +59,18 @@ Public Class ProjectTests
                    Assert.Equal(0, Query("SELECT * FROM ActivityPrerequisites WHERE ActivityCode = 'B';").Rows.Count)
                    PressDelete(ActivityRow(G, "C"))
                    Assert.Equal("A,B", String.Join(",", Query("SELECT ActivityCode FROM ActivityNames ORDER BY ActivityCode;").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
+                   ' The last row's delete leaves the row above it current and shown, also when the
+                   ' last row was just added.
+                   PressDelete(ActivityRow(G, "B"))
+                   Assert.Equal("A", F.TextBox1.Text)
+                   G.CurrentCell = G.Rows(G.NewRowIndex).Cells(0)
+                   Ui.Type(G, G.CurrentCell.RowIndex, 0, "E")
+                   Ui.Type(G, G.CurrentCell.RowIndex, 1, "Extra")
+                   G.CurrentCell = G.Rows(0).Cells(1)
+                   PressDelete(ActivityRow(G, "E"))
+                   Assert.Equal("A", F.TextBox1.Text)
+                   G.CurrentCell = G.Rows(0).Cells(1)
+                   Assert.Equal("A", String.Join(",", Query("SELECT ActivityCode FROM ActivityNames;").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
                    F.Close()
                End Sub)
     End Sub
@@ -122,6 +134,9 @@ Public Class ProjectTests
                    Assert.Contains("Invalid number", Ui.Messages)
                    Assert.Equal(4, Query("SELECT * FROM ProjectActivities WHERE ProjectNumber = " & P.TextBox1.Text & ";").Rows.Count)
                    Assert.Equal(4, P.GridActivities.RowCount - If(P.GridActivities.AllowUserToAddRows, 1, 0))
+                   ' Right after the work days were answered, a click on an activity and Delete take it away.
+                   ClickAndPress(P.GridActivities.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "D"), "Delete")
+                   Assert.Equal(3, Query("SELECT * FROM ProjectActivities;").Rows.Count)
                    ' A from 3 to 4 work days: on from Monday 7 January 2030, A ends Friday, B on
                    ' Thursday 17th, C on Tuesday 22nd.
                    Dim Row As Integer = P.GridActivities.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "A").Index
@@ -131,8 +146,6 @@ Public Class ProjectTests
                    Ui.Pause(1000)
                    Assert.Equal("Bridge", Forms.frmGantt.lblProjectName.Text)
                    Assert.Equal(#1/22/2030#.ToShortDateString, Forms.frmGantt.lblEnd.Text)
-                   ' The Delete key removes an activity from the project.
-                   PressDelete(P.GridActivities.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "D"))
                    P.cmdSaveProject.PerformClick()
                    ' Opened again, the screen lists the saved projects with their names.
                    P.Close()
@@ -153,12 +166,21 @@ Public Class ProjectTests
     Public Sub GanttSchedulesWeekdaysAfterPrerequisites()
         Activities()
         Exec("INSERT INTO Projects (ProjectName, PlannedStartDate, IsComplete) VALUES ('Weekend', '2030-01-05 00:00:00', 0);")
+        Exec("INSERT INTO Projects (ProjectName, IsComplete) VALUES ('Empty', 0);")
         For Each A As String() In {({"A", "3"}), ({"B", "5"}), ({"C", "2"}), ({"D", "2"})}
             Exec("INSERT INTO ProjectActivities (ProjectNumber, ActivityCode, Status, Workdays) VALUES (1, '" & A(0) & "', 0, " & A(1) & ");")
         Next
         Ui.Run(Sub()
                    Dim F = Forms.frmGantt
                    F.Show()
+                   ' An unknown project and one without activities each say so once, though the
+                   ' chart repaints when the message box closes.
+                   For Each Number As String In {"99", "2"}
+                       F.TextBox1.Text = Number
+                       F.cmdLoad.PerformClick()
+                       Ui.Pause(1000)
+                   Next
+                   Assert.Equal({"Project not found", "Project has no activities"}, Ui.Messages.ToArray())
                    F.TextBox1.Text = "1"
                    F.cmdLoad.PerformClick()
                    Ui.Pause(1000)

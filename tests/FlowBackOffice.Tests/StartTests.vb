@@ -42,12 +42,21 @@ Public Class StartTests
             Ui.Run(Sub()
                        ShowMainWindow()
                        gXMLdbservice.Url = "http://127.0.0.1:9/Service1.asmx"
+                       IsPowerMap = False
                        AnswerLogin(Group)
                        Assert.Equal(DialogResult.OK, Forms.DialogLogin.ShowDialog())
                        Assert.Contains("File > Settings", Ui.Messages.Single)
                        Forms.frmMDI.SettingsToolStripMenuItem.PerformClick()
                        Forms.frmWebConfig.TxtWebService.Text = Url
                        Forms.frmWebConfig.cmdSave.PerformClick()
+                       ' The corrected address brings the work group defaults into the screen and the
+                       ' session, and the next Save writes a change to them.
+                       Assert.Equal("Acme", Forms.frmWebConfig.TxtCompany.Text)
+                       Assert.True(IsPowerMap)
+                       Assert.DoesNotContain("Settings saved.", Ui.Messages)
+                       Forms.frmWebConfig.TxtCompany.Text = "Acme Works"
+                       Forms.frmWebConfig.cmdSave.PerformClick()
+                       Assert.Equal("Settings saved.", Ui.Messages.Last)
                        Forms.frmWebConfig.Close()
                        AnswerLogin(Group)
                        IsPowerMap = False
@@ -58,7 +67,7 @@ Public Class StartTests
             gXMLdbservice.Url = Url
         End Try
         Assert.Equal(Url, FlowBackOffice.My.MySettings.Default.FlowBackOffice_dbwebservice_Service1)
-        Assert.Equal("Acme", GetWorkGroupDefault("Company"))
+        Assert.Equal("Acme Works", GetWorkGroupDefault("Company"))
     End Sub
 
     <Fact>

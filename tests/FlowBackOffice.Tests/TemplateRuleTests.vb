@@ -193,7 +193,8 @@ Public Class TemplateRuleTests
                    Assert.Equal("ann", P.Grid2.Rows(1).Cells(0).Value)
                    ' Ranks that reorder the list: one left by a click on the other row, one not left before Save.
                    Ui.Type(P.Grid2, 0, 3, "3", Open:=True)
-                   P.Grid2.CurrentCell = P.Grid2.Rows(1).Cells(0)
+                   P.Grid2.CurrentCell = P.Grid2.Rows(1).Cells(3)
+                   Assert.NotEqual(0, P.Grid2.GetColumnDisplayRectangle(0, False).Width)
                    Ui.Type(P.Grid2, 0, 3, "1")
                    P.cmdSave.PerformClick()
                    P.Close()

@@ -137,6 +137,25 @@ Public Module Ui
     End Sub
 
     ''' <summary>
+    ''' Clicks a grid row's header with the real pointer and then presses Key (an xdotool key name),
+    ''' as a user does: xdotool moves the pointer and types while the message loop runs.
+    ''' </summary>
+    Public Sub ClickAndPress(ByVal Row As DataGridViewRow, ByVal Key As String)
+        Dim Grid As DataGridView = Row.DataGridView
+        ' The user sees the grid: its window is put at the top left of a main window that fills the
+        ' screen, in front of the windows that other tests left open.
+        Forms.frmMDI.SetBounds(0, 0, 1280, 1000)
+        Forms.frmMDI.BringToFront()
+        Grid.FindForm().Location = Point.Empty
+        Grid.FindForm().BringToFront()
+        Pause(1000)
+        Dim R As Rectangle = Grid.GetCellDisplayRectangle(Grid.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible).Index, Row.Index, False)
+        Dim P As Point = Grid.PointToScreen(New Point(Grid.RowHeadersWidth \ 2, R.Y + R.Height \ 2))
+        Process.Start("xdotool", "mousemove " & P.X & " " & P.Y & " sleep 0.3 click 1 sleep 0.5 key " & Key)
+        Pause(2500)
+    End Sub
+
+    ''' <summary>
     ''' Drags with the mouse from a grid cell onto the middle of a control, as a user does: the real
     ''' pointer is moved by xdotool while the message loop runs.
     ''' </summary>
