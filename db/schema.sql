@@ -5,6 +5,7 @@
 -- DATETIME as Date, BOOLEAN as Boolean, TINYINT as Byte (DataDestTypeID: frmDataDest's type
 -- list holds Byte values). JobNo and ProjectNumber are auto-numbers; the program numbers all
 -- other keys itself. A saved DataSet needs the key of its table (see UpdateData).
+-- WITHOUT ROWID makes SQLite refuse a row without its key, as the work group's database does.
 
 CREATE TABLE Jobs (
     JobNo INTEGER PRIMARY KEY AUTOINCREMENT,
@@ -53,7 +54,7 @@ CREATE TABLE JobTypes (
     DefaultDelay INT,
     Xpos INT,
     Ypos INT
-);
+) WITHOUT ROWID;
 
 CREATE TABLE JobTemplates (
     JobTypeID INT,
@@ -63,7 +64,7 @@ CREATE TABLE JobTemplates (
     RankNo INT,
     InputboxType TEXT,
     PRIMARY KEY (JobTypeID, HeaderID)
-);
+) WITHOUT ROWID;
 
 CREATE TABLE InfoOptions (
     JobTypeID INT,
@@ -72,7 +73,7 @@ CREATE TABLE InfoOptions (
     InfoOption TEXT,
     RankNo INT,
     PRIMARY KEY (JobTypeID, HeaderID, OptionID)
-);
+) WITHOUT ROWID;
 
 CREATE TABLE Pagerules (
     JobTypeID INT,
@@ -83,7 +84,7 @@ CREATE TABLE Pagerules (
     Method TEXT,
     RankNo INT,
     PRIMARY KEY (JobTypeID, FromPage, HeaderID)
-);
+) WITHOUT ROWID;
 
 CREATE TABLE Brules (
     FromJobTypeID INT,
@@ -94,7 +95,7 @@ CREATE TABLE Brules (
     InfoValue TEXT,
     DelayDays INT,
     PRIMARY KEY (FromJobTypeID, RuleNo)
-);
+) WITHOUT ROWID;
 
 CREATE TABLE ExportRules (
     JobTypeID INT,
@@ -105,13 +106,13 @@ CREATE TABLE ExportRules (
     InfoValue TEXT,
     Method TEXT,
     PRIMARY KEY (JobTypeID, ExportRuleNo)
-);
+) WITHOUT ROWID;
 
 CREATE TABLE FunctionNames (
     FunctionName TEXT PRIMARY KEY,
     SQLstring TEXT,
     DataDestNo INT
-);
+) WITHOUT ROWID;
 
 CREATE TABLE DataDestinations (
     DataDestNo INT PRIMARY KEY,
@@ -122,7 +123,7 @@ CREATE TABLE DataDestinations (
     Databasename TEXT,
     Username TEXT,
     Password TEXT
-);
+) WITHOUT ROWID;
 
 CREATE TABLE ImportDefs (
     ImportDefNo INT PRIMARY KEY,
@@ -130,7 +131,7 @@ CREATE TABLE ImportDefs (
     DataDestNo INT,
     Query TEXT,
     Frequency INT
-);
+) WITHOUT ROWID;
 
 CREATE TABLE ImportDefFields (
     ImportDefNo INT,
@@ -139,7 +140,7 @@ CREATE TABLE ImportDefFields (
     SetColNo INT,
     Formula TEXT,
     PRIMARY KEY (ImportDefNo, FieldNo)
-);
+) WITHOUT ROWID;
 
 -- UserName to LastJobDate: the workforce; PayNo to LastDate: the PowerMap columns
 -- (frmPersons, frmDepotPersons).
@@ -156,7 +157,7 @@ CREATE TABLE Persons (
     pcode TEXT,
     DivisionID INT,
     LastDate DATETIME
-);
+) WITHOUT ROWID;
 
 CREATE TABLE PersonJobTypes (
     UserName TEXT,
@@ -164,29 +165,29 @@ CREATE TABLE PersonJobTypes (
     ZoneID INT,
     RankNo INT,
     PRIMARY KEY (UserName, JobTypeID, ZoneID)
-);
+) WITHOUT ROWID;
 
 -- DateNumber: a day as a whole number, Date.ToOADate (days since 1899-12-30).
 CREATE TABLE PersonHolidays (
     Username TEXT,
     DateNumber INT,
     PRIMARY KEY (Username, DateNumber)
-);
+) WITHOUT ROWID;
 
 CREATE TABLE Holidays (
     DateNumber INT PRIMARY KEY,
     HolidayName TEXT
-);
+) WITHOUT ROWID;
 
 CREATE TABLE Defaults (
     Header TEXT PRIMARY KEY,
     DefaultVal TEXT
-);
+) WITHOUT ROWID;
 
 CREATE TABLE Zones (
     ZoneID INT PRIMARY KEY,    -- frmJobPersons reads the zone id from the first column
     Zone TEXT
-);
+) WITHOUT ROWID;
 
 CREATE TABLE ZonePoints (
     ZoneID INT,
@@ -194,7 +195,7 @@ CREATE TABLE ZonePoints (
     Latitude DOUBLE,
     Longitude DOUBLE,
     PRIMARY KEY (ZoneID, PointNo)
-);
+) WITHOUT ROWID;
 
 CREATE TABLE Projects (
     ProjectNumber INTEGER PRIMARY KEY AUTOINCREMENT,
@@ -215,38 +216,38 @@ CREATE TABLE ProjectActivities (
     Status INT,
     Workdays INT,
     PRIMARY KEY (ProjectNumber, ActivityCode)
-);
+) WITHOUT ROWID;
 
 CREATE TABLE ActivityNames (
     ActivityCode TEXT PRIMARY KEY,
     ActivityName TEXT,
     ImportDefNo INT
-);
+) WITHOUT ROWID;
 
 CREATE TABLE ActivityPrerequisites (
     ActivityCode TEXT,
     MilestoneCode TEXT,
     PRIMARY KEY (ActivityCode, MilestoneCode)
-);
+) WITHOUT ROWID;
 
 CREATE TABLE Divisions (
     DivisionID INT PRIMARY KEY,
     Division TEXT
-);
+) WITHOUT ROWID;
 
 CREATE TABLE Depots (
     DepotID INT PRIMARY KEY,
     Depot TEXT
-);
+) WITHOUT ROWID;
 
 CREATE TABLE TaskTypes (
     TaskTypeID INT PRIMARY KEY,
     TaskType TEXT
-);
+) WITHOUT ROWID;
 
 CREATE TABLE DepotPersons (
     TaskTypeID INT,
     DepotID INT,
     PayNo TEXT,
     PRIMARY KEY (TaskTypeID, DepotID)
-);
+) WITHOUT ROWID;

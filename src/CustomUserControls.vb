@@ -126,17 +126,34 @@ End Class
 ''' <summary>
 ''' Under Mono, a modal window (a message box, an InputBox) that closes leaves no window with the
 ''' keyboard, as no window manager activates its owner again, and a click on a grid gives the grid the
-''' keyboard only while its window has it. The main window adds this filter so that a clicked grid
-''' takes the keyboard, as it does under .NET.
+''' keyboard only while its window has it; a click on a row header selects the row but leaves another
+''' row current. The main window adds this filter so that a clicked grid takes the keyboard, and a row
+''' that a header click selects becomes current with the selection kept, as under .NET.
 ''' </summary>
-Public Class GridClickFocus
+Public Class GridClick
     Implements IMessageFilter
     Public Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
         Const WM_LBUTTONDOWN As Integer = &H201
         Dim Clicked As DataGridView = If(m.Msg = WM_LBUTTONDOWN, TryCast(Control.FromHandle(m.HWnd), DataGridView), Nothing)
-        If Clicked IsNot Nothing AndAlso Not Clicked.Focused Then Clicked.Focus()
+        If Clicked Is Nothing Then Return False
+        If Not Clicked.Focused Then Clicked.Focus()
+        Dim Hit As DataGridView.HitTestInfo = Clicked.HitTest(CShort(m.LParam.ToInt32() And &HFFFF), CShort(m.LParam.ToInt32() >> 16))
+        ' The row is made current once the grid has handled the click and chosen the selection.
+        If Hit.Type = DataGridViewHitTestType.RowHeader Then
+            Dim Row As DataGridViewRow = Clicked.Rows(Hit.RowIndex)
+            Clicked.BeginInvoke(Sub() MakeCurrent(Row))
+        End If
         Return False
     End Function
+    Private Shared Sub MakeCurrent(ByVal Row As DataGridViewRow)
+        Dim Grid As DataGridView = Row.DataGridView
+        If Grid Is Nothing OrElse Not Row.Selected OrElse Row Is Grid.CurrentRow Then Exit Sub
+        Dim Kept As List(Of Integer) = Grid.SelectedRows.Cast(Of DataGridViewRow).Select(Function(r) r.Index).ToList()
+        Grid.CurrentCell = Row.Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+        For Each r As DataGridViewRow In Grid.Rows
+            r.Selected = Kept.Contains(r.Index)
+        Next
+    End Sub
 End Class
 
 ''' <summary>
@@ -163,7 +180,7 @@ Public Class NewRowGrid
             Dim Item As DataRowView = TryCast(CurrentRow.DataBoundItem, DataRowView)
             ' The last row's delete has taken its item from the list, and Mono moves the current cell
             ' onto the new row, which would add a row in the middle of the delete: it goes up a row.
-            If Item Is Nothing AndAlso Not CurrentRow.IsNewRow AndAlso rowIndex = NewRowIndex Then rowIndex = CurrentRow.Index - 1
+            If Item Is Nothing AndAlso Not CurrentRow.IsNewRow AndAlso rowIndex >= 0 AndAlso rowIndex = NewRowIndex Then rowIndex = CurrentRow.Index - 1
             Dim SameRow As Boolean = rowIndex = CurrentCellAddress.Y
             Dim Target As DataRowView = If(SameRow, Item, If(rowIndex >= 0 AndAlso rowIndex < RowCount, TryCast(Rows(rowIndex).DataBoundItem, DataRowView), Nothing))
             Leaving = True

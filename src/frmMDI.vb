@@ -16,7 +16,7 @@ Public Class frmMDI
         vers = My.Application.Info.Version
         ' This replaces the caption set in the designer. The version comes from the assembly.
         Me.Text = "FLOW Backoffice  " & vers.ToString
-        If Type.GetType("Mono.Runtime") IsNot Nothing Then Application.AddMessageFilter(New GridClickFocus)
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then Application.AddMessageFilter(New GridClick)
         ' Each array starts with one element, index 0, so UBound and indexing work before any zone
         ' data is loaded.
         ReDim Polygons(0)

@@ -41,10 +41,11 @@ Public Class ExternalDataTests
                    Forms.frmMDI.DataDestinationsToolStripMenuItem.PerformClick()
                    Dim G As DataGridView = Forms.frmDataDest.Grid1
                    ' Typed into the new row: number, name, type by name, path, server, database, user, password.
+                   ' The fifth is typed without its number at first.
                    For Each D As String() In {({"1", "Files", "File Path", Folder}), ({"2", "Gone", "File Path", Folder & "-gone"}),
                                               ({"3", "Sql", "SQL Server", "", "sqlhost", "flow", "sa", "x"}),
                                               ({"4", "Access", "MS Access", "", "-", "/tmp/flow.mdb", "-", "-"}),
-                                              ({"5", "Meters", "MYSQL", "", "127.0.0.1", "flowtest", "flow", "flow"})}
+                                              ({"", "Meters", "MYSQL", "", "127.0.0.1", "flowtest", "flow", "flow"})}
                        G.CurrentCell = G.Rows(G.NewRowIndex).Cells(0)
                        Dim Row As Integer = G.CurrentCell.RowIndex
                        For Col As Integer = 0 To D.Length - 1
@@ -53,7 +54,17 @@ Public Class ExternalDataTests
                        Next
                    Next
                    Forms.frmDataDest.cmdSave.PerformClick()
+                   ' The database refuses a destination without its number, and nothing is stored.
+                   Assert.Contains("NOT NULL constraint failed: DataDestinations.DataDestNo", Messages.Last)
+                   Assert.Equal(0, Query("Select * from DataDestinations;").Rows.Count)
+                   ' The row without a number is sorted first.
+                   Ui.Type(G, 0, 0, "5")
+                   Forms.frmDataDest.cmdSave.PerformClick()
                    Assert.Equal("5 rows updated.", Messages.Last)
+                   Ui.Type(G, 4, 1, "MariaDB")
+                   Forms.frmDataDest.cmdSave.PerformClick()
+                   Assert.Equal("MariaDB", Query("Select DataDestName from DataDestinations where DataDestNo = 5;").Rows(0)(0))
+                   Messages.Clear()
                    For i As Integer = 0 To 4
                        G.CurrentCell = G.Rows(i).Cells(1)
                        Forms.frmDataDest.cmdTest.PerformClick()
@@ -64,11 +75,11 @@ Public Class ExternalDataTests
                    Assert.Equal("MYSQL", Forms.frmDataDest.Grid1.Rows(4).Cells(2).FormattedValue)
                    Forms.frmDataDest.Close()
                End Sub)
-        Assert.Equal(Folder & " found OK.", Messages(1))
-        Assert.Equal(Folder & "-gone NOT found.", Messages(2))
-        Assert.Contains("SQLOLEDB has no engine", Messages(3))
-        Assert.Contains("Jet.OLEDB.4.0 has no engine", Messages(4))
-        Assert.Equal("Database opened successfully", Messages(5))
+        Assert.Equal(Folder & " found OK.", Messages(0))
+        Assert.Equal(Folder & "-gone NOT found.", Messages(1))
+        Assert.Contains("SQLOLEDB has no engine", Messages(2))
+        Assert.Contains("Jet.OLEDB.4.0 has no engine", Messages(3))
+        Assert.Equal("Database opened successfully", Messages(4))
         ' Five rows, no empty one, each with the type chosen by name.
         Assert.Equal({"0", "0", "1", "2", "3"}, Query("Select DataDestTypeID from DataDestinations order by DataDestNo;").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
     End Sub
@@ -133,7 +144,8 @@ Public Class ExternalDataTests
                    f.cmdExecute.PerformClick()
                    Assert.Equal(1, f.Grid2.RowCount)
                    Assert.Equal(12, CInt(f.Grid2.Rows(0).Cells("Reading").Value))
-                   f.Grid1.CurrentCell = f.Grid1.Rows(0).Cells(0)
+                   ' A click on the first function's row header makes it the one tested.
+                   ClickAndPress(f.Grid1.Rows(0), "")
                    f.ParameterBox.Text = "P2,read"
                    Ui.Replies.Enqueue(Sub(Box) Ui.Click(Box, "No"))
                    f.cmdExecute.PerformClick()

@@ -203,7 +203,13 @@ Public Class NewJobsTests
     <Fact>
     Public Sub ActiveJobCardSavesTheAnswersAndStepsThroughTheSelectedJobs()
         Ui.Run(Sub()
-                   Dim G As DataGridView = OpenNewJobs(3, 2, 1)
+                   ShowMainWindow()
+                   Dim G As DataGridView = OpenNewJobs(3)
+                   ' Job 3 is current. Jobs 3 and 2 by a click and a Shift click on their row headers, then
+                   ' job 1 by a Ctrl click, which makes it current.
+                   ClickAndPress(G.Rows(2), "")
+                   ClickAndPress(G.Rows(1), "", "shift")
+                   ClickAndPress(G.Rows(0), "", "ctrl")
                    Forms.frmActiveJobCard.Show()
                    Forms.frmNewJobs.cmdActiveJobcard.PerformClick()
                    Dim Card As frmActiveJobCard = Forms.frmActiveJobCard
@@ -212,7 +218,7 @@ Public Class NewJobsTests
                        Press(Card.cmdShow)
                        Shown.Add(Card.TextBox1.Text)
                    Next
-                   Assert.Equal("1 2 3 1", String.Join(" ", Shown))
+                   Assert.Equal("1 3 2 1", String.Join(" ", Shown))
                    Dim Reading As TextBox = Card.Panel2.Controls.OfType(Of TextBox).Single(Function(b) CStr(b.Tag) = "1")
                    Dim Seal As ComboBox = Card.Panel2.Controls.OfType(Of ComboBox).Single
                    Assert.Equal("1234.5 Intact", Reading.Text & " " & Seal.Text)

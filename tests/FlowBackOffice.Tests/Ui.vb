@@ -137,10 +137,11 @@ Public Module Ui
     End Sub
 
     ''' <summary>
-    ''' Clicks a grid row's header with the real pointer and then presses Key (an xdotool key name),
-    ''' as a user does: xdotool moves the pointer and types while the message loop runs.
+    ''' Clicks a grid row's header with the real pointer, while Held (such as ctrl or shift) is held
+    ''' down, and then presses Key (xdotool key names; "" for none), as a user does: xdotool moves
+    ''' the pointer and types while the message loop runs.
     ''' </summary>
-    Public Sub ClickAndPress(ByVal Row As DataGridViewRow, ByVal Key As String)
+    Public Sub ClickAndPress(ByVal Row As DataGridViewRow, ByVal Key As String, Optional ByVal Held As String = "")
         Dim Grid As DataGridView = Row.DataGridView
         ' The user sees the grid: its window is put at the top left of a main window that fills the
         ' screen, in front of the windows that other tests left open.
@@ -151,7 +152,8 @@ Public Module Ui
         Pause(1000)
         Dim R As Rectangle = Grid.GetCellDisplayRectangle(Grid.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible).Index, Row.Index, False)
         Dim P As Point = Grid.PointToScreen(New Point(Grid.RowHeadersWidth \ 2, R.Y + R.Height \ 2))
-        Process.Start("xdotool", "mousemove " & P.X & " " & P.Y & " sleep 0.3 click 1 sleep 0.5 key " & Key)
+        Dim Click As String = If(Held = "", "click 1", "keydown " & Held & " click 1 keyup " & Held)
+        Process.Start("xdotool", "mousemove " & P.X & " " & P.Y & " sleep 0.3 " & Click & If(Key = "", "", " sleep 0.5 key " & Key))
         Pause(2500)
     End Sub
 

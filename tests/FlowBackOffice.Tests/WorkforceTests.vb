@@ -44,6 +44,7 @@ Public Class WorkforceTests
     <Fact>
     Public Sub WorkforceAddsEditsAndDeletesUsers()
         Ui.Run(Sub()
+                   ShowMainWindow()
                    Dim f As frmPersons = Forms.frmPersons
                    f.Show()
                    Try
@@ -54,8 +55,10 @@ Public Class WorkforceTests
                        Assert.Contains("Username exists!", Messages)
                        Assert.Equal(2, f.Grid1.Rows.Count)
                        Ui.Type(f.Grid1, PersonRow(f.Grid1, "bob").Index, 1, "Bob Baker")
-                       f.Grid1.CurrentCell = PersonRow(f.Grid1, "ann").Cells(1)
+                       ' A click on ann's row header makes it current, and Delete User asks about her.
+                       ClickAndPress(PersonRow(f.Grid1, "ann"), "")
                        f.cmdDelete.PerformClick()
+                       Assert.Contains("OK to delete 'ann'?", Messages)
                        Assert.Equal(1, f.Grid1.Rows.Count)
                    Finally
                        f.Close()
