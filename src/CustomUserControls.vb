@@ -164,7 +164,8 @@ End Class
 ''' item (UserAddedRow is not raised), a row is put in edit before its cell is, and the edit and
 ''' the row that is left are committed (a new row left untouched is cancelled) before the current
 ''' cell moves. Its combo columns show and store through DisplayMember and ValueMember, which Mono's
-''' combo cell ignores.
+''' combo cell ignores. Mono's Delete key takes the selected rows by their place in SelectedRows,
+''' which its move off a deleted current row clears: each selected row is deleted on its own.
 ''' </summary>
 Public Class NewRowGrid
     Inherits DataGridView
@@ -182,12 +183,14 @@ Public Class NewRowGrid
             ' onto the new row, which would add a row in the middle of the delete: it goes up a row.
             If Item Is Nothing AndAlso Not CurrentRow.IsNewRow AndAlso rowIndex >= 0 AndAlso rowIndex = NewRowIndex Then rowIndex = CurrentRow.Index - 1
             Dim SameRow As Boolean = rowIndex = CurrentCellAddress.Y
+            ' While a reset or a delete of the list moves the current cell, the rows still stand for the old list.
+            Dim Stale As Boolean = RowCount - If(NewRowIndex >= 0, 1, 0) <> CType(BindingContext(DataSource, DataMember), CurrencyManager).Count
             Dim Target As DataRowView = If(SameRow, Item, If(rowIndex >= 0 AndAlso rowIndex < RowCount, TryCast(Rows(rowIndex).DataBoundItem, DataRowView), Nothing))
             Leaving = True
             Try
                 If Not EndEdit() Then Return False
-                If Item Is Nothing OrElse SameRow Then
-                    ' No bound row was current, or the move stays in the row: nothing is committed.
+                If Item Is Nothing OrElse SameRow OrElse Stale Then
+                    ' No bound row was current, the move stays in the row, or the rows are stale: nothing is committed.
                 ElseIf Item.IsNew AndAlso Item.Row.ItemArray.All(Function(v) IsDBNull(v)) Then
                     CurrentCell = Nothing
                     Item.CancelEdit()
@@ -205,6 +208,15 @@ Public Class NewRowGrid
             rowIndex = Math.Min(rowIndex, RowCount - 1)
         End If
         Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+    End Function
+    Protected Overrides Function ProcessDataGridViewKey(ByVal e As KeyEventArgs) As Boolean
+        If Not OnMono OrElse e.KeyCode <> Keys.Delete OrElse SelectedRows.Count < 2 Then Return MyBase.ProcessDataGridViewKey(e)
+        For Each Index As Integer In SelectedRows.Cast(Of DataGridViewRow).Select(Function(r) r.Index).OrderByDescending(Function(i) i).ToList()
+            ClearSelection()
+            Rows(Index).Selected = True
+            ProcessDeleteKey(e.KeyData)
+        Next
+        Return True
     End Function
     Protected Overrides Sub OnCellBeginEdit(ByVal e As DataGridViewCellCancelEventArgs)
         ' Mono sets a value on a row that is not in edit at once, which moves it in the sort mid-edit.

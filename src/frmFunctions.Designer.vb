@@ -30,7 +30,7 @@ Partial Class frmFunctions
         Me.cmdExecute = New System.Windows.Forms.Button()
         Me.cmdAddNew = New System.Windows.Forms.Button()
         Me.SplitContainer2 = New System.Windows.Forms.SplitContainer()
-        Me.Grid1 = New System.Windows.Forms.DataGridView()
+        Me.Grid1 = New NewRowGrid()
         Me.TextBox1 = New System.Windows.Forms.TextBox()
         Me.Grid2 = New System.Windows.Forms.DataGridView()
         Me.TextBox2 = New System.Windows.Forms.TextBox()
@@ -227,7 +227,7 @@ Partial Class frmFunctions
     Friend WithEvents SplitContainer2 As System.Windows.Forms.SplitContainer
     Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
     Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
-    Friend WithEvents Grid1 As System.Windows.Forms.DataGridView
+    Friend WithEvents Grid1 As NewRowGrid
     Friend WithEvents ParameterBox As System.Windows.Forms.TextBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents cmdExecute As System.Windows.Forms.Button

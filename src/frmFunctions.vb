@@ -300,9 +300,13 @@ Public Class frmFunctions
     End Sub
 
     Private Sub Grid1_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Grid1.KeyDown
-        ' Mono's grid removes a row on the Delete key without raising UserDeletedRow, so the row is handed on here first.
-        If e.KeyCode = Keys.Delete AndAlso Grid1.SelectedRows.Count = 1 AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then
-            Grid1_UserDeletedRow(Grid1, New DataGridViewRowEventArgs(Grid1.SelectedRows(0)))
+        ' Mono's grid removes rows on the Delete key without raising UserDeletedRow, so each row is handed on here first;
+        ' a cancelled row reloads the grid, which ends the delete.
+        If e.KeyCode = Keys.Delete AndAlso Type.GetType("Mono.Runtime") IsNot Nothing Then
+            For Each Row As DataGridViewRow In Grid1.SelectedRows.Cast(Of DataGridViewRow).ToList()
+                If Row.DataGridView Is Nothing Then Exit For
+                Grid1_UserDeletedRow(Grid1, New DataGridViewRowEventArgs(Row))
+            Next
         End If
     End Sub
 

@@ -73,6 +73,10 @@ Public Class ExternalDataTests
                    ' Opened again, the screen shows the types by name.
                    Forms.frmMDI.DataDestinationsToolStripMenuItem.PerformClick()
                    Assert.Equal("MYSQL", Forms.frmDataDest.Grid1.Rows(4).Cells(2).FormattedValue)
+                   ' Rows 2 and 4, picked by a row-header click and a Ctrl+click, go with the Delete key.
+                   ClickAndPress(Forms.frmDataDest.Grid1.Rows(1), "")
+                   ClickAndPress(Forms.frmDataDest.Grid1.Rows(3), "Delete", "ctrl")
+                   Forms.frmDataDest.cmdSave.PerformClick()
                    Forms.frmDataDest.Close()
                End Sub)
         Assert.Equal(Folder & " found OK.", Messages(0))
@@ -80,8 +84,8 @@ Public Class ExternalDataTests
         Assert.Contains("SQLOLEDB has no engine", Messages(2))
         Assert.Contains("Jet.OLEDB.4.0 has no engine", Messages(3))
         Assert.Equal("Database opened successfully", Messages(4))
-        ' Five rows, no empty one, each with the type chosen by name.
-        Assert.Equal({"0", "0", "1", "2", "3"}, Query("Select DataDestTypeID from DataDestinations order by DataDestNo;").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
+        ' Of the five rows, no empty one, each with the type chosen by name, 2 and 4 are deleted.
+        Assert.Equal({"1 0", "3 1", "5 3"}, Query("Select DataDestNo, DataDestTypeID from DataDestinations order by DataDestNo;").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1)))
     End Sub
 
     <Fact>
@@ -125,7 +129,7 @@ Public Class ExternalDataTests
                    ShowMainWindow()
                    Forms.frmMDI.ExternalFunctionsToolStripMenuItem.PerformClick()
                    Dim f As frmFunctions = Forms.frmFunctions
-                   For Each Name As String In {"Reading(1)", "ReadingOf", "LogNote"}
+                   For Each Name As String In {"Reading(1)", "ReadingOf", "LogNote", "Zone1", "Zone2"}
                        Dim N As String = Name
                        Ui.Replies.Enqueue(Sub(Box)
                                               Box.Controls.OfType(Of TextBox).First.Text = N
@@ -134,7 +138,7 @@ Public Class ExternalDataTests
                        f.cmdAddNew.PerformClick()
                        Ui.Pause(100)
                    Next
-                   Assert.Equal(2, f.Grid1.RowCount)
+                   Assert.Equal(4, f.Grid1.RowCount)
                    Ui.Type(f.Grid1, 0, 1, "INSERT INTO ext12_log VALUES ('@Parameter1', '@Parameter2')")
                    Ui.Type(f.Grid1, 0, 2, "3")
                    Ui.Type(f.Grid1, 1, 1, "SELECT PremiseID, Reading FROM ext12_meters WHERE PremiseID = '@Parameter1'")
@@ -150,8 +154,12 @@ Public Class ExternalDataTests
                    Ui.Replies.Enqueue(Sub(Box) Ui.Click(Box, "No"))
                    f.cmdExecute.PerformClick()
                    Assert.Equal("Done!  Please check Company Database", Messages.Last)
-                   ' After that message, a click on the row and the Delete key.
-                   ClickAndPress(f.Grid1.Rows(0), "Delete")
+                   ' After that message, a click on the row, Ctrl+clicks on the Zones and the Delete key.
+                   f.Height = 800
+                   ClickAndPress(f.Grid1.Rows(0), "")
+                   ClickAndPress(f.Grid1.Rows(2), "", "ctrl")
+                   ClickAndPress(f.Grid1.Rows(3), "Delete", "ctrl")
+                   Assert.Equal("ReadingOf", f.Grid1.Rows.Cast(Of DataGridViewRow).Single().Cells(0).Value)
                    f.Close()
                End Sub)
         Assert.Equal("The name contains illegal characters.", Messages(0))

@@ -10,6 +10,7 @@ Public Class ProjectTests
     Public Sub ActivityDefinitionsPrerequisitesAndImportDefinition()
         Exec("INSERT INTO ImportDefs (ImportDefNo, ImportName) VALUES (2, 'Meters');")
         Ui.Run(Sub()
+                   ShowMainWindow()
                    Dim F = Forms.frmActivityDef
                    F.Show()
                    Ui.Pause()
@@ -70,6 +71,15 @@ Public Class ProjectTests
                    PressDelete(ActivityRow(G, "E"))
                    Assert.Equal("A", F.TextBox1.Text)
                    G.CurrentCell = G.Rows(0).Cells(1)
+                   Assert.Equal("A", String.Join(",", Query("SELECT ActivityCode FROM ActivityNames;").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
+                   ' Two activities picked by a row-header click and a Shift+click go with the Delete key.
+                   For Each Code As String In {"F", "G"}
+                       G.CurrentCell = G.Rows(G.NewRowIndex).Cells(0)
+                       Ui.Type(G, G.CurrentCell.RowIndex, 0, Code)
+                       Ui.Type(G, G.CurrentCell.RowIndex, 1, "Step " & Code)
+                   Next
+                   ClickAndPress(ActivityRow(G, "F"), "")
+                   ClickAndPress(ActivityRow(G, "G"), "Delete", "shift")
                    Assert.Equal("A", String.Join(",", Query("SELECT ActivityCode FROM ActivityNames;").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
                    F.Close()
                End Sub)

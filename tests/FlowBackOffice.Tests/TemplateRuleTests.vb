@@ -63,6 +63,10 @@ Public Class TemplateRuleTests
                    Ui.Press(F.GridTemplate, Keys.Enter)
                    Pick(F.GridJT, 0)
                    Assert.Equal(2, F.GridTemplate.RowCount)
+                   ' From a row past the other type's last, that type shows its renamed, unsaved header.
+                   Pick(F.GridTemplate, 1)
+                   Pick(F.GridJT, 1)
+                   Assert.Equal("Fix done", F.GridTemplate.Rows.Cast(Of DataGridViewRow).Single().Cells(2).Value)
                    F.cmdSaveJobTypes.PerformClick()
                    F.Close()
                    Assert.Equal({"1 1 Seal", "1 2 Inspec Field 2", "2 1 Fix done"}, Query("Select JobTypeID, HeaderID, InfoHeader from JobTemplates order by JobTypeID, HeaderID;").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1) & " " & r(2)))
