@@ -184,7 +184,8 @@ Public Class NewRowGrid
             If Item Is Nothing AndAlso Not CurrentRow.IsNewRow AndAlso rowIndex >= 0 AndAlso rowIndex = NewRowIndex Then rowIndex = CurrentRow.Index - 1
             Dim SameRow As Boolean = rowIndex = CurrentCellAddress.Y
             ' While a reset or a delete of the list moves the current cell, the rows still stand for the old list.
-            Dim Stale As Boolean = RowCount - If(NewRowIndex >= 0, 1, 0) <> CType(BindingContext(DataSource, DataMember), CurrencyManager).Count
+            Dim Manager As CurrencyManager = CType(BindingContext(DataSource, DataMember), CurrencyManager)
+            Dim Stale As Boolean = RowCount - If(NewRowIndex >= 0, 1, 0) <> Manager.Count
             Dim Target As DataRowView = If(SameRow, Item, If(rowIndex >= 0 AndAlso rowIndex < RowCount, TryCast(Rows(rowIndex).DataBoundItem, DataRowView), Nothing))
             Leaving = True
             Try
@@ -196,7 +197,7 @@ Public Class NewRowGrid
                     Item.CancelEdit()
                 ElseIf Item.IsNew OrElse Item.IsEdit Then
                     Item.EndEdit()
-                    CType(BindingContext(DataSource, DataMember), CurrencyManager).Refresh()
+                    Manager.Refresh()
                 End If
                 ' A committed row may have moved in the sort: the move follows the row it was aimed at.
                 For Each r As DataGridViewRow In Rows
