@@ -157,19 +157,36 @@ Public Class GridClick
 End Class
 
 ''' <summary>
+''' A grid that deletes rows with the Delete key. Mono's Delete key takes the selected rows by their
+''' place in SelectedRows, which its move off a deleted current row clears, and so ends the program:
+''' each selected row is deleted on its own.
+''' </summary>
+Public Class DeleteRowsGrid
+    Inherits DataGridView
+    Protected Shared ReadOnly OnMono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing
+    Protected Overrides Function ProcessDataGridViewKey(ByVal e As KeyEventArgs) As Boolean
+        If Not OnMono OrElse e.KeyCode <> Keys.Delete OrElse SelectedRows.Count < 2 Then Return MyBase.ProcessDataGridViewKey(e)
+        For Each Index As Integer In SelectedRows.Cast(Of DataGridViewRow).Select(Function(r) r.Index).OrderByDescending(Function(i) i).ToList()
+            ClearSelection()
+            Rows(Index).Selected = True
+            ProcessDeleteKey(e.KeyData)
+        Next
+        Return True
+    End Function
+End Class
+
+''' <summary>
 ''' The grid of a sorted DataView that adds rows through its new row. Mono's DataGridView removes
 ''' its new row while the current cell is in it, sets edited values on rows that are not in edit,
 ''' and rebuilds its rows when a committed row moves in the sort, in the middle of moving the
 ''' current cell: each ends the program. So under Mono the new row only asks the binding for a new
 ''' item (UserAddedRow is not raised), a row is put in edit before its cell is, and the edit and
 ''' the row that is left are committed (a new row left untouched is cancelled) before the current
-''' cell moves. Its combo columns show and store through DisplayMember and ValueMember, which Mono's
-''' combo cell ignores. Mono's Delete key takes the selected rows by their place in SelectedRows,
-''' which its move off a deleted current row clears: each selected row is deleted on its own.
+''' cell moves, and the current row's edit when the grid loses the focus. Its combo columns show and
+''' store through DisplayMember and ValueMember, which Mono's combo cell ignores.
 ''' </summary>
 Public Class NewRowGrid
-    Inherits DataGridView
-    Private Shared ReadOnly OnMono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing
+    Inherits DeleteRowsGrid
     Private Leaving As Boolean
     Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
         ' Mono counts hidden columns' widths when it scrolls the current cell into view, and so
@@ -210,20 +227,17 @@ Public Class NewRowGrid
         End If
         Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
     End Function
-    Protected Overrides Function ProcessDataGridViewKey(ByVal e As KeyEventArgs) As Boolean
-        If Not OnMono OrElse e.KeyCode <> Keys.Delete OrElse SelectedRows.Count < 2 Then Return MyBase.ProcessDataGridViewKey(e)
-        For Each Index As Integer In SelectedRows.Cast(Of DataGridViewRow).Select(Function(r) r.Index).OrderByDescending(Function(i) i).ToList()
-            ClearSelection()
-            Rows(Index).Selected = True
-            ProcessDeleteKey(e.KeyData)
-        Next
-        Return True
-    End Function
     Protected Overrides Sub OnCellBeginEdit(ByVal e As DataGridViewCellCancelEventArgs)
         ' Mono sets a value on a row that is not in edit at once, which moves it in the sort mid-edit.
         Dim Item As DataRowView = TryCast(Rows(e.RowIndex).DataBoundItem, DataRowView)
         If OnMono AndAlso Item IsNot Nothing Then Item.BeginEdit()
         MyBase.OnCellBeginEdit(e)
+    End Sub
+    Protected Overrides Sub OnLeave(ByVal e As EventArgs)
+        ' Mono's grid ends only the cell's edit here, while .NET's also commits the current row to its list.
+        MyBase.OnLeave(e)
+        Dim Item As DataRowView = If(OnMono AndAlso CurrentRow IsNot Nothing, TryCast(CurrentRow.DataBoundItem, DataRowView), Nothing)
+        If Item IsNot Nothing AndAlso (Item.IsNew OrElse Item.IsEdit) AndAlso Not Item.Row.ItemArray.All(Function(v) IsDBNull(v)) Then Item.EndEdit()
     End Sub
     Protected Overrides Sub OnColumnAdded(ByVal e As DataGridViewColumnEventArgs)
         If OnMono AndAlso TypeOf e.Column Is DataGridViewComboBoxColumn Then e.Column.CellTemplate = New MemberComboCell

@@ -36,7 +36,7 @@ Partial Class DialogNewExport
         Me.RadioButton2 = New System.Windows.Forms.RadioButton
         Me.RadioButton1 = New System.Windows.Forms.RadioButton
         Me.Label5 = New System.Windows.Forms.Label
-        Me.Grid2 = New System.Windows.Forms.DataGridView
+        Me.Grid2 = New DeleteRowsGrid
         Me.Grid1 = New System.Windows.Forms.DataGridView
         Me.Column1 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.Column2 = New System.Windows.Forms.DataGridViewTextBoxColumn
@@ -305,7 +305,7 @@ Partial Class DialogNewExport
     Friend WithEvents RadioButton2 As System.Windows.Forms.RadioButton
     Friend WithEvents RadioButton1 As System.Windows.Forms.RadioButton
     Friend WithEvents Label5 As System.Windows.Forms.Label
-    Friend WithEvents Grid2 As System.Windows.Forms.DataGridView
+    Friend WithEvents Grid2 As DeleteRowsGrid
     Friend WithEvents Grid1 As System.Windows.Forms.DataGridView
     Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn

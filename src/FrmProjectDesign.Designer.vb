@@ -54,7 +54,7 @@ Partial Class FrmProjectDesign
         Me.Label3 = New System.Windows.Forms.Label()
         Me.TextBoxDescript = New System.Windows.Forms.TextBox()
         Me.SplitContainer3 = New System.Windows.Forms.SplitContainer()
-        Me.GridActivities = New System.Windows.Forms.DataGridView()
+        Me.GridActivities = New DeleteRowsGrid()
         Me.Column3 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Column4 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Column5 = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -594,7 +594,7 @@ Partial Class FrmProjectDesign
     Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents cmdAddActivity As System.Windows.Forms.Button
     Friend WithEvents headerbox2 As System.Windows.Forms.TextBox
-    Friend WithEvents GridActivities As System.Windows.Forms.DataGridView
+    Friend WithEvents GridActivities As DeleteRowsGrid
     Friend WithEvents cmdNewProject As System.Windows.Forms.Button
     Friend WithEvents HeaderBox5 As System.Windows.Forms.TextBox
     Friend WithEvents TextBox1 As System.Windows.Forms.TextBox

@@ -39,7 +39,7 @@ Partial Class frmActivityDef
         Me.Label5 = New System.Windows.Forms.Label()
         Me.TextBox4 = New System.Windows.Forms.TextBox()
         Me.header3 = New System.Windows.Forms.TextBox()
-        Me.GridPreReqs = New System.Windows.Forms.DataGridView()
+        Me.GridPreReqs = New DeleteRowsGrid()
         Me.Header4 = New System.Windows.Forms.TextBox()
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
         Me.Column5 = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -312,7 +312,7 @@ Partial Class frmActivityDef
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents TextBox6 As System.Windows.Forms.TextBox
     Friend WithEvents SplitContainer2 As System.Windows.Forms.SplitContainer
-    Friend WithEvents GridPreReqs As System.Windows.Forms.DataGridView
+    Friend WithEvents GridPreReqs As DeleteRowsGrid
     Friend WithEvents Column3 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column4 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column9 As System.Windows.Forms.DataGridViewTextBoxColumn

@@ -33,7 +33,7 @@ Partial Class frmExportvb
         Me.TypeList = New System.Windows.Forms.ComboBox
         Me.cmdRefresh = New System.Windows.Forms.Button
         Me.SplitContainer2 = New System.Windows.Forms.SplitContainer
-        Me.Grid1 = New System.Windows.Forms.DataGridView
+        Me.Grid1 = New DeleteRowsGrid
         Me.Grid2 = New System.Windows.Forms.DataGridView
         Me.Column1 = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.Column2 = New System.Windows.Forms.DataGridViewCheckBoxColumn
@@ -259,7 +259,7 @@ Partial Class frmExportvb
     Friend WithEvents cmdShowJob As System.Windows.Forms.Button
     Friend WithEvents cmdBrules As System.Windows.Forms.Button
     Friend WithEvents SplitContainer2 As System.Windows.Forms.SplitContainer
-    Friend WithEvents Grid1 As System.Windows.Forms.DataGridView
+    Friend WithEvents Grid1 As DeleteRowsGrid
     Friend WithEvents HeadingBox As System.Windows.Forms.TextBox
     Friend WithEvents Grid2 As System.Windows.Forms.DataGridView
     Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn

@@ -32,14 +32,14 @@ Partial Class frmImportDefs
         Me.cmdSave = New System.Windows.Forms.Button()
         Me.cmdAddDef = New System.Windows.Forms.Button()
         Me.SplitContainer3 = New System.Windows.Forms.SplitContainer()
-        Me.Grid1 = New System.Windows.Forms.DataGridView()
+        Me.Grid1 = New DeleteRowsGrid()
         Me.TextHeader1 = New System.Windows.Forms.TextBox()
         Me.SplitContainer5 = New System.Windows.Forms.SplitContainer()
         Me.SplitContainer6 = New System.Windows.Forms.SplitContainer()
         Me.cmdTest = New System.Windows.Forms.Button()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.QueryBox = New System.Windows.Forms.TextBox()
-        Me.Grid2 = New System.Windows.Forms.DataGridView()
+        Me.Grid2 = New DeleteRowsGrid()
         Me.Column1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Column2 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Column3 = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -47,7 +47,7 @@ Partial Class frmImportDefs
         Me.Column5 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.TextHeader2 = New System.Windows.Forms.TextBox()
         Me.SplitContainer4 = New System.Windows.Forms.SplitContainer()
-        Me.Grid3 = New System.Windows.Forms.DataGridView()
+        Me.Grid3 = New DeleteRowsGrid()
         Me.TextHeader3 = New System.Windows.Forms.TextBox()
         Me.Button1 = New System.Windows.Forms.Button()
         Me.cmdMapOnly = New System.Windows.Forms.Button()
@@ -539,13 +539,13 @@ Partial Class frmImportDefs
     Friend WithEvents cmdAddDef As System.Windows.Forms.Button
     Friend WithEvents cmdSave As System.Windows.Forms.Button
     Friend WithEvents SplitContainer5 As System.Windows.Forms.SplitContainer
-    Friend WithEvents Grid2 As System.Windows.Forms.DataGridView
+    Friend WithEvents Grid2 As DeleteRowsGrid
     Friend WithEvents TextHeader2 As System.Windows.Forms.TextBox
     Friend WithEvents SplitContainer6 As System.Windows.Forms.SplitContainer
     Friend WithEvents cmdTest As System.Windows.Forms.Button
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents QueryBox As System.Windows.Forms.TextBox
-    Friend WithEvents Grid3 As System.Windows.Forms.DataGridView
+    Friend WithEvents Grid3 As DeleteRowsGrid
     Friend WithEvents FieldList As System.Windows.Forms.ComboBox
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents cmdAddField As System.Windows.Forms.Button
@@ -555,7 +555,7 @@ Partial Class frmImportDefs
     Friend WithEvents Column4 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column5 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents cmdReload As System.Windows.Forms.Button
-    Friend WithEvents Grid1 As System.Windows.Forms.DataGridView
+    Friend WithEvents Grid1 As DeleteRowsGrid
     Friend WithEvents lblSetName As System.Windows.Forms.Label
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents CmdCreate As System.Windows.Forms.Button

@@ -28,7 +28,7 @@ Partial Class frmSQL
         Me.cmdUpdate = New System.Windows.Forms.Button
         Me.Label1 = New System.Windows.Forms.Label
         Me.cmdRun = New System.Windows.Forms.Button
-        Me.Grid1 = New System.Windows.Forms.DataGridView
+        Me.Grid1 = New DeleteRowsGrid
         Me.SplitContainer1.Panel1.SuspendLayout()
         Me.SplitContainer1.Panel2.SuspendLayout()
         Me.SplitContainer1.SuspendLayout()
@@ -145,7 +145,7 @@ Partial Class frmSQL
 
     End Sub
     Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
-    Friend WithEvents Grid1 As System.Windows.Forms.DataGridView
+    Friend WithEvents Grid1 As DeleteRowsGrid
     Friend WithEvents SplitContainer2 As System.Windows.Forms.SplitContainer
     Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
     Friend WithEvents cmdUpdate As System.Windows.Forms.Button

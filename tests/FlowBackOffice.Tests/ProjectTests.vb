@@ -85,6 +85,28 @@ Public Class ProjectTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub PrerequisitesPickedWithCtrlGoWithTheDeleteKey()
+        For Each Code As String In {"A1", "A3", "A5", "A6", "A7"}
+            Exec("INSERT INTO ActivityNames (ActivityCode, ActivityName, ImportDefNo) VALUES ('" & Code & "', 'Act " & Code & "', 1);")
+            If Code <> "A5" Then Exec("INSERT INTO ActivityPrerequisites (ActivityCode, MilestoneCode) VALUES ('A5', '" & Code & "');")
+        Next
+        Ui.Run(Sub()
+                   ShowMainWindow()
+                   Forms.frmMDI.ToolActivtyDefs.PerformClick()
+                   Dim F = Forms.frmActivityDef
+                   F.GridActivities.CurrentCell = ActivityRow(F.GridActivities, "A5").Cells(1)
+                   Ui.Pause()
+                   Dim Prerequisite = Function(Code As String) F.GridPreReqs.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = Code)
+                   ' Three of A5's prerequisites, picked by a row-header click and two Ctrl+clicks, go with the Delete key.
+                   ClickAndPress(Prerequisite("A6"), "")
+                   ClickAndPress(Prerequisite("A3"), "", "ctrl")
+                   ClickAndPress(Prerequisite("A7"), "Delete", "ctrl")
+                   F.Close()
+               End Sub)
+        Assert.Equal("A1", String.Join(",", Query("SELECT MilestoneCode FROM ActivityPrerequisites;").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
+    End Sub
+
     Private Shared Function ActivityRow(ByVal G As DataGridView, ByVal Code As String) As DataGridViewRow
         Return G.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = Code)
     End Function

@@ -86,6 +86,24 @@ Public Class TemplateRuleTests
     End Sub
 
     <Fact>
+    Public Sub HeaderRenamedByKeysIsSavedAfterAClickOnAnotherJobType()
+        TwoJobTypes()
+        Exec("INSERT INTO JobTemplates (JobTypeID, HeaderID, InfoHeader, PageNo, RankNo, InputboxType) VALUES (1, 2, 'Cover', 1, 2, 'T');")
+        Ui.Run(Sub()
+                   ShowMainWindow()
+                   Forms.frmMDI.JobcardTemplatesToolStripMenuItem.PerformClick()
+                   Dim F = Forms.Form1
+                   ClickAndPress(F.GridJT.Rows(0), "")
+                   ' Cover is renamed with the keys (F2, its text replaced, Enter), then the other job type is clicked.
+                   ClickAndPress(F.GridTemplate.Rows(1), "F2 ctrl+a W i r e Return")
+                   ClickAndPress(F.GridJT.Rows(1), "")
+                   F.cmdSaveJobTypes.PerformClick()
+                   F.Close()
+               End Sub)
+        Assert.Equal("Wire", Query("Select InfoHeader from JobTemplates where JobTypeID = 1 and HeaderID = 2;").Rows(0)(0))
+    End Sub
+
+    <Fact>
     Public Sub Form1NumbersNewJobTypesHeadersAndOptions()
         Exec("INSERT INTO JobTypes (JobTypeID, JobType) VALUES (2, 'Valve');")
         Exec("INSERT INTO JobTypes (JobTypeID, JobType) VALUES (5, 'Pump');")
