@@ -145,7 +145,7 @@ Public Class GridClick
         End If
         Return False
     End Function
-    Private Shared Sub MakeCurrent(ByVal Row As DataGridViewRow)
+    Friend Shared Sub MakeCurrent(ByVal Row As DataGridViewRow)
         Dim Grid As DataGridView = Row.DataGridView
         If Grid Is Nothing OrElse Not Row.Selected OrElse Row Is Grid.CurrentRow Then Exit Sub
         Dim Kept As List(Of Integer) = Grid.SelectedRows.Cast(Of DataGridViewRow).Select(Function(r) r.Index).ToList()
@@ -159,20 +159,44 @@ End Class
 ''' <summary>
 ''' A grid that deletes rows with the Delete key. Mono's Delete key takes the selected rows by their
 ''' place in SelectedRows, which its move off a deleted current row clears, and so ends the program:
-''' each selected row is deleted on its own.
+''' each selected row is deleted on its own. Mono also moves the current cell off a deleted row, and
+''' its list's position off a row above one, onto rows that no longer stand for their items (a blank
+''' row, the new row): the rows are deleted with no current cell and the list at its first row, and
+''' then the current row, else the next row that stays, else the one before, becomes current.
 ''' </summary>
 Public Class DeleteRowsGrid
     Inherits DataGridView
     Protected Shared ReadOnly OnMono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing
     Protected Overrides Function ProcessDataGridViewKey(ByVal e As KeyEventArgs) As Boolean
-        If Not OnMono OrElse e.KeyCode <> Keys.Delete OrElse SelectedRows.Count < 2 Then Return MyBase.ProcessDataGridViewKey(e)
-        For Each Index As Integer In SelectedRows.Cast(Of DataGridViewRow).Select(Function(r) r.Index).OrderByDescending(Function(i) i).ToList()
+        Dim Doomed As List(Of Object) = SelectedRows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(AddressOf Item).ToList()
+        If Not OnMono OrElse e.KeyCode <> Keys.Delete OrElse Not AllowUserToDeleteRows OrElse Doomed.Count = 0 Then Return MyBase.ProcessDataGridViewKey(e)
+        Dim Stays As List(Of DataGridViewRow) = Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow AndAlso Not Doomed.Contains(Item(r))).ToList()
+        Dim Following As DataGridViewRow = If(CurrentRow Is Nothing, Nothing, If(Stays.FirstOrDefault(Function(r) r.Index >= CurrentRow.Index), Stays.LastOrDefault()))
+        Dim Kept As Object = If(Following Is Nothing, Nothing, Item(Following))
+        Dim Column As Integer = If(CurrentCell, Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)).ColumnIndex
+        CurrentCell = Rows(0).Cells(Column)
+        CurrentCell = Nothing
+        ' The moves may have committed rows, which builds the rows again: the rows are found by their items.
+        For Each Row As DataGridViewRow In Rows.Cast(Of DataGridViewRow).Where(Function(r) Doomed.Contains(Item(r))).OrderByDescending(Function(r) r.Index).ToList()
             ClearSelection()
-            Rows(Index).Selected = True
+            Row.Selected = True
             ProcessDeleteKey(e.KeyData)
         Next
+        Following = Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) Item(r) Is Kept)
+        If Following IsNot Nothing Then CurrentCell = Following.Cells(Column)
         Return True
     End Function
+    ''' <summary>What a row shows: its list item's data row, else the row itself.</summary>
+    Private Shared Function Item(ByVal Row As DataGridViewRow) As Object
+        Return If(TypeOf Row.DataBoundItem Is DataRowView, CType(Row.DataBoundItem, DataRowView).Row, Row)
+    End Function
+    Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
+        MyBase.OnMouseDown(e)
+        ' A MouseDown handler that starts a drag (Measure, Activity Defs) runs GridClick's move of a
+        ' row header click before Mono's grid selects the row: the row is made current here.
+        Dim Hit As HitTestInfo = HitTest(e.X, e.Y)
+        If OnMono AndAlso Hit.Type = DataGridViewHitTestType.RowHeader Then GridClick.MakeCurrent(Rows(Hit.RowIndex))
+    End Sub
 End Class
 
 ''' <summary>
@@ -217,9 +241,7 @@ Public Class NewRowGrid
                     Manager.Refresh()
                 End If
                 ' A committed row may have moved in the sort: the move follows the row it was aimed at.
-                For Each r As DataGridViewRow In Rows
-                    If Target IsNot Nothing AndAlso TypeOf r.DataBoundItem Is DataRowView AndAlso CType(r.DataBoundItem, DataRowView).Row Is Target.Row Then rowIndex = r.Index
-                Next
+                If Target IsNot Nothing AndAlso IndexOf(Target.Row) >= 0 Then rowIndex = IndexOf(Target.Row)
             Finally
                 Leaving = False
             End Try
@@ -237,8 +259,19 @@ Public Class NewRowGrid
         ' Mono's grid ends only the cell's edit here, while .NET's also commits the current row to its list.
         MyBase.OnLeave(e)
         Dim Item As DataRowView = If(OnMono AndAlso CurrentRow IsNot Nothing, TryCast(CurrentRow.DataBoundItem, DataRowView), Nothing)
-        If Item IsNot Nothing AndAlso (Item.IsNew OrElse Item.IsEdit) AndAlso Not Item.Row.ItemArray.All(Function(v) IsDBNull(v)) Then Item.EndEdit()
+        If Item Is Nothing OrElse Not (Item.IsNew OrElse Item.IsEdit) OrElse Item.Row.ItemArray.All(Function(v) IsDBNull(v)) Then Exit Sub
+        Item.EndEdit()
+        ' The rows are built again, as after a commit in a move, and the current cell follows the row.
+        CType(BindingContext(DataSource, DataMember), CurrencyManager).Refresh()
+        If IndexOf(Item.Row) >= 0 AndAlso CurrentCell IsNot Nothing Then CurrentCell = Rows(IndexOf(Item.Row)).Cells(CurrentCell.ColumnIndex)
     End Sub
+    ''' <summary>The index of the grid row that shows Row, or -1.</summary>
+    Private Function IndexOf(ByVal Row As DataRow) As Integer
+        For Each r As DataGridViewRow In Rows
+            If TypeOf r.DataBoundItem Is DataRowView AndAlso CType(r.DataBoundItem, DataRowView).Row Is Row Then Return r.Index
+        Next
+        Return -1
+    End Function
     Protected Overrides Sub OnColumnAdded(ByVal e As DataGridViewColumnEventArgs)
         If OnMono AndAlso TypeOf e.Column Is DataGridViewComboBoxColumn Then e.Column.CellTemplate = New MemberComboCell
         MyBase.OnColumnAdded(e)

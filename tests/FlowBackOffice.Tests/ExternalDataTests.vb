@@ -41,7 +41,7 @@ Public Class ExternalDataTests
                    Forms.frmMDI.DataDestinationsToolStripMenuItem.PerformClick()
                    Dim G As DataGridView = Forms.frmDataDest.Grid1
                    ' Typed into the new row: number, name, type by name, path, server, database, user, password.
-                   ' The fifth is typed without its number at first.
+                   ' The fifth is typed without its number at first, and its last cell is left by a click on Save.
                    For Each D As String() In {({"1", "Files", "File Path", Folder}), ({"2", "Gone", "File Path", Folder & "-gone"}),
                                               ({"3", "Sql", "SQL Server", "", "sqlhost", "flow", "sa", "x"}),
                                               ({"4", "Access", "MS Access", "", "-", "/tmp/flow.mdb", "-", "-"}),
@@ -50,13 +50,15 @@ Public Class ExternalDataTests
                        Dim Row As Integer = G.CurrentCell.RowIndex
                        For Col As Integer = 0 To D.Length - 1
                            If D(Col) <> "" Then Ui.Type(G, Row, Col, D(Col), Open:=True)
-                           Ui.Press(G, Keys.Tab)
+                           If D(0) <> "" OrElse Col < D.Length - 1 Then Ui.Press(G, Keys.Tab)
                        Next
                    Next
-                   Forms.frmDataDest.cmdSave.PerformClick()
+                   ClickOn(Forms.frmDataDest.cmdSave)
                    ' The database refuses a destination without its number, and nothing is stored.
                    Assert.Contains("NOT NULL constraint failed: DataDestinations.DataDestNo", Messages.Last)
                    Assert.Equal(0, Query("Select * from DataDestinations;").Rows.Count)
+                   ' The grid shows the five rows and its new row, nothing more.
+                   Assert.Equal(6, G.RowCount)
                    ' The row without a number is sorted first.
                    Ui.Type(G, 0, 0, "5")
                    Forms.frmDataDest.cmdSave.PerformClick()
@@ -202,7 +204,8 @@ Public Class ExternalDataTests
                    f.cmdTest.PerformClick()
                    Assert.Equal("2", f.lblCount.Text)
                    Assert.Equal("Pine 5", f.Grid3.Rows(1).Cells(3).Value)
-                   f.Grid1.CurrentCell = f.Grid1.Rows(1).Cells(1)
+                   ' The second definition is picked by a click on its row header.
+                   ClickAndPress(f.Grid1.Rows(1), "")
                    f.cmdTest.PerformClick()
                    Assert.Equal("3", f.lblCount.Text)
                    Assert.Equal(12, f.Grid3.Rows(2).Cells("1_Reading").Value)

@@ -143,18 +143,33 @@ Public Module Ui
     ''' </summary>
     Public Sub ClickAndPress(ByVal Row As DataGridViewRow, ByVal Key As String, Optional ByVal Held As String = "")
         Dim Grid As DataGridView = Row.DataGridView
-        ' The user sees the grid: its window is put at the top left of a main window that fills the
-        ' screen, in front of the windows that other tests left open.
-        Forms.frmMDI.SetBounds(0, 0, 1280, 1000)
-        Forms.frmMDI.BringToFront()
-        Grid.FindForm().Location = Point.Empty
-        Grid.FindForm().BringToFront()
-        Pause(1000)
+        BringUp(Grid)
         Dim R As Rectangle = Grid.GetCellDisplayRectangle(Grid.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible).Index, Row.Index, False)
         Dim P As Point = Grid.PointToScreen(New Point(Grid.RowHeadersWidth \ 2, R.Y + R.Height \ 2))
-        Dim Click As String = If(Held = "", "click 1", "keydown " & Held & " click 1 keyup " & Held)
+        ' The button is held down a moment, as a hand does.
+        Dim Click As String = If(Held = "", "", "keydown " & Held & " ") & "mousedown 1 sleep 0.1 mouseup 1" & If(Held = "", "", " keyup " & Held)
         Process.Start("xdotool", "mousemove " & P.X & " " & P.Y & " sleep 0.3 " & Click & If(Key = "", "", " sleep 0.5 key " & Key))
         Pause(2500)
+    End Sub
+
+    ''' <summary>Clicks the middle of a control (such as a button) with the real pointer, as a user does.</summary>
+    Public Sub ClickOn(ByVal Target As Control)
+        BringUp(Target)
+        Dim P As Point = Target.PointToScreen(New Point(Target.Width \ 2, Target.Height \ 2))
+        Process.Start("xdotool", "mousemove " & P.X & " " & P.Y & " sleep 0.3 click 1")
+        Pause(2500)
+    End Sub
+
+    ''' <summary>
+    ''' The user sees the control: its window is put at the top left of a main window that fills the
+    ''' screen, in front of the windows that other tests left open.
+    ''' </summary>
+    Private Sub BringUp(ByVal Target As Control)
+        Forms.frmMDI.SetBounds(0, 0, 1280, 1000)
+        Forms.frmMDI.BringToFront()
+        Target.FindForm().Location = Point.Empty
+        Target.FindForm().BringToFront()
+        Pause(1000)
     End Sub
 
     ''' <summary>
