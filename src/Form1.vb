@@ -162,6 +162,8 @@ Public Class Form1
             Next
             Dim Hw As String, JT As Integer, JY As Integer
             For JW As Integer = 0 To DSTemplates.Tables(0).Rows.Count - 1
+                ' A deleted header keeps its place in the table until the save, but not its values.
+                If DSTemplates.Tables(0).Rows(JW).RowState = DataRowState.Deleted Then Continue For
                 Hw = DSTemplates.Tables(0).Rows(JW).Item("InfoHeader")
                 For JY = 0 To UBound(InfoField)
                     If UCase(Hw) = UCase(InfoField(JY)) Then
@@ -172,10 +174,11 @@ Public Class Form1
             ' Each row is compared only with rows before it, so the first of two equal names keeps
             ' its text: "Notes", "notes" become "Notes", "notes1".
             For JW As Integer = 0 To DSTemplates.Tables(0).Rows.Count - 1
+                If DSTemplates.Tables(0).Rows(JW).RowState = DataRowState.Deleted Then Continue For
                 Hw = DSTemplates.Tables(0).Rows(JW).Item("InfoHeader")
                 JT = DSTemplates.Tables(0).Rows(JW).Item("JobTypeID")
                 For JY = 0 To JW - 1
-                    If JT = DSTemplates.Tables(0).Rows(JY).Item("JobTypeID") Then
+                    If DSTemplates.Tables(0).Rows(JY).RowState <> DataRowState.Deleted AndAlso JT = DSTemplates.Tables(0).Rows(JY).Item("JobTypeID") Then
                         If UCase(Hw) = UCase(DSTemplates.Tables(0).Rows(JY).Item("InfoHeader")) Then
                             DSTemplates.Tables(0).Rows(JW).Item("InfoHeader") = Hw & "1"
                         End If

@@ -96,11 +96,14 @@ Public Class TemplateRuleTests
                    ClickAndPress(F.GridJT.Rows(0), "")
                    ' Cover is renamed with the keys (F2, its text replaced, Enter), then the other job type is clicked.
                    ClickAndPress(F.GridTemplate.Rows(1), "F2 ctrl+a W i r e Return")
+                   ' Seal goes with the Delete key.
+                   ClickAndPress(F.GridTemplate.Rows(0), "Delete")
                    ClickAndPress(F.GridJT.Rows(1), "")
                    F.cmdSaveJobTypes.PerformClick()
                    F.Close()
                End Sub)
-        Assert.Equal("Wire", Query("Select InfoHeader from JobTemplates where JobTypeID = 1 and HeaderID = 2;").Rows(0)(0))
+        Assert.Equal({"2 Field header lines updated."}, Messages)
+        Assert.Equal("Wire", Query("Select InfoHeader from JobTemplates where JobTypeID = 1;").Rows.Cast(Of DataRow).Single()(0))
     End Sub
 
     <Fact>
