@@ -182,13 +182,17 @@ Public Class DeleteRowsGrid
             Row.Selected = True
             ProcessDeleteKey(e.KeyData)
         Next
-        Following = Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) Item(r) Is Kept)
+        Following = RowShowing(Kept)
         If Following IsNot Nothing Then CurrentCell = Following.Cells(Column)
         Return True
     End Function
     ''' <summary>What a row shows: its list item's data row, else the row itself.</summary>
     Private Shared Function Item(ByVal Row As DataGridViewRow) As Object
         Return If(TypeOf Row.DataBoundItem Is DataRowView, CType(Row.DataBoundItem, DataRowView).Row, Row)
+    End Function
+    ''' <summary>The row that shows Shown (see Item), or Nothing.</summary>
+    Protected Function RowShowing(ByVal Shown As Object) As DataGridViewRow
+        Return Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) Item(r) Is Shown)
     End Function
     Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
         MyBase.OnMouseDown(e)
@@ -241,7 +245,8 @@ Public Class NewRowGrid
                     Manager.Refresh()
                 End If
                 ' A committed row may have moved in the sort: the move follows the row it was aimed at.
-                If Target IsNot Nothing AndAlso IndexOf(Target.Row) >= 0 Then rowIndex = IndexOf(Target.Row)
+                Dim Moved As DataGridViewRow = If(Target Is Nothing, Nothing, RowShowing(Target.Row))
+                If Moved IsNot Nothing Then rowIndex = Moved.Index
             Finally
                 Leaving = False
             End Try
@@ -263,15 +268,9 @@ Public Class NewRowGrid
         Item.EndEdit()
         ' The rows are built again, as after a commit in a move, and the current cell follows the row.
         CType(BindingContext(DataSource, DataMember), CurrencyManager).Refresh()
-        If IndexOf(Item.Row) >= 0 AndAlso CurrentCell IsNot Nothing Then CurrentCell = Rows(IndexOf(Item.Row)).Cells(CurrentCell.ColumnIndex)
+        Dim Moved As DataGridViewRow = RowShowing(Item.Row)
+        If Moved IsNot Nothing AndAlso CurrentCell IsNot Nothing Then CurrentCell = Moved.Cells(CurrentCell.ColumnIndex)
     End Sub
-    ''' <summary>The index of the grid row that shows Row, or -1.</summary>
-    Private Function IndexOf(ByVal Row As DataRow) As Integer
-        For Each r As DataGridViewRow In Rows
-            If TypeOf r.DataBoundItem Is DataRowView AndAlso CType(r.DataBoundItem, DataRowView).Row Is Row Then Return r.Index
-        Next
-        Return -1
-    End Function
     Protected Overrides Sub OnColumnAdded(ByVal e As DataGridViewColumnEventArgs)
         If OnMono AndAlso TypeOf e.Column Is DataGridViewComboBoxColumn Then e.Column.CellTemplate = New MemberComboCell
         MyBase.OnColumnAdded(e)
