@@ -146,8 +146,9 @@ Public Module Ui
         BringUp(Grid)
         Dim R As Rectangle = Grid.GetCellDisplayRectangle(Grid.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Visible).Index, Row.Index, False)
         Dim P As Point = Grid.PointToScreen(New Point(Grid.RowHeadersWidth \ 2, R.Y + R.Height \ 2))
-        ' The button is held down a moment, as a hand does.
-        Dim Click As String = If(Held = "", "", "keydown " & Held & " ") & "mousedown 1 sleep 0.1 mouseup 1" & If(Held = "", "", " keyup " & Held)
+        ' The button is held down a moment, and Held a moment longer, as a hand does: Mono's drag
+        ' loop (Measure, Activity Defs) reads the keys that follow the release before the grid's selection.
+        Dim Click As String = If(Held = "", "", "keydown " & Held & " ") & "mousedown 1 sleep 0.1 mouseup 1" & If(Held = "", "", " sleep 0.3 keyup " & Held)
         Process.Start("xdotool", "mousemove " & P.X & " " & P.Y & " sleep 0.3 " & Click & If(Key = "", "", " sleep 0.5 key " & Key))
         Pause(2500)
     End Sub
