@@ -224,9 +224,6 @@ Public Class NewRowGrid
         Next
         If OnMono AndAlso Not Leaving AndAlso DataSource IsNot Nothing AndAlso CurrentRow IsNot Nothing Then
             Dim Item As DataRowView = TryCast(CurrentRow.DataBoundItem, DataRowView)
-            ' The last row's delete has taken its item from the list, and Mono moves the current cell
-            ' onto the new row, which would add a row in the middle of the delete: it goes up a row.
-            If Item Is Nothing AndAlso Not CurrentRow.IsNewRow AndAlso rowIndex >= 0 AndAlso rowIndex = NewRowIndex Then rowIndex = CurrentRow.Index - 1
             Dim SameRow As Boolean = rowIndex = CurrentCellAddress.Y
             ' While a reset or a delete of the list moves the current cell, the rows still stand for the old list.
             Dim Manager As CurrencyManager = CType(BindingContext(DataSource, DataMember), CurrencyManager)
