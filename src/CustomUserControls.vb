@@ -140,18 +140,22 @@ Public Class GridClick
         Dim Hit As DataGridView.HitTestInfo = Clicked.HitTest(CShort(m.LParam.ToInt32() And &HFFFF), CShort(m.LParam.ToInt32() >> 16))
         ' The row is made current once the grid has handled the click and chosen the selection.
         If Hit.Type = DataGridViewHitTestType.RowHeader Then
-            Dim Row As DataGridViewRow = Clicked.Rows(Hit.RowIndex)
-            Clicked.BeginInvoke(Sub() MakeCurrent(Row))
+            Dim Shown As Object = DeleteRowsGrid.Item(Clicked.Rows(Hit.RowIndex))
+            Clicked.BeginInvoke(Sub() MakeCurrent(Clicked, Shown))
         End If
         Return False
     End Function
-    Friend Shared Sub MakeCurrent(ByVal Row As DataGridViewRow)
-        Dim Grid As DataGridView = Row.DataGridView
-        If Grid Is Nothing OrElse Not Row.Selected OrElse Row Is Grid.CurrentRow Then Exit Sub
-        Dim Kept As List(Of Integer) = Grid.SelectedRows.Cast(Of DataGridViewRow).Select(Function(r) r.Index).ToList()
+    ''' <summary>
+    ''' The row that shows Shown becomes current. The move may commit an edited row that then moves
+    ''' in the sort, so the rows are found by what they show (DeleteRowsGrid.Item), not by place.
+    ''' </summary>
+    Friend Shared Sub MakeCurrent(ByVal Grid As DataGridView, ByVal Shown As Object)
+        Dim Row As DataGridViewRow = DeleteRowsGrid.RowShowing(Grid, Shown)
+        If Row Is Nothing OrElse Not Row.Selected OrElse Row Is Grid.CurrentRow Then Exit Sub
+        Dim Kept As List(Of Object) = Grid.SelectedRows.Cast(Of DataGridViewRow).Select(AddressOf DeleteRowsGrid.Item).ToList()
         Grid.CurrentCell = Row.Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
         For Each r As DataGridViewRow In Grid.Rows
-            r.Selected = Kept.Contains(r.Index)
+            r.Selected = Kept.Contains(DeleteRowsGrid.Item(r))
         Next
     End Sub
 End Class
@@ -182,24 +186,24 @@ Public Class DeleteRowsGrid
             Row.Selected = True
             ProcessDeleteKey(e.KeyData)
         Next
-        Following = RowShowing(Kept)
+        Following = RowShowing(Me, Kept)
         If Following IsNot Nothing Then CurrentCell = Following.Cells(Column)
         Return True
     End Function
     ''' <summary>What a row shows: its list item's data row, else the row itself.</summary>
-    Private Shared Function Item(ByVal Row As DataGridViewRow) As Object
+    Friend Shared Function Item(ByVal Row As DataGridViewRow) As Object
         Return If(TypeOf Row.DataBoundItem Is DataRowView, CType(Row.DataBoundItem, DataRowView).Row, Row)
     End Function
-    ''' <summary>The row that shows Shown (see Item), or Nothing.</summary>
-    Protected Function RowShowing(ByVal Shown As Object) As DataGridViewRow
-        Return Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) Item(r) Is Shown)
+    ''' <summary>The row of Grid that shows Shown (see Item), or Nothing.</summary>
+    Friend Shared Function RowShowing(ByVal Grid As DataGridView, ByVal Shown As Object) As DataGridViewRow
+        Return Grid.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) Item(r) Is Shown)
     End Function
     Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
         MyBase.OnMouseDown(e)
         ' A MouseDown handler that starts a drag (Measure, Activity Defs) runs GridClick's move of a
         ' row header click before Mono's grid selects the row: the row is made current here.
         Dim Hit As HitTestInfo = HitTest(e.X, e.Y)
-        If OnMono AndAlso Hit.Type = DataGridViewHitTestType.RowHeader Then GridClick.MakeCurrent(Rows(Hit.RowIndex))
+        If OnMono AndAlso Hit.Type = DataGridViewHitTestType.RowHeader Then GridClick.MakeCurrent(Me, Item(Rows(Hit.RowIndex)))
     End Sub
 End Class
 
@@ -242,7 +246,7 @@ Public Class NewRowGrid
                     Manager.Refresh()
                 End If
                 ' A committed row may have moved in the sort: the move follows the row it was aimed at.
-                Dim Moved As DataGridViewRow = If(Target Is Nothing, Nothing, RowShowing(Target.Row))
+                Dim Moved As DataGridViewRow = If(Target Is Nothing, Nothing, RowShowing(Me, Target.Row))
                 If Moved IsNot Nothing Then rowIndex = Moved.Index
             Finally
                 Leaving = False
@@ -265,7 +269,7 @@ Public Class NewRowGrid
         Item.EndEdit()
         ' The rows are built again, as after a commit in a move, and the current cell follows the row.
         CType(BindingContext(DataSource, DataMember), CurrencyManager).Refresh()
-        Dim Moved As DataGridViewRow = RowShowing(Item.Row)
+        Dim Moved As DataGridViewRow = RowShowing(Me, Item.Row)
         If Moved IsNot Nothing AndAlso CurrentCell IsNot Nothing Then CurrentCell = Moved.Cells(CurrentCell.ColumnIndex)
     End Sub
     Protected Overrides Sub OnColumnAdded(ByVal e As DataGridViewColumnEventArgs)

@@ -75,9 +75,12 @@ Public Class ExternalDataTests
                    ' Opened again, the screen shows the types by name.
                    Forms.frmMDI.DataDestinationsToolStripMenuItem.PerformClick()
                    Assert.Equal("MYSQL", Forms.frmDataDest.Grid1.Rows(4).Cells(2).FormattedValue)
-                   ' Rows 2 and 4, picked by a row-header click and a Ctrl+click, go with the Delete key.
-                   ClickAndPress(Forms.frmDataDest.Grid1.Rows(1), "")
-                   ClickAndPress(Forms.frmDataDest.Grid1.Rows(3), "Delete", "ctrl")
+                   ' Rows 2 and 4, picked by a row-header click and a Ctrl+click, go with the Delete key;
+                   ' row 1, renumbered 6 and left in edit, moves to the end when the first click commits it.
+                   G = Forms.frmDataDest.Grid1
+                   Ui.Type(G, 0, 0, "6", Open:=True)
+                   ClickAndPress(G.Rows(1), "")
+                   ClickAndPress(G.Rows(2), "Delete", "ctrl")
                    Forms.frmDataDest.cmdSave.PerformClick()
                    Forms.frmDataDest.Close()
                End Sub)
@@ -87,7 +90,7 @@ Public Class ExternalDataTests
         Assert.Contains("Jet.OLEDB.4.0 has no engine", Messages(3))
         Assert.Equal("Database opened successfully", Messages(4))
         ' Of the five rows, no empty one, each with the type chosen by name, 2 and 4 are deleted.
-        Assert.Equal({"1 0", "3 1", "5 3"}, Query("Select DataDestNo, DataDestTypeID from DataDestinations order by DataDestNo;").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1)))
+        Assert.Equal({"3 1", "5 3", "6 0"}, Query("Select DataDestNo, DataDestTypeID from DataDestinations order by DataDestNo;").Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1)))
     End Sub
 
     <Fact>
