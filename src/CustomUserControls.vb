@@ -172,8 +172,9 @@ Public Class DeleteRowsGrid
     Inherits DataGridView
     Protected Shared ReadOnly OnMono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing
     Protected Overrides Function ProcessDataGridViewKey(ByVal e As KeyEventArgs) As Boolean
+        If Not OnMono OrElse e.KeyCode <> Keys.Delete OrElse Not AllowUserToDeleteRows Then Return MyBase.ProcessDataGridViewKey(e)
         Dim Doomed As List(Of Object) = SelectedRows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(AddressOf Item).ToList()
-        If Not OnMono OrElse e.KeyCode <> Keys.Delete OrElse Not AllowUserToDeleteRows OrElse Doomed.Count = 0 Then Return MyBase.ProcessDataGridViewKey(e)
+        If Doomed.Count = 0 Then Return MyBase.ProcessDataGridViewKey(e)
         Dim Stays As List(Of DataGridViewRow) = Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow AndAlso Not Doomed.Contains(Item(r))).ToList()
         Dim Following As DataGridViewRow = If(CurrentRow Is Nothing, Nothing, If(Stays.FirstOrDefault(Function(r) r.Index >= CurrentRow.Index), Stays.LastOrDefault()))
         Dim Kept As Object = If(Following Is Nothing, Nothing, Item(Following))
