@@ -114,8 +114,10 @@ Module Module1
                 LineCount = DV(i)("ZoneID")
             Next
         End If
-        PolyLines(j).X1 = X1
-        PolyLines(j).Y1 = Y1
+        If j >= 0 Then
+            PolyLines(j).X1 = X1
+            PolyLines(j).Y1 = Y1
+        End If
 
         For i = 0 To UBound(PolyLines) - 1
             If PolyLines(i).X1 = PolyLines(i).X2 Then
@@ -304,6 +306,7 @@ Module Module1
         Dim p As Integer
         Dim ParameterNos() As String
         Dim tmpString As String
+        Dim Failed As Boolean
 
         ' Look for all cancelled jobs
         Try
@@ -318,6 +321,7 @@ Module Module1
                 For Row = 0 To DSOPEN.Tables(0).Rows.Count - 1
                     JobNo = DSOPEN.Tables(0).Rows(Row)("JobNo")
                     JobTypeID = DSOPEN.Tables(0).Rows(Row)("JobTypeID")
+                    Failed = False
                     If IsDBNull(DSOPEN.Tables(0).Rows(Row)("JobInfo")) Then
                         JobInfoVal = ""
                     Else
@@ -377,13 +381,17 @@ Module Module1
                                         tmpString = tmpString & "," & ParameterNos(p)
                                     Next
                                 End If
-                                ExecuteExternal(ExtFunctionName, tmpString)
-                                ExportCancelled = ExportCancelled + 1
+                                If ExecuteExternal(ExtFunctionName, tmpString) Then
+                                    ExportCancelled = ExportCancelled + 1
+                                Else
+                                    Failed = True
+                                End If
                             End If
                         Next
                     End If
-                    ' Finally update the next jobs number field with 0
-                    DSOPEN.Tables(0).Rows(Row)("NextJobNo") = 0
+                    ' Finally update the next jobs number field with 0, unless an external function
+                    ' failed: the job is then exported again next time.
+                    If Not Failed Then DSOPEN.Tables(0).Rows(Row)("NextJobNo") = 0
                 Next
                 UpdCount = gXMLdbservice.UpdateData(gGroupname, gUserName, gPassword, sSQL, DSOPEN)
             End If
@@ -585,7 +593,7 @@ Module Module1
         Dim DateNumber As Integer
         Dim sSQL As String
 
-        DateNumber = CInt(Thedate.ToOADate)
+        DateNumber = Fix(Thedate.ToOADate)
         IsHoliday = False
         DV = New DataView
         sSQL = "Select * From Holidays Where DateNumber = " & DateNumber.ToString & ";"
@@ -617,7 +625,7 @@ Module Module1
         GetSMStemplate = ""
         DV = New DataView
         sSQL = "Select SMStemplate From JobTypes Where (JobType = '" & Replace(JobType, "'", "''") & "');"
-        If OpenRSreadOnly(DV, sSQL) Then
+        If OpenRSreadOnly(DV, sSQL) AndAlso DV.Count > 0 Then
             If Not IsDBNull(DV(0)(0)) Then GetSMStemplate = DV(0)(0)
         End If
     End Function
@@ -630,7 +638,7 @@ Module Module1
         GetEmailtemplate = ""
         DV = New DataView
         sSQL = "Select Emailtemplate From JobTypes Where (JobType = '" & Replace(JobType, "'", "''") & "');"
-        If OpenRSreadOnly(DV, sSQL) Then
+        If OpenRSreadOnly(DV, sSQL) AndAlso DV.Count > 0 Then
             If Not IsDBNull(DV(0)(0)) Then GetEmailtemplate = DV(0)(0)
         End If
     End Function
@@ -804,12 +812,12 @@ Module Module1
                 sSQL = tmpstring
                 Parameters = Split(ParameterList, ",")
                 If UBound(Parameters) = 0 Then
-                    sSQL = sSQL.Replace("@Parameter1", Parameters(0))
-                    sSQL = sSQL.Replace("@Parameter", Parameters(0))
+                    sSQL = sSQL.Replace("@Parameter1", Replace(Parameters(0), "'", "''"))
+                    sSQL = sSQL.Replace("@Parameter", Replace(Parameters(0), "'", "''"))
                 Else
-                    For p = 0 To UBound(Parameters)
+                    For p = UBound(Parameters) To 0 Step -1
                         tmpstring = "@Parameter" & (p + 1).ToString
-                        sSQL = sSQL.Replace(tmpstring, Parameters(p))
+                        sSQL = sSQL.Replace(tmpstring, Replace(Parameters(p), "'", "''"))
                     Next
                 End If
                 RS.CursorType = CursorTypeEnum.adOpenForwardOnly
@@ -1057,7 +1065,7 @@ Module Module1
             gDataDestNo = DataDestNo
         End If
     End Function
-    Public Sub ExecuteExternal(ByVal FunctionName As String, ByVal ParameterList As String)
+    Public Function ExecuteExternal(ByVal FunctionName As String, ByVal ParameterList As String) As Boolean
         Dim ParamCount As Integer
         Dim DisplayOut As String
         Dim sSQL As String
@@ -1090,19 +1098,19 @@ Module Module1
                     If Trim(ParameterList) <> "" Then
                         Parameters = Split(ParameterList, ",")
                         If UBound(Parameters) = 0 Then
-                            sSQL = sSQL.Replace("@Parameter1", Parameters(0))
-                            sSQL = sSQL.Replace("@Parameter", Parameters(0))
+                            sSQL = sSQL.Replace("@Parameter1", Replace(Parameters(0), "'", "''"))
+                            sSQL = sSQL.Replace("@Parameter", Replace(Parameters(0), "'", "''"))
                         Else
 
-                            For p = 0 To UBound(Parameters)
+                            For p = UBound(Parameters) To 0 Step -1
                                 tmpstring = "@Parameter" & (p + 1).ToString
-                                sSQL = sSQL.Replace(tmpstring, Parameters(p))
+                                sSQL = sSQL.Replace(tmpstring, Replace(Parameters(p), "'", "''"))
                             Next
                         End If
                     End If
                     ConRemote.Execute(sSQL)
                 End If
-
+                ExecuteExternal = True
             Else
                 sSQL = "Cannot open the data destination for the external function " & FunctionName
                 MsgBox(sSQL)
@@ -1114,7 +1122,7 @@ Module Module1
             MsgBox(DisplayOut)
         End Try
 
-    End Sub
+    End Function
 
     Public Function TransferLabels(ByVal FromJobTypeID As Integer, ByVal NextJobTypeID As Integer, ByVal JobInfo As String) As String
         Dim InfoArr() As String
@@ -1390,12 +1398,12 @@ Module Module1
                 If Trim(ParameterList) <> "" Then
                     Parameters = Split(ParameterList, ",")
                     If UBound(Parameters) = 0 Then
-                        sSQL = sSQL.Replace("@Parameter1", Parameters(0))
-                        sSQL = sSQL.Replace("@Parameter", Parameters(0))
+                        sSQL = sSQL.Replace("@Parameter1", Replace(Parameters(0), "'", "''"))
+                        sSQL = sSQL.Replace("@Parameter", Replace(Parameters(0), "'", "''"))
                     Else
-                        For p = 0 To UBound(Parameters)
+                        For p = UBound(Parameters) To 0 Step -1
                             tmpstring = "@Parameter" & (p + 1).ToString
-                            sSQL = sSQL.Replace(tmpstring, Parameters(p))
+                            sSQL = sSQL.Replace(tmpstring, Replace(Parameters(p), "'", "''"))
                         Next
                     End If
                 End If
@@ -1521,7 +1529,7 @@ Module Module1
             Case ADODB.DataTypeEnum.adInteger
                 Return Type.GetType("System.Int32")
             Case ADODB.DataTypeEnum.adBinary
-                Return Type.GetType("System.Boolean")
+                Return Type.GetType("System.Byte[]")
             Case ADODB.DataTypeEnum.adBoolean
                 Return Type.GetType("System.Boolean")
             Case ADODB.DataTypeEnum.adDouble

@@ -71,15 +71,15 @@ Public Class frmFunctions
             Parameters = Split(ParameterBox.Text, ",")
 
             If UBound(Parameters) = 0 Then
-                SQLstring = SQLstring.Replace("@Parameter1", Parameters(0))
-                SQLstring = SQLstring.Replace("@Parameter", Parameters(0))
+                SQLstring = SQLstring.Replace("@Parameter1", Replace(Parameters(0), "'", "''"))
+                SQLstring = SQLstring.Replace("@Parameter", Replace(Parameters(0), "'", "''"))
 
             Else
 
-                For i = 0 To UBound(Parameters)
+                For i = UBound(Parameters) To 0 Step -1
 
                     PValue = "@Parameter" & (i + 1).ToString
-                    SQLstring = SQLstring.Replace(PValue, Parameters(i))
+                    SQLstring = SQLstring.Replace(PValue, Replace(Parameters(i), "'", "''"))
 
                 Next
 

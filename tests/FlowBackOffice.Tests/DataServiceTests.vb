@@ -61,6 +61,9 @@ Public Class DataServiceTests
 
     <Fact>
     Public Sub GetZoneNoFindsTheZoneAroundAPoint()
+        ' With no zone points (as the main window's start leaves the zones), no job is in a zone.
+        ReDim Polygons(0)
+        Assert.Equal(0, GetZoneNo(5, 5))
         For Each P As Integer() In {New Integer() {1, 0, 0}, New Integer() {2, 0, 10}, New Integer() {3, 10, 10}, New Integer() {4, 10, 0}}
             Exec("INSERT INTO ZonePoints (ZoneID, PointNo, Latitude, Longitude) VALUES (7, " & P(0) & ", " & P(1) & ", " & P(2) & ");")
         Next
