@@ -240,6 +240,9 @@ Public Class frmImportDefs
                         dArray = tf.ReadFields()
                     Catch Mye
                         'Catch malformed lines
+                        ' dArray still holds the line before, which the next pass adds again, so the
+                        ' row it gave on this pass is taken back.
+                        DSMeasured.Tables(0).Rows.RemoveAt(DSMeasured.Tables(0).Rows.Count - 1)
                         MsgBox("Line " & Mye.Message & " is invalid.  Skipping")
                     End Try
                 End While
@@ -284,40 +287,44 @@ Public Class frmImportDefs
                 RemoteRs.LockType = ADODB.LockTypeEnum.adLockReadOnly
                 RemoteRs.Open(TstQry, ConRemote)
 
-                MeasuredTable = New DataTable("RemoteSet")
-                For k = 0 To RemoteRs.Fields.Count - 1
-                    CtStr = k.ToString + "_" + RemoteRs.Fields(k).Name
-                    ColType = ToSystemType(RemoteRs.Fields(k).Type)
-                    ' Prefixing the index keeps column names unique when the query returns
-                    ' repeated names. SetColNo in the field mapping is this position, counted from
-                    ' 0.
-                    MeasuredTable.Columns.Add(CtStr, ColType)
-                Next
-                'Add a new fields to contain the mapped JobNo
-                CtStr = "Mapped_JobNo"
-                ColType = ToSystemType(ADODB.DataTypeEnum.adInteger)
-                MeasuredTable.Columns.Add(CtStr, ColType)
-
-                DSMeasured.Tables.Add(MeasuredTable)
-
-
-                'Copy the RemoteRS to the MeasuredDataSet
-                Do While Not RemoteRs.EOF
-                    JobsRow = DSMeasured.Tables(0).NewRow()
-
+                ' The recordset is closed however the copy below ends.
+                Try
+                    MeasuredTable = New DataTable("RemoteSet")
                     For k = 0 To RemoteRs.Fields.Count - 1
-                        ' DBNull fields are skipped, which leaves the new row's default in that
-                        ' column.
-                        If Not IsDBNull(RemoteRs.Fields(k).Value) Then
-
-                            JobsRow(k) = RemoteRs.Fields(k).Value
-                        End If
+                        CtStr = k.ToString + "_" + RemoteRs.Fields(k).Name
+                        ColType = ToSystemType(RemoteRs.Fields(k).Type)
+                        ' Prefixing the index keeps column names unique when the query returns
+                        ' repeated names. SetColNo in the field mapping is this position, counted from
+                        ' 0.
+                        MeasuredTable.Columns.Add(CtStr, ColType)
                     Next
+                    'Add a new fields to contain the mapped JobNo
+                    CtStr = "Mapped_JobNo"
+                    ColType = ToSystemType(ADODB.DataTypeEnum.adInteger)
+                    MeasuredTable.Columns.Add(CtStr, ColType)
 
-                    DSMeasured.Tables(0).Rows.Add(JobsRow)
-                    RemoteRs.MoveNext()
-                Loop
-                RemoteRs.Close()
+                    DSMeasured.Tables.Add(MeasuredTable)
+
+
+                    'Copy the RemoteRS to the MeasuredDataSet
+                    Do While Not RemoteRs.EOF
+                        JobsRow = DSMeasured.Tables(0).NewRow()
+
+                        For k = 0 To RemoteRs.Fields.Count - 1
+                            ' DBNull fields are skipped, which leaves the new row's default in that
+                            ' column.
+                            If Not IsDBNull(RemoteRs.Fields(k).Value) Then
+
+                                JobsRow(k) = RemoteRs.Fields(k).Value
+                            End If
+                        Next
+
+                        DSMeasured.Tables(0).Rows.Add(JobsRow)
+                        RemoteRs.MoveNext()
+                    Loop
+                Finally
+                    RemoteRs.Close()
+                End Try
             End If
 
             Grid3.DataSource = DSMeasured.Tables(0)
@@ -345,6 +352,9 @@ Public Class frmImportDefs
 
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            ' The file is released however the test ends.
+            If tf IsNot Nothing Then tf.Close()
         End Try
     End Sub
 
@@ -412,13 +422,17 @@ Public Class frmImportDefs
             Dv = New DataView(DSdefs.Tables(0), "", "", DataViewRowState.Deleted)
             Deleted = Dv.Count
 
-            NumRows = gXMLdbservice.UpdateData(gGroupname, gUserName, gPassword, SQLdefs, DSdefs)
-            TstStr = NumRows.ToString + " Import definitions updated."
-            MsgBox(TstStr)
-            ' AcceptChanges after a successful update stops the same rows being sent again on the
-            ' next save.
-            DSdefs.AcceptChanges()
-            TrueUpd = True
+            ' Definitions, like field mapping lines, are sent only when some are changed, added or
+            ' deleted.
+            If Changed > 0 Or Added > 0 Or Deleted > 0 Then
+                NumRows = gXMLdbservice.UpdateData(gGroupname, gUserName, gPassword, SQLdefs, DSdefs)
+                TstStr = NumRows.ToString + " Import definitions updated."
+                MsgBox(TstStr)
+                ' AcceptChanges after a successful update stops the same rows being sent again on the
+                ' next save.
+                DSdefs.AcceptChanges()
+                TrueUpd = True
+            End If
 
             Dv = New DataView(DSFields.Tables(0), "", "", DataViewRowState.ModifiedCurrent)
             Changed = Dv.Count
@@ -526,6 +540,9 @@ Public Class frmImportDefs
                 MsgBox("No measurement set loaded")
                 Exit Sub
             End If
+            ' The loaded set is mapped with its own definition's field map, whichever definition is
+            ' selected now. This local DVFields hides the form's DVFields in this method.
+            Dim DVFields As New DataView(DSFields.Tables(0), "ImportDefNo = " + LoadedSetNo.ToString, "ImportDefNo", DataViewRowState.CurrentRows)
 
             'Find the premise ID on the selected type
             For count = 0 To DVFields.Count - 1
@@ -735,6 +752,8 @@ Public Class frmImportDefs
 
     Private Sub CmdCreate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdCreate.Click
         Dim Freq As Integer = CInt(Grid1.CurrentRow.Cells("Frequency").Value)
+        ' The loaded set is imported with its own definition's frequency.
+        If DVdefs.Find(LoadedSetNo) >= 0 Then Freq = CInt(DVdefs(DVdefs.Find(LoadedSetNo))("Frequency"))
         ' Frequency codes of 100 and above are the "no cancell" variants listed in the Load
         ' handler, so they import without cancelling existing jobs.
         If Freq < 100 Then

@@ -209,6 +209,11 @@ Public Class ExternalDataTests
                    f.cmdTest.PerformClick()
                    Assert.Equal("2", f.lblCount.Text)
                    Assert.Equal("Pine 5", f.Grid3.Rows(1).Cells(3).Value)
+                   ' A malformed line is skipped, and the line before it is read once.
+                   File.WriteAllText(Path.Combine(Folder, "bad.csv"), "P1,1" & vbLf & "P2,""1""x" & vbLf & "P4,2" & vbLf)
+                   f.QueryBox.Text = "bad.csv"
+                   f.cmdTest.PerformClick()
+                   Assert.Equal("2", f.lblCount.Text)
                    ' The second definition is picked by a click on its row header.
                    ClickAndPress(f.Grid1.Rows(1), "")
                    f.cmdTest.PerformClick()
@@ -227,6 +232,7 @@ Public Class ExternalDataTests
         AddDestinations()
         Exec("INSERT INTO ImportDefs VALUES (1, 'Meters file', 1, 'meters.csv', 1);")
         Exec("INSERT INTO ImportDefFields VALUES (1, 1, 'PremiseID', 0, '');")
+        Exec("INSERT INTO ImportDefs VALUES (2, 'Other file', 1, 'meters.tsv', 1);")
         Exec("INSERT INTO Jobs (JobTypeID, JobStatus, PremiseID, ImportDefNo) VALUES (1, 'NEW', 'P1', 1);")
         Exec("INSERT INTO Jobs (JobTypeID, JobStatus, PremiseID, ImportDefNo) VALUES (1, 'NEW', 'P9', 1);")
         Exec("INSERT INTO Jobs (JobTypeID, JobStatus, PremiseID, ImportDefNo) VALUES (1, 'NEW', 'O''Neil 7', 1);")
@@ -238,6 +244,8 @@ Public Class ExternalDataTests
         Exec("INSERT INTO ExportRules (JobTypeID, ExportRuleNo, FunctionName, ParameterList) VALUES (2, -1, 'LogMissing', 'PremiseID');")
         Ui.Run(Sub()
                    Dim f As frmImportDefs = TestFirstDefinition()
+                   ' The tested set is mapped with its own field map after another definition is picked.
+                   f.Grid1.CurrentCell = f.Grid1.Rows(1).Cells(1)
                    f.cmdMapOnly.PerformClick()
                    Assert.Equal(1, f.Grid3.Rows(0).Cells("Mapped_JobNo").Value)
                    Assert.Equal("NEW", Query("Select JobStatus from Jobs where JobNo = 2;").Rows(0)(0))
