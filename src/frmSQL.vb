@@ -21,15 +21,18 @@ Public Class frmSQL
 
             Me.Grid1.Columns.Clear()
 
-            ' The match is case-insensitive and anywhere in the text, so any statement containing
-            ' SELECT, even inside a subquery, is sent as a select.
-            If UCase(sSQL).Contains("SELECT") Then
+            ' The match is case-insensitive and only at the start of the text, so a statement that
+            ' has SELECT only inside it, such as an update with a subquery, is executed.
+            If UCase(sSQL).TrimStart().StartsWith("SELECT") Then
+                ' SelectSQL is cleared with DS, so Update never sends a data set with another
+                ' statement's select.
+                SelectSQL = ""
                 DS = New DataSet
                 DS = gXMLdbservice.SelectQuery(gGroupname, gUserName, gPassword, sSQL)
 
                 Me.Grid1.DataSource = DS.Tables(0)
-                ' Set only after the grid binds, so if the query throws, DS and SelectSQL still
-                ' hold the last successful select.
+                ' Set only after the grid binds, so if the query throws, Update finds nothing to
+                ' send.
                 SelectSQL = sSQL
             Else
                 Dim r As String
