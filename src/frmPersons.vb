@@ -38,6 +38,9 @@ Public Class frmPersons
                 sSQL += " WHERE (Persons.DivisionID < 255)"
                 sSQL += " ORDER BY Persons.DivisionID, Persons.FirstName;"
                 Grid1.Columns(4).HeaderText = "Division"
+                ' The user name and password shown are the aliased PayNo and pcode.
+                Fieldnames(0) = "PayNo"
+                Fieldnames(2) = "pcode"
                 Fieldnames(4) = "LastJobNo"
                 Fieldnames(5) = "LastDate"
                 cmdAdduser.Enabled = False
@@ -112,14 +115,23 @@ Public Class frmPersons
         Dim xsql As String
         Dim newRS As DataSet
         Dim UserName As String
+        Dim Names() As String
 
         Try
             ' Username is the Access (Which we cannot change)
             UserName = Grid1.Rows(e.RowIndex).Cells(0).Value
-            xsql = "Select * From Persons Where (Username = '" & Replace(UserName, "'", "''") & "');"
+            xsql = "Select * From Persons Where (" & Fieldnames(0) & " = '" & Replace(UserName, "'", "''") & "');"
             newRS = gXMLdbservice.SelectQuery(gGroupname, gUserName, gPassword, xsql)
             If newRS.Tables(0).Rows.Count > 0 Then
-                newRS.Tables(0).Rows(0).Item(Fieldnames(e.ColumnIndex)) = Grid1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
+                If IsPowerMap And e.ColumnIndex = 1 Then
+                    ' The name shown is FirstName + ' ' + Surname: its first word goes back to
+                    ' FirstName, the rest to Surname.
+                    Names = Split(Grid1.Rows(e.RowIndex).Cells(1).Value & " ", " ", 2)
+                    newRS.Tables(0).Rows(0).Item("FirstName") = Names(0)
+                    newRS.Tables(0).Rows(0).Item("Surname") = Trim(Names(1))
+                Else
+                    newRS.Tables(0).Rows(0).Item(Fieldnames(e.ColumnIndex)) = Grid1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
+                End If
                 cnt = gXMLdbservice.UpdateData(gGroupname, gUserName, gPassword, xsql, newRS)
             Else
                 MsgBox("Row not found")
@@ -174,11 +186,12 @@ Public Class frmPersons
         Dim prompt As String
 
         prompt = ""
+        If Grid1.CurrentRow Is Nothing Then Exit Sub
         prompt = "OK to delete '" + Grid1.CurrentRow.Cells(0).Value + "'?"
         If MsgBox(prompt, MsgBoxStyle.OkCancel) = MsgBoxResult.Cancel Then Exit Sub
 
         Try
-            sRecord = "Delete * From Persons WHERE (Username = '" + Replace(Grid1.CurrentRow.Cells(0).Value & "", "'", "''") + "');"
+            sRecord = "Delete * From Persons WHERE (" & Fieldnames(0) & " = '" + Replace(Grid1.CurrentRow.Cells(0).Value & "", "'", "''") + "');"
             result = ExecuteXML(sRecord)
             MsgBox(result)
             LoadPersons()

@@ -48,6 +48,8 @@ Public Class WorkforceTests
                    Dim f As frmPersons = Forms.frmPersons
                    f.Show()
                    Try
+                       ' Delete User with no rows asks nothing.
+                       f.cmdDelete.PerformClick()
                        For Each Name As String In {"ann", "bob", "ann"}
                            Answer(Name)
                            f.cmdAdduser.PerformClick()
@@ -97,6 +99,9 @@ Public Class WorkforceTests
                        d.ComboBox1.SelectedIndex = 1
                        d.ComboBox1.SelectedIndex = 0
                        Assert.Equal("Ann Lee", d.Grid1.Rows(1).Cells(3).Value)
+                       ' A name and password edited in this mode are stored in FirstName, Surname and pcode.
+                       Ui.Type(p.Grid1, 0, 1, "Anna Lee")
+                       Ui.Type(p.Grid1, 0, 2, "4321")
                    Finally
                        IsPowerMap = False
                        p.Close()
@@ -104,6 +109,7 @@ Public Class WorkforceTests
                    End Try
                End Sub)
         Dim Rows As DataTable = Query("Select DepotID, TaskTypeID, PayNo From DepotPersons Order By DepotID, TaskTypeID;")
+        Assert.Equal({"Anna", "Lee", "4321"}, Query("Select FirstName, Surname, pcode From Persons;").Rows(0).ItemArray)
         Assert.Equal({"1 1 .", "1 2 P100", "2 1 .", "2 2 ."}, Rows.Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray)).ToArray())
     End Sub
 
