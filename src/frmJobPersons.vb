@@ -143,8 +143,9 @@ Public Class frmJobPersons
         Else
             ZoneID = CInt(AreaList.SelectedItem(0))
         End If
-        ' The new person is ranked after everyone in the current view. If three are shown, the new
-        ' rank is 4.
+        ' The view is filtered to the selected job type and area (at load it still shows job type 0),
+        ' and the new person is ranked after everyone in it. If three are shown, the new rank is 4.
+        DVMain.RowFilter = "(JobTypeID = " & JobTypeID.ToString & ") AND (ZoneID = " & ZoneID.ToString & ")"
         Rank = DVMain.Count + 1
         '   
         PersonRow = DSMain.Tables(0).NewRow

@@ -241,6 +241,22 @@ Public Class TemplateRuleTests
         Assert.Equal({"bob", 2, 3, 3}, Rows.Rows(1).ItemArray)
     End Sub
 
+    <Fact>
+    Public Sub PersonAddedRightAfterOpeningIsRankedAfterThoseOfItsJobType()
+        TwoJobTypes()
+        Exec("INSERT INTO Persons (UserName, Name) VALUES ('ann', 'Ann');")
+        Exec("INSERT INTO Zones (ZoneID, Zone) VALUES (3, 'North');")
+        Exec("INSERT INTO PersonJobTypes (UserName, JobTypeID, ZoneID, RankNo) VALUES ('bob', 1, 3, 1);")
+        Ui.Run(Sub()
+                   Dim P As New frmJobPersons
+                   P.Show()
+                   P.cmdAddPerson.PerformClick()
+                   P.cmdSave.PerformClick()
+                   P.Close()
+               End Sub)
+        Assert.Equal({"ann", 1, 3, 2}, Query("Select UserName, JobTypeID, ZoneID, RankNo from PersonJobTypes where UserName = 'ann';").Rows(0).ItemArray)
+    End Sub
+
     ''' <summary>
     ''' Answers the next dialog with Fill, posted to its own message loop so that the messages it
     ''' shows meanwhile get OK (the dialog itself is left alone); a dialog still open is cancelled.
