@@ -64,13 +64,14 @@ Public Class frmNewJobs
                 End If
             End If
             ' With "Show future jobs" unchecked, only jobs due up to the end of today are kept. On
-            ' the 10th the filter is ReqDate < the 11th, which includes any time on the 10th.
+            ' the 10th the filter is ReqDate < the 11th, which includes any time on the 10th. The
+            ' filter reads a #date# as month/day/year, whatever the machine's date format.
             If CheckReqDate.Checked = False Then
                 FilterDate = DateAdd(DateInterval.Day, 1, Today)
                 If FilterFld = "" Then
-                    FilterFld = "(ReqDate < #" & FilterDate.ToShortDateString & "#)"
+                    FilterFld = "(ReqDate < #" & FilterDate.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#)"
                 Else
-                    FilterFld = FilterFld & " AND (ReqDate < #" & FilterDate.ToShortDateString & "#)"
+                    FilterFld = FilterFld & " AND (ReqDate < #" & FilterDate.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "#)"
                 End If
             End If
             DV.RowFilter = FilterFld
@@ -721,6 +722,8 @@ ExitRoutine:
             Msg = Msg & vbNewLine & EmailM.ToString & " email Messages sent."
             MsgBox(Msg)
         Catch ex As Exception
+            ' The SMS file is released when a job's lookup or mail fails part way.
+            If sw1 IsNot Nothing Then sw1.Close()
             MsgBox(ex.Message)
 
         End Try
@@ -933,7 +936,7 @@ FinishHere:
             End If
             fieldstr = "</tr>"
             htmlstr = htmlstr & fieldstr & vbCrLf
-            If PersonsList.SelectedIndex > 1 Then
+            If PersonsList.SelectedIndex > 0 Then
                 fieldstr = "<tr>"
                 htmlstr = htmlstr & fieldstr & vbCrLf
                 fieldstr = "<td align=center><h2>" + DVpersons.Item(PersonsList.SelectedIndex)(0) + "</h2></td>"

@@ -61,6 +61,12 @@ Public Class NewJobsTests
                    F.PersonsList.SelectedIndex = 1
                    Assert.Equal("2", JobNos(G))
                    F.PersonsList.SelectedIndex = 0
+                   ' Where the day comes before the month, only jobs due by today are listed too.
+                   Dim Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+                   Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+                   F.CheckReqDate.Checked = False
+                   Threading.Thread.CurrentThread.CurrentCulture = Culture
+                   Assert.Equal("1,2,3", JobNos(G))
                    G.CurrentCell = G.Rows(0).Cells("JobNo")
                    Dim Info As DataTable = CType(F.Grid3.DataSource, DataTable)
                    Assert.Equal("Reading=1234.5 Seal=Intact", String.Join(" ", Info.Rows.Cast(Of DataRow).Select(Function(r) r("Header") & "=" & r("InfoVal"))))
