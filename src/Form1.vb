@@ -132,7 +132,7 @@ Public Class Form1
         For JT As Integer = 0 To DVTemplates.Count - 1
             If DVTemplates(JT)("JobTypeID") = JobTypeID Then
                 If DVTemplates(JT)("HeaderID") = HeaderID Then
-                    tx = DVTemplates(JT)("InfoHeader")
+                    tx = DVTemplates(JT)("InfoHeader") & ""
                     Exit For
                 End If
             End If
@@ -164,7 +164,7 @@ Public Class Form1
             For JW As Integer = 0 To DSTemplates.Tables(0).Rows.Count - 1
                 ' A deleted header keeps its place in the table until the save, but not its values.
                 If DSTemplates.Tables(0).Rows(JW).RowState = DataRowState.Deleted Then Continue For
-                Hw = DSTemplates.Tables(0).Rows(JW).Item("InfoHeader")
+                Hw = DSTemplates.Tables(0).Rows(JW).Item("InfoHeader") & ""
                 For JY = 0 To UBound(InfoField)
                     If UCase(Hw) = UCase(InfoField(JY)) Then
                         DSTemplates.Tables(0).Rows(JW).Item("InfoHeader") = Hw & "1"
@@ -175,11 +175,11 @@ Public Class Form1
             ' its text: "Notes", "notes" become "Notes", "notes1".
             For JW As Integer = 0 To DSTemplates.Tables(0).Rows.Count - 1
                 If DSTemplates.Tables(0).Rows(JW).RowState = DataRowState.Deleted Then Continue For
-                Hw = DSTemplates.Tables(0).Rows(JW).Item("InfoHeader")
+                Hw = DSTemplates.Tables(0).Rows(JW).Item("InfoHeader") & ""
                 JT = DSTemplates.Tables(0).Rows(JW).Item("JobTypeID")
                 For JY = 0 To JW - 1
                     If DSTemplates.Tables(0).Rows(JY).RowState <> DataRowState.Deleted AndAlso JT = DSTemplates.Tables(0).Rows(JY).Item("JobTypeID") Then
-                        If UCase(Hw) = UCase(DSTemplates.Tables(0).Rows(JY).Item("InfoHeader")) Then
+                        If UCase(Hw) = UCase(DSTemplates.Tables(0).Rows(JY).Item("InfoHeader") & "") Then
                             DSTemplates.Tables(0).Rows(JW).Item("InfoHeader") = Hw & "1"
                         End If
                     End If
@@ -245,7 +245,8 @@ Public Class Form1
         Dim PN As Integer
         If e.RowIndex >= 0 Then
             If e.ColumnIndex = 2 Then
-                FL = GridTemplate.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
+                ' A cleared name is DBNull in the bound cell and is read as "".
+                FL = GridTemplate.Rows(e.RowIndex).Cells(e.ColumnIndex).Value & ""
                 JN = Mid(RemoveFunnies(FL), 1, 128)
                 If JN <> FL Then
                     GridTemplate.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = JN

@@ -139,8 +139,8 @@ Public Class frmWorkDayCalender
         Dim datenumber As Integer
         Try
             ' Day labels are created 35 wide and working-day labels 20 wide, so only a day label
-            ' passes this test.
-            If sender.width > 30 Then
+            ' passes this test; the blank day labels before the 1st and after the last day do not.
+            If sender.width > 30 AndAlso sender.text <> "" Then
                 day = Val(sender.text)
                 daysoff = DateAdd(DateInterval.Day, day - 1, CurrentMonth)
                 ' LoadMonth paints only marked days LightGray, so any non-white day is taken as
