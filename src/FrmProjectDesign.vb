@@ -207,7 +207,7 @@ Public Class FrmProjectDesign
     ''' Moves ToActivity to one past FromActivity's ProjectIndex and shifts every other activity
     ''' above that index up by one, which keeps the order with ToActivity after its prerequisite.
     ''' For example, with A, B and C all at 0, SetOrder(A, B) puts B at 1 and leaves C at 0;
-    ''' SetOrder(B, C) then puts C at 2.
+    ''' SetOrder(B, C) then puts C at 2. A ToActivity already above FromActivity stays where it is.
     ''' </summary>
     Private Sub SetOrder(ByVal FromActivity As String, ByVal ToActivity As String)
         ' called by Map deliverable. NOTE: only set with previous activities. Later is fine as is.
@@ -227,6 +227,10 @@ Public Class FrmProjectDesign
         Next
 
         ' now we have the frombeam we can reorder
+        ' lowering ToActivity would put it below a prerequisite set before this one
+        For i = 0 To DVActivities.Count - 1
+            If DVActivities(i).Item("ActivityCode") = ToActivity AndAlso DVActivities(i).Item("ProjectIndex") > FromNumber Then Exit Sub
+        Next
 
         For i = 0 To DVActivities.Count - 1
             If DVActivities(i).Item("ActivityCode") = ToActivity Then

@@ -316,7 +316,8 @@ Public Class frmGantt
     End Sub
     ''' <summary>
     ''' Places ToActivity right after FromActivity and shifts everything ordered after FromActivity
-    ''' down one. Example: From at 0, To at 0 and another at 1 give To 1 and the other 2.
+    ''' down one. Example: From at 0, To at 0 and another at 1 give To 1 and the other 2. A
+    ''' ToActivity already ordered after FromActivity stays where it is.
     ''' </summary>
     Private Sub SetOrder(ByVal FromActivity As String, ByVal ToActivity As String)
         Dim locIndex As Integer = 0
@@ -327,6 +328,10 @@ Public Class frmGantt
                 locIndex = DVactivities(i).Item("ProjectIndex")
                 Exit For
             End If
+        Next
+        ' moving it up would put it before a prerequisite placed earlier
+        For i = 0 To DVactivities.Count - 1
+            If DVactivities(i).Item("ActivityCode") = ToActivity AndAlso DVactivities(i).Item("ProjectIndex") > locIndex Then Exit Sub
         Next
         For i = 0 To DVactivities.Count - 1
             If DVactivities(i).Item("ActivityCode") = ToActivity Then

@@ -130,6 +130,7 @@ Public Class ProjectTests
     <Fact>
     Public Sub ProjectDesignWithStartDateActivitiesAndGantt()
         Activities()
+        Exec("INSERT INTO ActivityPrerequisites (ActivityCode, MilestoneCode) VALUES ('C', 'D');")
         Ui.Run(Sub()
                    ShowMainWindow()
                    Forms.frmMDI.ToolProjectDesign.PerformClick()
@@ -166,6 +167,9 @@ Public Class ProjectTests
                    Assert.Contains("Invalid number", Ui.Messages)
                    Assert.Equal(4, Query("SELECT * FROM ProjectActivities WHERE ProjectNumber = " & P.TextBox1.Text & ";").Rows.Count)
                    Assert.Equal(4, P.GridActivities.RowCount - If(P.GridActivities.AllowUserToAddRows, 1, 0))
+                   ' C, which needs B and D, is listed after B.
+                   Dim Listed = P.GridActivities.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(1).Value)).ToList()
+                   Assert.True(Listed.IndexOf("B") < Listed.IndexOf("C"), String.Join(",", Listed))
                    ' Right after the work days were answered, a click on an activity and Delete take it away.
                    ClickAndPress(P.GridActivities.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "D"), "Delete")
                    Assert.Equal(3, Query("SELECT * FROM ProjectActivities;").Rows.Count)
@@ -197,6 +201,7 @@ Public Class ProjectTests
     <Fact>
     Public Sub GanttSchedulesWeekdaysAfterPrerequisites()
         Activities()
+        Exec("INSERT INTO ActivityPrerequisites (ActivityCode, MilestoneCode) VALUES ('C', 'D');")
         Exec("INSERT INTO Projects (ProjectName, PlannedStartDate, IsComplete) VALUES ('Weekend', '2030-01-05 00:00:00', 0);")
         Exec("INSERT INTO Projects (ProjectName, IsComplete) VALUES ('Empty', 0);")
         For Each A As String() In {({"A", "3"}), ({"B", "5"}), ({"C", "2"}), ({"D", "2"})}
@@ -225,6 +230,8 @@ Public Class ProjectTests
                    Assert.Equal("5-12 True", Plan("B"))
                    Assert.Equal("12-16 True", Plan("C"))
                    Assert.Equal("2-4 False", Plan("D"))
+                   ' C, which needs B and D, is drawn below B.
+                   Assert.True(V.Cast(Of DataRowView).First(Function(r) CStr(r("ActivityCode")) = "B")("ProjectIndex") < V.Cast(Of DataRowView).First(Function(r) CStr(r("ActivityCode")) = "C")("ProjectIndex"))
                    F.Close()
                End Sub)
     End Sub
