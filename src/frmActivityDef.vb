@@ -60,12 +60,13 @@ Public Class frmActivityDef
     End Sub
     ''' <summary>
     ''' Copies each prerequisite's activity name into Milestone by matching MilestoneCode against
-    ''' ActivityCode. A code with no match keeps the empty text. This leaves DVSelActivity filtered
-    ''' on the last code, until ShowActivity filters it again.
+    ''' ActivityCode. A code with no match keeps the empty text. DVSelActivity's filter is put back
+    ''' afterwards, so it stays on the activity shown.
     ''' </summary>
     Private Sub SetMilestoneCol()
         Dim Filter As String
         Dim xxx As String
+        Dim ShownFilter As String = DVSelActivity.RowFilter
         For i As Integer = 0 To DVPreReqs.Count - 1
             xxx = DVPreReqs.Item(i)("MilestoneCode")
             Filter = "ActivityCode = '" & xxx & "'"
@@ -75,6 +76,7 @@ Public Class frmActivityDef
             End If
 
         Next
+        DVSelActivity.RowFilter = ShownFilter
     End Sub
     ''' <summary>
     ''' Creates import definition 1 only when the query finds no row for it.
@@ -165,8 +167,8 @@ Public Class frmActivityDef
         UpdateActivities()
     End Sub
     ''' <summary>
-    ''' The same code filter selects the details row and the prerequisites. A null code or name
-    ''' exits before either is changed.
+    ''' The same code filter selects the details row and the prerequisites. A code with no row
+    ''' clears the details, and a null name shows blank.
     ''' </summary>
     Private Sub ShowActivity(ByVal A_Code As String)
         Dim Filter As String
@@ -174,11 +176,10 @@ Public Class frmActivityDef
         Try
             Filter = "ActivityCode = '" & A_Code & "'"
             DVSelActivity.RowFilter = Filter
-            If IsDBNull(DVSelActivity.Item(0)(1)) Then Exit Sub
-            If IsDBNull(DVSelActivity.Item(0)(0)) Then Exit Sub
+            If DVSelActivity.Count > 0 AndAlso IsDBNull(DVSelActivity.Item(0)(0)) Then Exit Sub
             If DVSelActivity.Count > 0 Then
                 TextBox1.Text = DVSelActivity.Item(0)(0)
-                TextBox2.Text = DVSelActivity.Item(0)(1)
+                TextBox2.Text = DVSelActivity.Item(0)(1).ToString
                 TextBox4.Text = DVSelActivity.Item(0)(2)
             Else
                 TextBox1.Text = ""
@@ -330,7 +331,8 @@ Public Class frmActivityDef
                             Exit For
                         End If
                     Next
-                    If Not DidDropOnAlreadyDefinedRow Then
+                    ' an activity can not wait for itself
+                    If Not DidDropOnAlreadyDefinedRow And Activity <> DidDropOnSelected Then
                         NewRow = DSPreReqs.Tables(0).NewRow
                         NewRow("ActivityCode") = DidDropOnSelected
                         NewRow("MilestoneCode") = Activity
@@ -355,8 +357,8 @@ Public Class frmActivityDef
         End If
     End Sub
     ''' <summary>
-    ''' Returns the error text instead of raising it. The select lists only the two stored columns,
-    ''' not Milestone.
+    ''' Shows and returns the error text instead of raising it. The select lists only the two stored
+    ''' columns, not Milestone.
     ''' </summary>
     Private Function SavePreReqs() As String
         Dim Rows As Integer
@@ -371,6 +373,7 @@ Public Class frmActivityDef
                 Return Rows.ToString & " rows updated."
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
             Return ex.Message
         End Try
     End Function
@@ -418,7 +421,8 @@ Public Class frmActivityDef
                             Exit For
                         End If
                     Next
-                    If Not DidDropOnAlreadyDefinedRow Then
+                    ' an activity can not wait for itself
+                    If Not DidDropOnAlreadyDefinedRow And Activity <> DidDropOnSelected Then
                         NewRow = DSPreReqs.Tables(0).NewRow
                         NewRow("ActivityCode") = DidDropOnSelected
                         NewRow("MilestoneCode") = Activity

@@ -58,6 +58,10 @@ Public Class ProjectTests
                    ' The Delete key takes the prerequisite away again, and an activity too.
                    PressDelete(F.GridPreReqs.Rows(0))
                    Assert.Equal(0, Query("SELECT * FROM ActivityPrerequisites WHERE ActivityCode = 'B';").Rows.Count)
+                   ' A prerequisite saved meanwhile by another user is refused, and the screen says so.
+                   Exec("INSERT INTO ActivityPrerequisites (ActivityCode, MilestoneCode) VALUES ('B', 'A');")
+                   Drop(F.Header4, "Activity|A|Design plan")
+                   Assert.Contains(Ui.Messages, Function(m) m.Contains("UNIQUE constraint failed"))
                    PressDelete(ActivityRow(G, "C"))
                    Assert.Equal("A,B", String.Join(",", Query("SELECT ActivityCode FROM ActivityNames ORDER BY ActivityCode;").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
                    ' The last row's delete leaves the row above it current and shown, also when the
