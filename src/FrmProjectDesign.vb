@@ -97,12 +97,13 @@ Public Class FrmProjectDesign
                 TextBox5.Text = tdate.ToShortDateString
             End If
 
-            CheckComplete.Checked = DVProjects(DVrow).Item("IsComplete")
+            If Not IsDBNull(DVProjects(DVrow).Item("IsComplete")) Then CheckComplete.Checked = DVProjects(DVrow).Item("IsComplete")
             If Not IsDBNull(DVProjects(DVrow).Item("LinkField1")) Then TextBox7.Text = DVProjects(DVrow).Item("LinkField1")
             If Not IsDBNull(DVProjects(DVrow).Item("LinkField2")) Then TextBox8.Text = DVProjects(DVrow).Item("LinkField2")
             If Not IsDBNull(DVProjects(DVrow).Item("LinkField3")) Then TextBox9.Text = DVProjects(DVrow).Item("LinkField3")
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
 
     End Sub
