@@ -607,7 +607,7 @@ Public Class frmExportvb
                             datmoved = DateAdd(DateInterval.Day, daystonew, Today)
                             newrow("ReqDate") = datmoved
                             newrow("PrevJobNo") = fromJob
-                            newrow("JobInfo") = TransferLabels(fromJobType, newtype, CStr(thisJob.Tables(0).Rows(0)("JobInfo")))
+                            newrow("JobInfo") = TransferLabels(fromJobType, newtype, thisJob.Tables(0).Rows(0)("JobInfo").ToString)
                             futureJobs.Tables(0).Rows.Add(newrow)
 
                             ExportNumber = ExportNumber + 1

@@ -86,6 +86,15 @@ Public Class CompletedJobsTests
         Assert.Equal(Today.AddDays(7), CDate(Inspection("ReqDate")).Date)
         Dim Log As DataTable = Maria("SELECT JobNo, Account FROM cj11_log ORDER BY JobNo")
         Assert.Equal({"2 A2", "3 A3", "4 A4"}, Log.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & " " & r(1).ToString).ToArray)
+        ' A completed job with no job card answers (JobInfo Null) gets its follow-up too.
+        Exec("INSERT INTO Brules VALUES (2, 1, 3, 1, 'Always', '', 0);")
+        Exec("INSERT INTO Jobs (JobTypeID, JobStatus, CompleteDate) VALUES (2, 'DONE', '2024-05-09 10:00:00');")
+        Ui.Run(Sub()
+                   Forms.frmExportvb.cmdRefresh.PerformClick()
+                   Forms.frmExportvb.cmdBrules.PerformClick()
+               End Sub)
+        Assert.Equal("1 follow-up jobs created." & vbCrLf & "0 external database updates performed.", Messages.Last)
+        Assert.Equal(7, CInt(Query("Select PrevJobNo From Jobs Where JobNo = 8;").Rows(0)(0)))
     End Sub
 
     <Fact>
