@@ -77,6 +77,7 @@ Public Class DialogNewExport
                         RuleNo = CInt(Rs.Item(0).Item(0))
                     End If
                 End If
+                If RuleNo < 0 Then RuleNo = 0
                 RuleNo += 1
             Else
                 SqlString = "Select ExportRuleNo from ExportRules WHERE (JobTypeID = " & CStr(FrJt) & ") ORDER BY ExportRuleNo;"
@@ -106,6 +107,7 @@ Public Class DialogNewExport
             Result = gXMLdbservice.InsertData(gGroupname, gUserName, gPassword, SqlString, DS)
             If Result = 0 Then
                 MsgBox("No rows were added.")
+                Exit Sub
             End If
             Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()

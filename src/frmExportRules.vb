@@ -89,10 +89,10 @@ Public Class frmExportRules
                 MsgBox(RetStr)
             Next SelNo
             Call Refreshlist()
-            ' After the reload, selects the row above the last deleted row's old position; row 0
-            ' has nothing above it.
-            If rowd > 0 Then
-                Grid1.Rows(rowd - 1).Cells(1).Selected = True
+            ' After the reload, selects the row above the last deleted row's old position, or the
+            ' last row when the shorter list ends before it; row 0 has nothing above it.
+            If rowd > 0 And Grid1.RowCount > 0 Then
+                Grid1.Rows(Math.Min(rowd, Grid1.RowCount) - 1).Cells(1).Selected = True
             End If
         Catch ex As Exception
             MsgBox(ex.Message)

@@ -409,7 +409,7 @@ Public Class TemplateRuleTests
         Assert.Equal({"a", 1, 3}, Rows.Rows(0).ItemArray)
         Assert.Equal({"b", 1, -4}, Rows.Rows(1).ItemArray)
         Assert.Equal({"c", 2, -1}, Rows.Rows(2).ItemArray)
-        ' After only rule -1, Max is -1: the new rule gets 0, which completion still runs (>= 0).
-        Assert.Equal({"d", 2, 0}, Rows.Rows(3).ItemArray)
+        ' After only rule -1 the on-completion numbers still start at 1.
+        Assert.Equal({"d", 2, 1}, Rows.Rows(3).ItemArray)
     End Sub
 End Class
