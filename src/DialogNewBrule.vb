@@ -65,6 +65,12 @@ Public Class DialogNewBrule
             SQL = SQL & ", " & Days.ToString & ");"
 
             Errmessage = ExecuteXML(SQL)
+            ' The service answers "1 OK: ..." when the rule is saved; other text is its error, and
+            ' the dialog stays open.
+            If Not Errmessage.StartsWith("1") Then
+                MsgBox(Errmessage)
+                Exit Sub
+            End If
 
             Me.DialogResult = Windows.Forms.DialogResult.OK
             Close()

@@ -342,6 +342,18 @@ Public Class TemplateRuleTests
                    Pick(D.Grid3, 0)
                    D.MethodBox.SelectedItem = "Always"
                    D.OK_Button.PerformClick()
+                   ' A rule that the server refuses leaves the dialog open, with the server's message.
+                   Exec("CREATE TRIGGER Refuse BEFORE INSERT ON Brules BEGIN SELECT RAISE(ABORT, 'refused'); END;")
+                   D = New DialogNewBrule
+                   D.Show()
+                   Pick(D.Grid1, 0)
+                   Pick(D.Grid2, 1)
+                   Pick(D.Grid3, 0)
+                   D.MethodBox.SelectedItem = "Always"
+                   D.OK_Button.PerformClick()
+                   Assert.True(D.Visible)
+                   Assert.Contains("refused", Messages.Last)
+                   D.Close()
                End Sub)
         Assert.Equal("seal", Query("Select InfoValue from Brules where FromJobTypeID = 1 and RuleNo = 6;").Rows(0)(0))
         Assert.Equal("Always", Query("Select Method from Brules where FromJobTypeID = 2 and RuleNo = 1;").Rows(0)(0))
