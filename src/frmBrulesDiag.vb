@@ -58,8 +58,9 @@ Public Class frmBrulesDiag
         Dim x, x1, x2, y1 As Integer
         Dim y As Integer
         For y = 0 To DV.Count - 1
-            x = DV(y)("Xpos")
-            y1 = DV(y)("Ypos")
+            ' Job types saved by the templates screen have no position (Null), read as 0.
+            x = Val(DV(y)("Xpos").ToString)
+            y1 = Val(DV(y)("Ypos").ToString)
             ' A coordinate under 10 on either axis counts as unset, as the format upgrade writes
             ' 1,1. The box then falls back to a grid of three columns 150 px apart and rows 100 px
             ' apart. Example: row 4 gives column 1, row 1, so it lands at (170, 150).
@@ -85,8 +86,14 @@ Public Class frmBrulesDiag
         Dim RuleCount As Integer
         Try
             If DV.Count < 1 Then Exit Sub
-            ' Rules are read again on every paint, so each Invalidate reloads them.
-            sSql = "Select * From Brules ORDER BY FromJobType, RuleNo;"
+            ' Rules are read again on every paint, so each Invalidate reloads them. Brules holds
+            ' only IDs: the job type names and the header come from JobTypes and JobTemplates.
+            sSql = "SELECT JobTypes.JobType AS FromJobType, JobTypes_1.JobType AS ToJobType, Brules.RuleNo,"
+            sSql = sSql & " JobTemplates.InfoHeader, Brules.Method, Brules.InfoValue, Brules.DelayDays"
+            sSql = sSql & " FROM ((Brules INNER JOIN JobTypes ON Brules.FromJobTypeID = JobTypes.JobTypeID)"
+            sSql = sSql & " INNER JOIN JobTypes AS JobTypes_1 ON Brules.ToJobTypeID = JobTypes_1.JobTypeID)"
+            sSql = sSql & " INNER JOIN JobTemplates ON (Brules.HeaderID = JobTemplates.HeaderID) AND (Brules.FromJobTypeID = JobTemplates.JobTypeID)"
+            sSql = sSql & " ORDER BY JobTypes.JobType, Brules.RuleNo;"
 
             If OpenRSreadOnly(rsRule, sSql) Then
                 For RuleCount = 0 To rsRule.Count - 1
@@ -267,12 +274,13 @@ Public Class frmBrulesDiag
         Dim i As Integer
         Try
             ' Positions are written back by index, which relies on box order matching DV order.
+            ' They are saved in JobTypes, where the load reads them.
             For i = 0 To DV.Count - 1
                 DV(i)("Xpos") = TaskBoxes(i).Left
                 DV(i)("Ypos") = TaskBoxes(i).Top
+                ExecuteXML("Update JobTypes Set Xpos = " & TaskBoxes(i).Left.ToString & ", Ypos = " & TaskBoxes(i).Top.ToString & " Where (JobTypeID = " & DV(i)("JobTypeID").ToString & ");")
             Next
             JobTypeDS.AcceptChanges()
-            JobTypeDS.WriteXml(JobTypesFileName)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -285,8 +293,8 @@ Public Class frmBrulesDiag
                 ' Character 9 is the first after the 8-character "TaskBox|" prefix, and Val stops
                 ' at the first non-digit.
                 Dim j As Integer = CInt(Val(Mid(mStr, 9)))
-                TaskBoxes(j).Left = e.X - (Me.Left + 20)
-                TaskBoxes(j).Top = e.Y - (Me.Top + 140)
+                ' e.X and e.Y are screen coordinates; the box goes to the drop point in the panel.
+                TaskBoxes(j).Location = Panel1.PointToClient(New Point(e.X, e.Y))
             End If
             ' Repaint so the arrows follow the moved box.
             Panel1.Invalidate()

@@ -311,6 +311,24 @@ Public Class TemplateRuleTests
                    Exec("INSERT INTO Brules (FromJobTypeID, RuleNo, ToJobTypeID, HeaderID, Method, InfoValue, DelayDays) VALUES (2, 4, 1, 1, 'Always', '', 3);")
                    B.cmdRefresh.PerformClick()
                    Assert.Equal(2, B.Grid1.RowCount)
+                   ' The diagram draws the rules; a box dropped on it stays where it was dropped, and
+                   ' Save Layout keeps that place for the next opening.
+                   Dim G As New frmBrulesDiag
+                   G.Show()
+                   Using Pic As New Bitmap(400, 400), Gr As Graphics = Graphics.FromImage(Pic)
+                       Raise(G.Panel1, "Paint", New PaintEventArgs(Gr, New Rectangle(0, 0, 400, 400)))
+                   End Using
+                   Assert.Equal("...", G.lblMsg.Text)
+                   Dim Spot As Point = G.Panel1.PointToScreen(New Point(200, 300))
+                   Raise(G.Panel1, "DragDrop", New DragEventArgs(New DataObject(DataFormats.Text, "TaskBox|0"), 0, Spot.X, Spot.Y, DragDropEffects.Copy, DragDropEffects.Copy))
+                   Assert.Equal(New Point(200, 300), G.Panel1.Controls(0).Location)
+                   G.ToolSave.PerformClick()
+                   G.Close()
+                   G = New frmBrulesDiag
+                   G.Show()
+                   Assert.Equal(New Point(200, 300), G.Panel1.Controls(0).Location)
+                   G.Close()
+                   Assert.Empty(Messages.Where(Function(m) Not m.StartsWith("1 OK")))
                    B.Close()
                End Sub)
         Assert.Equal("Cracked", Query("Select InfoValue from Brules where FromJobTypeID = 1 and RuleNo = 1;").Rows(0)(0))
