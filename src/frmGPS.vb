@@ -112,6 +112,11 @@ Public Class frmGPS
                     End If
                 End If
 
+                ' An empty field must be empty in the cached address too, or a blank or partial
+                ' address would take the position of any address that shares its other fields.
+                If H = "" Then FindString = FindString & IIf(FindString = "", "", " AND ") & "(ISNULL(StreetNo, '') = '')"
+                If Selt = "" Then FindString = FindString & IIf(FindString = "", "", " AND ") & "(ISNULL(Street, '') = '')"
+                If Suburb = "" Then FindString = FindString & IIf(FindString = "", "", " AND ") & "(ISNULL(Suburb, '') = '')"
                 gDVgeoCodes.RowFilter = FindString
                 If gDVgeoCodes.Count > 0 Then
                     DV(I).Item("latitude") = gDVgeoCodes(0).Item("latitude")
@@ -135,12 +140,15 @@ Public Class frmGPS
                     Old = Old & ",+" & re
                     Old = Old.Replace(" ", "+")
                     Old = Old.Replace("++", "+")
-                    requri = Address & Old & "&sensor=false"
+                    ' The address is escaped so that an "&" or "#" in it stays part of it; the "+"
+                    ' that stand for spaces are kept.
+                    requri = Address & Uri.EscapeDataString(Old).Replace("%2B", "+") & "&sensor=false"
                     S = WC.DownloadString(requri)
                     If S <> "" Then
 
                         FindString = """lat"" :"
                         Lat = 0
+                        Lng = 0
                         ' InStr is 1-based; the value is the text between the marker and the next
                         ' comma, and Val skips the leading space, so ' "lat" : -36.85,' gives
                         ' -36.85.
@@ -197,9 +205,8 @@ Public Class frmGPS
             MsgBox(S)
 
             ' The reload selects only jobs whose latitude is still zero, so jobs that were found
-            ' drop out of the grid.
-            SaveChanges()
-            Reload()
+            ' drop out of the grid. A failed save keeps the grid, so its positions can be saved again.
+            If SaveChanges() Then Reload()
 
             Exit Sub
         Catch ex As Exception
@@ -211,7 +218,7 @@ Public Class frmGPS
         SaveChanges()
     End Sub
 
-    Private Sub SaveChanges()
+    Private Function SaveChanges() As Boolean
         Dim SQL As String
         Dim retCode As Integer
         Try
@@ -222,10 +229,11 @@ Public Class frmGPS
             retCode = gXMLdbservice.UpdateData(gGroupname, gUserName, gPassword, SQL, DS)
             SQL = retCode.ToString & " rows updated."
             MsgBox(SQL)
+            SaveChanges = True
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
-    End Sub
+    End Function
 
     Private Sub CmdReload_Click(sender As Object, e As EventArgs) Handles CmdReload.Click
         Reload()

@@ -39,6 +39,14 @@ Public Class WorkforceTests
         Assert.Equal(-41.0, CDbl(Jobs.Rows(1)("latitude")))
         Assert.Equal(-40.5, CDbl(Jobs.Rows(3)("latitude")))
         Assert.Equal(175.5, CDbl(Jobs.Rows(3)("longitude")))
+        ' A street without a number is not given the position of a numbered address in that street.
+        Exec("INSERT INTO Jobs (Street, Suburb, latitude, longitude) VALUES ('Side Road', 'Farview', 0, 0);")
+        Ui.Run(Sub()
+                   Forms.frmGPS.Show()
+                   Forms.frmGPS.cmdGeoCode.PerformClick()
+                   Forms.frmGPS.Close()
+               End Sub)
+        Assert.Equal(0.0, CDbl(Query("Select latitude From Jobs Where JobNo = 5;").Rows(0)(0)))
     End Sub
 
     <Fact>
