@@ -41,7 +41,7 @@ Public Class frmPrintXML
         Me.Height = 1300
     End Sub
 
-    Public Sub LoadLetter(ByVal JobNo As Integer, ByVal Toscreen As Boolean)
+    Public Function LoadLetter(ByVal JobNo As Integer, ByVal Toscreen As Boolean) As Boolean
         Try
             Dim strSQL As String
             Dim TypeID As Integer
@@ -76,12 +76,13 @@ Public Class frmPrintXML
             If Toscreen = True Then
                 ShowLetter()
             End If
+            LoadLetter = True
 
         Catch ex As Exception
             ShowText(XMLtemplate)
             MsgBox(ex.Message)
         End Try
-    End Sub
+    End Function
 
 #Region "Load XML for Scrren or Print"
 
@@ -142,16 +143,18 @@ Public Class frmPrintXML
 
                 Dim printFont As Font
                 If FontBold = True Then
-                    printFont = New Font(System.Drawing.FontFamily.Families.Any, FontSize, FontStyle.Bold, GraphicsUnit.Pixel)
+                    printFont = New Font("Arial", FontSize, FontStyle.Bold, GraphicsUnit.Pixel)
                 Else
-                    printFont = New Font(System.Drawing.FontFamily.Families.Any, FontSize, FontStyle.Regular, GraphicsUnit.Pixel)
+                    printFont = New Font("Arial", FontSize, FontStyle.Regular, GraphicsUnit.Pixel)
                 End If
 
                 If strWidth > 1 Then
                     GR.DrawString(strLine, printFont, Brushes.Black, rectf)
                 Else : GR.DrawString(strLine, printFont, Brushes.Black, XPos, yPos)
                 End If
+                printFont.Dispose()
             Next
+            GR.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -203,15 +206,16 @@ Public Class frmPrintXML
 
                 Dim printFont As Font
                 If FontBold = True Then
-                    printFont = New Font(System.Drawing.FontFamily.Families.Any, FontSize, FontStyle.Bold, GraphicsUnit.Pixel)
+                    printFont = New Font("Arial", FontSize, FontStyle.Bold, GraphicsUnit.Pixel)
                 Else
-                    printFont = New Font(System.Drawing.FontFamily.Families.Any, FontSize, FontStyle.Regular, GraphicsUnit.Pixel)
+                    printFont = New Font("Arial", FontSize, FontStyle.Regular, GraphicsUnit.Pixel)
                 End If
 
                 If strWidth > 1 Then
                     ev.Graphics.DrawString(strLine, printFont, Brushes.Black, rectf)
                 Else : ev.Graphics.DrawString(strLine, printFont, Brushes.Black, XPos, yPos)
                 End If
+                printFont.Dispose()
             Next
 
             retval = True
@@ -286,9 +290,8 @@ Public Class frmPrintXML
         If (PageNo Mod 2) = 0 Then
 
             LblJobCardNo.Text = JobList(JobListIndex).ToString
-            LoadLetter(JobList(JobListIndex), False)
-
-            If PrintLetter(ev) = True Then
+            ' A letter whose job or template failed to load is not drawn with the previous one's.
+            If LoadLetter(JobList(JobListIndex), False) AndAlso PrintLetter(ev) = True Then
                 PrintCount = PrintCount + 1
             End If
 
@@ -393,6 +396,7 @@ Public Class frmPrintXML
             GR = Panel1.CreateGraphics
             GR.Clear(Color.White)
             GR.DrawString(Msg, printFont, Brushes.Black, rectf)
+            GR.Dispose() : printFont.Dispose()
         Catch ex As Exception
         End Try
     End Sub
