@@ -77,8 +77,9 @@ Public Class PicControl
 
         If Count > 0 Then
             ' Must read Item before RemoveAt, since Item looks the box up in the list. Only the
-            ' last added box is removed; an empty list does nothing.
+            ' last added box is removed, and disposed; an empty list does nothing.
             HostPanel.Controls.Remove(Item(Count - 1))
+            Item(Count - 1).Dispose()
             List.RemoveAt(Count - 1)
         End If
 

@@ -35,10 +35,10 @@ Public Class frmHTMLview
         Dim surl As String
 
         If IsActive Then
-            surl = My.Settings.WebSite & "/Jobcard.aspx?workgroup=" & gGroupname & "&JobNo=" & JobNo.ToString
+            surl = My.Settings.WebSite & "/Jobcard.aspx?workgroup=" & Uri.EscapeDataString(gGroupname) & "&JobNo=" & JobNo.ToString
         Else
 
-            surl = My.Settings.WebSite & "/ViewJob.aspx?workgroup=" & gGroupname & "&JobNo=" & JobNo.ToString
+            surl = My.Settings.WebSite & "/ViewJob.aspx?workgroup=" & Uri.EscapeDataString(gGroupname) & "&JobNo=" & JobNo.ToString
         End If
 
         Me.WebBrowser1.Navigate(surl)

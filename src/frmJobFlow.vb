@@ -37,6 +37,10 @@ Public Class frmJobFlow
             MsgBox(ex.Message)
         End Try
     End Sub
+    Private Sub frmJobFlow_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+        ' The fonts belong to this form alone.
+        Font1.Dispose() : Font2.Dispose() : Font3.Dispose() : Font4.Dispose() : Font5.Dispose()
+    End Sub
     Private Sub showRules(ByVal e As System.Windows.Forms.PaintEventArgs)
         Dim FromPage As Integer
         Dim i As Integer
