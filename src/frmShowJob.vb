@@ -82,7 +82,7 @@ Public Class frmShowJob
             SQL = "Select JobTypes.JobType, Jobs.* From Jobs INNER JOIN JobTypes ON Jobs.JobTypeID = JobTypes.JobTypeID Where JobNo = " + JobNo.ToString + ";"
             If OpenRSreadOnly(JobInfoDV, SQL) = True Then
                 TheText = JobInfoDV(0).Item("JobType")
-                MySize = gfx.MeasureString(TheText, Font5)
+                MySize = gfx.MeasureString(TheText, Font4)
                 TextHeight = 74
                 ' Centres the text in the 550-wide frame that starts at x=20; a width of 150 gives
                 ' 20 + 200 = 220.
@@ -304,10 +304,11 @@ Public Class frmShowJob
                             If Headers.Count > 0 Then CurrentItemTitle = Headers(0)("InfoHeader")
                             CurrentItemValue = Mid(LineDividers(x), EqualsPosn + 1)
                             ' Even indexes go to the left column and odd ones to the right. The
-                            ' row only advances after a right-column item.
+                            ' row advances after a right-column item, or after the last entry.
                             If x Mod 2 = 0 Then ' first column
                                 gfx.DrawString(CurrentItemTitle, Font3, DispBrush, 30, TextHeight + 2)
                                 Txthgt1 = WrapString(gfx, CurrentItemValue, Font2, 125, TextHeight, 170)
+                                If x = UBound(LineDividers) - 1 Then TextHeight = TextHeight + Txthgt1
 
                             Else  ' go to second column
                                 gfx.DrawString(CurrentItemTitle, Font3, DispBrush, 300, TextHeight + 2)
@@ -353,7 +354,7 @@ Public Class frmShowJob
         TheText = "www.company.example"
         g.DrawString(TheText, Font1, DispBrush, 25, 87)
         TheText = GetWorkGroupDefault("Company")
-        Dim MySize As SizeF = g.MeasureString(TheText, Font5)
+        Dim MySize As SizeF = g.MeasureString(TheText, Font4)
         Dim TopYval As Short = 20
         Dim XpadL As Short = 20 + (550 - MySize.Width) / 2
         g.DrawString(TheText, Font4, DispBrush, XpadL, TopYval)
@@ -419,8 +420,10 @@ Public Class frmShowJob
     End Function
     '---------------------------------------------------------------------------
     Private Sub Panel1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel1.Paint
-        ' The card is built only once; after that Panel1 shows the stored bitmap.
-        If BackPicDone = True Then
+        ' The card is built only once, and not before it has a job number (ShowJobCard draws
+        ' nothing then, and a new background would repaint the panel again); after that Panel1
+        ' shows the stored bitmap.
+        If BackPicDone = True Or JobNo < 1 Then
             Exit Sub
         End If
         ' This first pass is drawn straight to the screen, and it sets MaxHeight, which the bitmap
@@ -431,6 +434,7 @@ Public Class frmShowJob
         Dim g As Graphics = Graphics.FromImage(BackPic)
         ' The second pass repeats the queries and drawing into the bitmap.
         Call ShowJobCard(g)     ' paint job card to background image
+        g.Dispose()
         Panel1.BackgroundImage = BackPic  ' change background image after painting directly
         ' Label1 sits at the bottom of the card so that Panel1's AutoScroll range covers the whole
         ' card.
@@ -446,9 +450,12 @@ Public Class frmShowJob
                 ' The item is the name exactly as Dir returned it.
                 Dim sFileName As String = CStr(ListBox1.SelectedItem)
                 FileName = sFileName
-                ' Image.FromFile keeps the file open for as long as the image is alive. If loading
-                ' fails, the exception is swallowed and the previous picture stays.
+                ' Image.FromFile keeps the file open for as long as the image is alive, so the
+                ' previous picture is disposed once replaced. If loading fails, the exception is
+                ' swallowed and the previous picture stays.
+                Dim OldImage As Image = PictureBox1.Image
                 PictureBox1.Image = Image.FromFile(FileName)
+                If OldImage IsNot Nothing Then OldImage.Dispose()
             Else
                 PictureBox1.Image = Nothing
             End If
@@ -465,6 +472,13 @@ Public Class frmShowJob
         frmHTMLview.BringToFront()
         frmHTMLview.LoadJobCard(JobNo, False)
 
+    End Sub
+
+    Private Sub frmShowJob_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+        ' The fonts, pens and card bitmap belong to this form alone.
+        Font1.Dispose() : Font2.Dispose() : Font3.Dispose() : Font4.Dispose() : Font5.Dispose()
+        Gpen.Dispose() : Bpen.Dispose() : Rpen.Dispose()
+        If BackPic IsNot Nothing Then BackPic.Dispose()
     End Sub
 
     Private Sub ToolPrevJob_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolPrevJob.Click

@@ -200,6 +200,14 @@ Public Class CompletedJobsTests
                    Exec("UPDATE JobTemplates SET InfoHeader = 'Register' WHERE JobTypeID = 1 AND HeaderID = 1;")
                    Assert.NotEqual(Drawn, CardOf(f, 0))
                    Assert.Empty(Messages)
+                   ' A card with job number 0 paints without making a new background on every paint.
+                   Dim Blank As New frmShowJob With {.MdiParent = Forms.frmMDI}
+                   Blank.Show()
+                   Ui.Pause()
+                   Dim Shown As Image = Blank.Panel1.BackgroundImage
+                   Ui.Pause()
+                   Assert.Same(Shown, Blank.Panel1.BackgroundImage)
+                   Blank.Close()
                End Sub)
     End Sub
 End Class
