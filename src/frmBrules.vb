@@ -86,9 +86,9 @@ Public Class frmBrules
 
             Refreshlist()
 
-            ' Selects the row just above the last deleted row's old position; nothing is selected
-            ' when that was row 0.
-            If intDeleteRow > 0 Then Me.Grid1.Rows(intDeleteRow - 1).Cells(0).Selected = True
+            ' Selects the row just above the last deleted row's old position, or the last row when
+            ' the shorter list ends before it; nothing is selected when that was row 0.
+            If intDeleteRow > 0 And Me.Grid1.RowCount > 0 Then Me.Grid1.Rows(Math.Min(intDeleteRow, Me.Grid1.RowCount) - 1).Cells(0).Selected = True
 
         Catch ex As Exception
             MsgBox(ex.Message)

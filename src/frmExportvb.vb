@@ -574,8 +574,7 @@ Public Class frmExportvb
                                         Next
                                     End If
                                     ' Need to send values beginning with a '(' non-bracketed
-                                    ExecuteExternal(ExportFunction, ExportParams)
-                                    ExportTotal = ExportTotal + 1
+                                    If ExecuteExternal(ExportFunction, ExportParams) Then ExportTotal = ExportTotal + 1
                                 End If
                             Next
                         End If
