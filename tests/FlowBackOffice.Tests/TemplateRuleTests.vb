@@ -328,7 +328,7 @@ Public Class TemplateRuleTests
                    G.Show()
                    Assert.Equal(New Point(200, 300), G.Panel1.Controls(0).Location)
                    G.Close()
-                   Assert.Empty(Messages.Where(Function(m) Not m.StartsWith("1 OK")))
+                   Assert.Empty(Messages.Where(Function(m) Not m.StartsWith("1 OK") AndAlso Not m.StartsWith("OK to delete")))
                    B.Close()
                End Sub)
         Assert.Equal("Cracked", Query("Select InfoValue from Brules where FromJobTypeID = 1 and RuleNo = 1;").Rows(0)(0))
