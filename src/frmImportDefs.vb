@@ -414,6 +414,10 @@ Public Class frmImportDefs
             Dim TrueUpd As Boolean
             Dim Numrows As String
             TrueUpd = False
+            ' A row still in edit (a cell typed and its row not left) is ended, so its change is
+            ' counted and sent.
+            Me.BindingContext(DVdefs).EndCurrentEdit()
+            Me.BindingContext(DVFields).EndCurrentEdit()
 
             Dv = New DataView(DSdefs.Tables(0), "", "", DataViewRowState.ModifiedCurrent)
             Changed = Dv.Count

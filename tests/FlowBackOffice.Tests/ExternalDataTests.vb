@@ -192,6 +192,9 @@ Public Class ExternalDataTests
                    Defs(1)("Query") = "SELECT PremiseID, Reading FROM ext12_meters ORDER BY PremiseID"
                    f.cmdSave.PerformClick()
                    f.cmdReload.PerformClick()
+                   ' A name typed and saved before its row is left is saved.
+                   Ui.Type(f.Grid1, 0, 1, "Meters file")
+                   f.cmdSave.PerformClick()
                    f.Grid1.CurrentCell = f.Grid1.Rows(0).Cells(1)
                    f.FieldList.SelectedItem = "PremiseID"
                    f.cmdAddField.PerformClick()
@@ -225,6 +228,7 @@ Public Class ExternalDataTests
                End Sub)
         Assert.Equal("No Query specified", Messages.Last)
         Assert.Equal("PremiseID", Query("Select JobsFieldName from ImportDefFields where ImportDefNo = 1;").Rows.Cast(Of DataRow).Single()(0))
+        Assert.Equal("Meters file", Query("Select ImportName from ImportDefs where ImportDefNo = 1;").Rows(0)(0))
     End Sub
 
     <Fact>
