@@ -278,8 +278,8 @@ Public Class frmBrulesDiag
             For i = 0 To DV.Count - 1
                 DV(i)("Xpos") = TaskBoxes(i).Left
                 DV(i)("Ypos") = TaskBoxes(i).Top
-                ExecuteXML("Update JobTypes Set Xpos = " & TaskBoxes(i).Left.ToString & ", Ypos = " & TaskBoxes(i).Top.ToString & " Where (JobTypeID = " & DV(i)("JobTypeID").ToString & ");")
             Next
+            gXMLdbservice.UpdateData(gGroupname, gUserName, gPassword, "Select * from JobTypes;", JobTypeDS)
             JobTypeDS.AcceptChanges()
         Catch ex As Exception
             MsgBox(ex.Message)
