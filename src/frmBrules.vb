@@ -1,4 +1,15 @@
 Public Class frmBrules
+    ''' <summary>
+    ''' The rules with their job type names and header, before the ORDER BY, for this list and the
+    ''' rules diagram. Inner joins list only rules whose from and to job types and header template
+    ''' all exist; a rule missing any of them is not shown.
+    ''' </summary>
+    Friend Const RulesSQL As String = "SELECT Brules.FromJobTypeID, Brules.RuleNo, JobTypes.JobType AS FromJobType," &
+        " JobTypes_1.JobType AS ToJobType, JobTemplates.InfoHeader, Brules.InfoValue," &
+        " Brules.Method, Brules.DelayDays" &
+        " FROM ((Brules INNER JOIN JobTypes ON Brules.FromJobTypeID = JobTypes.JobTypeID)" &
+        " INNER JOIN JobTypes AS JobTypes_1 ON Brules.ToJobTypeID = JobTypes_1.JobTypeID)" &
+        " INNER JOIN JobTemplates ON (Brules.HeaderID = JobTemplates.HeaderID) AND (Brules.FromJobTypeID = JobTemplates.JobTypeID)"
 
     Private Sub cmdNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNew.Click
         Dim dlgResult As DialogResult
@@ -20,15 +31,7 @@ Public Class frmBrules
 
         Try
 
-            ' Inner joins list only rules whose from and to job types and header template all
-            ' exist; a rule missing any of them is not shown.
-            strSQL = "SELECT Brules.FromJobTypeID, Brules.RuleNo, JobTypes.JobType AS FromJobType,"
-            strSQL = strSQL & " JobTypes_1.JobType AS ToJobType, JobTemplates.InfoHeader, Brules.InfoValue,"
-            strSQL = strSQL & " Brules.Method, Brules.DelayDays"
-            strSQL = strSQL & " FROM ((Brules INNER JOIN JobTypes ON Brules.FromJobTypeID = JobTypes.JobTypeID)"
-            strSQL = strSQL & " INNER JOIN JobTypes AS JobTypes_1 ON Brules.ToJobTypeID = JobTypes_1.JobTypeID)"
-            strSQL = strSQL & " INNER JOIN JobTemplates ON (Brules.HeaderID = JobTemplates.HeaderID) AND (Brules.FromJobTypeID = JobTemplates.JobTypeID)"
-            strSQL = strSQL & " ORDER BY Brules.FromJobTypeID, Brules.RuleNo;"
+            strSQL = RulesSQL & " ORDER BY Brules.FromJobTypeID, Brules.RuleNo;"
             ' Clearing first keeps the row index equal to the view index below, and leaves the
             ' grid empty if the query fails.
             Grid1.Rows.Clear()

@@ -87,13 +87,8 @@ Public Class frmBrulesDiag
         Try
             If DV.Count < 1 Then Exit Sub
             ' Rules are read again on every paint, so each Invalidate reloads them. Brules holds
-            ' only IDs: the job type names and the header come from JobTypes and JobTemplates.
-            sSql = "SELECT JobTypes.JobType AS FromJobType, JobTypes_1.JobType AS ToJobType, Brules.RuleNo,"
-            sSql = sSql & " JobTemplates.InfoHeader, Brules.Method, Brules.InfoValue, Brules.DelayDays"
-            sSql = sSql & " FROM ((Brules INNER JOIN JobTypes ON Brules.FromJobTypeID = JobTypes.JobTypeID)"
-            sSql = sSql & " INNER JOIN JobTypes AS JobTypes_1 ON Brules.ToJobTypeID = JobTypes_1.JobTypeID)"
-            sSql = sSql & " INNER JOIN JobTemplates ON (Brules.HeaderID = JobTemplates.HeaderID) AND (Brules.FromJobTypeID = JobTemplates.JobTypeID)"
-            sSql = sSql & " ORDER BY JobTypes.JobType, Brules.RuleNo;"
+            ' only IDs: the job type names and the header come from the rules list's query.
+            sSql = frmBrules.RulesSQL & " ORDER BY JobTypes.JobType, Brules.RuleNo;"
 
             If OpenRSreadOnly(rsRule, sSql) Then
                 For RuleCount = 0 To rsRule.Count - 1
