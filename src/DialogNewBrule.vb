@@ -131,7 +131,6 @@ Public Class DialogNewBrule
 
     Private Sub Grid1_CellEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Grid1.CellEnter
         Dim FirstColumnValue As String
-        Dim SQL As String
 
         ' Binding Grid1 during Load raises CellEnter before Tdv exists, so those events are
         ' skipped.
@@ -139,8 +138,7 @@ Public Class DialogNewBrule
         Try
             If Grid1.CurrentRow Is Nothing Then Exit Sub
             FirstColumnValue = Grid1.CurrentRow.Cells(0).Value
-            SQL = "JobTypeID = " & FirstColumnValue.ToString
-            Tdv.RowFilter = SQL
+            Tdv.RowFilter = "JobTypeID = " & FirstColumnValue.ToString
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

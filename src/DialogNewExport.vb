@@ -43,11 +43,10 @@ Public Class DialogNewExport
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         Dim Rs As New DataView
-        Dim FrJn As String
+        Dim FunctionName As String
         Dim FrHdr As Integer
         Dim FrInfVal As String
         Dim FrJt As Integer
-        Dim Fnme As String
         Dim ToPar As String
         Dim SqlString As String
         Dim ToMeth As String
@@ -60,7 +59,7 @@ Public Class DialogNewExport
             FrJt = CInt(Grid1.CurrentRow.Cells.Item(0).Value)
 
             ToPar = TextBox2.Text
-            FrJn = CStr(Grid2.CurrentRow.Cells.Item(0).Value)
+            FunctionName = CStr(Grid2.CurrentRow.Cells.Item(0).Value)
             ToMeth = CType(MethodBox.SelectedItem, String)
             FrHdr = CInt(Grid3.CurrentRow.Cells.Item(1).Value)
             FrInfVal = TextBox1.Text
@@ -98,7 +97,7 @@ Public Class DialogNewExport
             DR = DS.Tables(0).NewRow
             DR.Item("JobTypeID") = FrJt
             DR.Item("ExportRuleNo") = RuleNo
-            DR.Item("FunctionName") = FrJn
+            DR.Item("FunctionName") = FunctionName
             DR.Item("ParameterList") = ToPar
             DR.Item("HeaderID") = FrHdr
             DR.Item("Method") = ToMeth
@@ -135,14 +134,12 @@ Public Class DialogNewExport
     End Sub
 
     Private Sub Grid1_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Grid1.CellEnter
-        Dim mRowFilter As String
         If Loadbusy Then Exit Sub
         Try
             If Grid1.CurrentRow Is Nothing Then
                 Exit Sub
             End If
-            mRowFilter = "JobTypeID = " & Grid1.CurrentRow.Cells.Item(0).Value.ToString
-            Tdv.RowFilter = mRowFilter
+            Tdv.RowFilter = "JobTypeID = " & Grid1.CurrentRow.Cells.Item(0).Value.ToString
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

@@ -3,9 +3,9 @@ Public Class DialogReschedule
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         Try
-            Dim rpt As String
-            Dim rowParent As DataRow
-            Dim dsParent As DataSet
+            Dim sSQL As String
+            Dim rowJob As DataRow
+            Dim dsJob As DataSet
             Dim SelD As DateTime
             ' Only the first day of a selected range is used.
             SelD = MonthCalendar1.SelectionStart
@@ -13,12 +13,12 @@ Public Class DialogReschedule
             Dim msg As String
             msg = "OK to Re-schedule Job " & SelJobNo.ToString & " to " & vbCrLf & SelD.ToLongDateString
             If MsgBox(msg, MsgBoxStyle.OkCancel) = MsgBoxResult.Cancel Then Exit Sub
-            rpt = "Select JobNo, ReqDate from Jobs WHERE (JobNo = " & SelJobNo.ToString & ");"
-            dsParent = gXMLdbservice.SelectQuery(gGroupname, gUserName, gPassword, rpt)
+            sSQL = "Select JobNo, ReqDate from Jobs WHERE (JobNo = " & SelJobNo.ToString & ");"
+            dsJob = gXMLdbservice.SelectQuery(gGroupname, gUserName, gPassword, sSQL)
             ' Throws when no job matches; the message is shown and the dialog stays open.
-            rowParent = dsParent.Tables(0).Rows(0)
-            rowParent("ReqDate") = SelD
-            updatecount = gXMLdbservice.UpdateData(gGroupname, gUserName, gPassword, rpt, dsParent)
+            rowJob = dsJob.Tables(0).Rows(0)
+            rowJob("ReqDate") = SelD
+            updatecount = gXMLdbservice.UpdateData(gGroupname, gUserName, gPassword, sSQL, dsJob)
             If updatecount = 0 Then MsgBox("No rows were updated.")
             ' Set even when no rows were updated.
             Me.DialogResult = Windows.Forms.DialogResult.OK    'for parent to look at
@@ -36,15 +36,15 @@ Public Class DialogReschedule
     Private Sub DialogReschedule_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
             Dim SelTag As String
-            Dim collectionParent() As String
+            Dim TagFields() As String
             SelTag = frmMap.RightMouseTag
-            collectionParent = Split(SelTag, "|")
+            TagFields = Split(SelTag, "|")
             SelJobNo = 0
             ' Tag fields are split on "|". Only a type of "2" or "3" sets the job; otherwise
             ' SelJobNo stays 0. A short tag throws and the error is ignored.
-            If collectionParent(3) = "2" Or collectionParent(3) = "3" Then
-                SelJobNo = CInt(Val(collectionParent(4)))
-                lblHead.Text = collectionParent(0)
+            If TagFields(3) = "2" Or TagFields(3) = "3" Then
+                SelJobNo = CInt(Val(TagFields(4)))
+                lblHead.Text = TagFields(0)
             End If
 
         Catch ex As Exception

@@ -77,7 +77,7 @@ Module Module1
         Dim Y1 As Double
         Dim DSV As DataSet
         Dim DV As DataView
-        Dim LineCount As Long
+        Dim PrevZoneID As Long
 
         TotalCount = 0
         For i = 0 To UBound(Polygons) - 1
@@ -92,7 +92,7 @@ Module Module1
         DV = New DataView(DSV.Tables(0), "", "ZoneID, PointNo", DataViewRowState.CurrentRows)
 
 
-        LineCount = -1 ' Just a start
+        PrevZoneID = -1 ' Just a start
         i = 0
         j = -1
         If DV.Count > 0 Then
@@ -102,7 +102,7 @@ Module Module1
                 PolyLines(i).Y1 = Y1
                 PolyLines(i).X2 = DV(i)("longitude")
                 PolyLines(i).Y2 = DV(i)("latitude")
-                If DV(i)("ZoneID") <> LineCount Then
+                If DV(i)("ZoneID") <> PrevZoneID Then
                     If j >= 0 Then
                         PolyLines(j).X1 = X1
                         PolyLines(j).Y1 = Y1
@@ -111,7 +111,7 @@ Module Module1
                 End If
                 X1 = DV(i)("longitude")
                 Y1 = DV(i)("latitude")
-                LineCount = DV(i)("ZoneID")
+                PrevZoneID = DV(i)("ZoneID")
             Next
         End If
         If j >= 0 Then

@@ -35,9 +35,7 @@ Public Class frmSQL
                 ' send.
                 SelectSQL = sSQL
             Else
-                Dim r As String
-                r = gXMLdbservice.ExecuteQuery(gGroupname, gUserName, gPassword, sSQL)
-                MsgBox(r)
+                MsgBox(gXMLdbservice.ExecuteQuery(gGroupname, gUserName, gPassword, sSQL))
             End If
 
         Catch ex As Exception
@@ -65,14 +63,11 @@ Public Class frmSQL
             End If
 
             Dim r As Integer
-            Dim s As String
 
             ' Edits are sent back together with the select text that produced DS.
             r = gXMLdbservice.UpdateData(gGroupname, gUserName, gPassword, SelectSQL, DS)
 
-            s = r.ToString & " rows updated."
-
-            MsgBox(s)
+            MsgBox(r.ToString & " rows updated.")
 
         Catch ex As Exception
             MsgBox(ex.Message)
