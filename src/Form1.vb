@@ -497,7 +497,7 @@ Public Class Form1
             ' order: task names, headers, options, rules.
             If (ModCount > 0) Or (AddCount > 0) Or (DelCount > 0) Then
                 tz = gXMLdbservice.UpdateData(gGroupname, gUserName, gPassword, SQLJT, DSJobtypes)
-                tx = tz.ToString & " task names updated."
+                tx = tz & " task names updated."
                 MsgBox(tx)
                 ' AcceptChanges clears the row states so the next save does not resend them. If
                 ' UpdateData throws, this table and all later ones keep their pending changes.
@@ -514,7 +514,7 @@ Public Class Form1
 
             If (ModCount > 0) Or (AddCount > 0) Or (DelCount > 0) Then
                 tz = gXMLdbservice.UpdateData(gGroupname, gUserName, gPassword, SQLTemplate, DSTemplates)
-                tx = tz.ToString & " Field header lines updated."
+                tx = tz & " Field header lines updated."
                 MsgBox(tx)
                 DSTemplates.AcceptChanges()
                 FoundChanges = True
@@ -529,7 +529,7 @@ Public Class Form1
 
             If (ModCount > 0) Or (AddCount > 0) Or (DelCount > 0) Then
                 tz = gXMLdbservice.UpdateData(gGroupname, gUserName, gPassword, SQLOptions, DSOptions)
-                tx = tz.ToString & " Option lines updated."
+                tx = tz & " Option lines updated."
                 MsgBox(tx)
                 DSOptions.AcceptChanges()
                 FoundChanges = True
@@ -544,7 +544,7 @@ Public Class Form1
 
             If (ModCount > 0) Or (AddCount > 0) Or (DelCount > 0) Then
                 tz = gXMLdbservice.UpdateData(gGroupname, gUserName, gPassword, SQLRules, DSrules)
-                tx = tz.ToString & " Page rules updated."
+                tx = tz & " Page rules updated."
                 MsgBox(tx)
                 DSrules.AcceptChanges()
                 FoundChanges = True

@@ -18,7 +18,7 @@ Public Class frmActiveJobCard
         Dim Linelink As String, tmpText As String, Sql As String, FieldName As String
         Dim ky As Integer, vl As Integer
         Dim rs As New DataView, rsHeader As New DataView, FieldNo As Integer
-        Dim ArrayNo As Integer = 0, ik As Integer = 0, ArrNo As Integer = 0, lk As Integer = 0
+        Dim ArrayNo As Integer = 0, RowNo As Integer = 0, ColNo As Integer = 0
         Dim Hpos As Integer, Vpos As Integer, boxtype As String = ""
         Dim HeaderLabel As Label, InfoBox As TextBox, InfoCombo As ComboBox, LabelBox As TextBox
 
@@ -42,24 +42,24 @@ Public Class frmActiveJobCard
                 Vpos = 110 - 10
                 Hpos = 800 - 0
                 HeaderLabel = FieldHeaders.AddNewLabel(rs.Table.Columns(vl).ColumnName, Hpos, Vpos)
-                HeaderLabel.Visible = 0
+                HeaderLabel.Visible = False
                 InfoBox = FieldBoxes.AddNewBox(rs.Table.Columns(vl).ColumnName, Hpos + (70 + 50), Vpos)
-                InfoBox.Visible = 0
-                InfoBox.ReadOnly = 1
+                InfoBox.Visible = False
+                InfoBox.ReadOnly = True
             Else
                 ' Two columns per row, 350 px apart and 22 px down. For example, the fifth visible
-                ' column (ik = 2, ArrNo = 0) sits at x 10, y 108.
-                Vpos = 64 + (ik * 22)
-                Hpos = 10 + (ArrNo * 350)
+                ' column (RowNo = 2, ColNo = 0) sits at x 10, y 108.
+                Vpos = 64 + (RowNo * 22)
+                Hpos = 10 + (ColNo * 350)
                 HeaderLabel = FieldHeaders.AddNewLabel(rs.Table.Columns(vl).ColumnName, Hpos, Vpos)
                 InfoBox = FieldBoxes.AddNewBox(rs.Table.Columns(vl).ColumnName, Hpos + (70 + 50), Vpos)
-                InfoBox.ReadOnly = 1
+                InfoBox.ReadOnly = True
                 InfoBox.Height = 20
-                InfoBox.ScrollBars = 0
-                ArrNo += 1
-                If ArrNo > 1 Then
-                    ArrNo = 0
-                    ik += 1
+                InfoBox.ScrollBars = ScrollBars.None
+                ColNo += 1
+                If ColNo > 1 Then
+                    ColNo = 0
+                    RowNo += 1
                 End If
             End If
         Next vl
@@ -70,7 +70,7 @@ Public Class frmActiveJobCard
 
     Public Sub LoadJobCard(ByVal JobNo As Integer)
         Dim Sql As String, FieldName As String, LabelText As String, FieldNo As Integer
-        Dim ArrayNo As Integer = 0, ik As Integer = 0, linelink As String = "", tmpText As String = "", ArrNo As Integer = 0
+        Dim ColNo As Integer = 0, linelink As String = "", tmpText As String = "", RowNo As Integer = 0
         Dim Hpos As Integer, Vpos As Integer, ky As Integer, vl As Integer
         Dim rs As New DataView, rsHeader As New DataView, rsInfoOptions As New DataView
         Dim boxtype As String, JobType As String, FilterText As String
@@ -135,13 +135,13 @@ Public Class frmActiveJobCard
                 If OpenRSreadOnly(rsHeader, Sql) Then
                     Sql = "Pageno, RankNo"
                     rsHeader.Sort = Sql
-                    ArrNo = 0
-                    ArrayNo = 0
+                    RowNo = 0
+                    ColNo = 0
                     For vl = 0 To rsHeader.Count - 1
                         ' Two inputs per row, 350 px apart and 48 px down. For example, the fifth
                         ' header (vl = 4) sits at x 10, y 116.
-                        Hpos = 10 + (ArrayNo * 350)
-                        Vpos = 20 + (ArrNo * 48)
+                        Hpos = 10 + (ColNo * 350)
+                        Vpos = 20 + (RowNo * 48)
                         FieldNo = rsHeader(vl).Item("HeaderID")
                         LabelText = rsHeader(vl).Item("InfoHeader")
                         boxtype = rsHeader(vl).Item("InputboxType")
@@ -151,7 +151,7 @@ Public Class frmActiveJobCard
                         ' gives an editable box.
                         If boxtype = "L" Then
                             InfoBox = InfoBoxes.AddNewBox(FieldNo.ToString, Hpos + (70 + 50), Vpos)
-                            InfoBox.ReadOnly = 1
+                            InfoBox.ReadOnly = True
                             InfoBox.Text = tmpText
                         Else
                             If boxtype = "C" Then
@@ -171,10 +171,10 @@ Public Class frmActiveJobCard
                                 InfoBox.Text = tmpText
                             End If
                         End If
-                        ArrayNo += 1
-                        If ArrayNo > 1 Then
-                            ArrNo += 1
-                            ArrayNo = 0
+                        ColNo += 1
+                        If ColNo > 1 Then
+                            RowNo += 1
+                            ColNo = 0
                         End If
                     Next vl
                 End If
@@ -228,17 +228,17 @@ Public Class frmActiveJobCard
             ' and loads the next selected job. The card closes when none are left.
             If NewJobsOpen Then
                 If frmNewJobs.Grid1.SelectedRows.Count > 0 Then
-                    Dim Kc As Integer
-                    For Kc = 0 To frmNewJobs.Grid1.SelectedRows.Count - 1
-                        If frmNewJobs.Grid1.SelectedRows(Kc).Cells("JobNo").Value = jd Then
+                    Dim SelIndex As Integer
+                    For SelIndex = 0 To frmNewJobs.Grid1.SelectedRows.Count - 1
+                        If frmNewJobs.Grid1.SelectedRows(SelIndex).Cells("JobNo").Value = jd Then
                             Exit For
                         End If
                     Next
-                    If Kc < frmNewJobs.Grid1.SelectedRows.Count Then frmNewJobs.DeleteRow(frmNewJobs.Grid1.SelectedRows(Kc))
-                    ' After removal the following selected row takes index Kc. If there is none,
+                    If SelIndex < frmNewJobs.Grid1.SelectedRows.Count Then frmNewJobs.DeleteRow(frmNewJobs.Grid1.SelectedRows(SelIndex))
+                    ' After removal the following selected row takes index SelIndex. If there is none,
                     ' it wraps to the first one.
-                    If frmNewJobs.Grid1.SelectedRows.Count > Kc Then
-                        jd = frmNewJobs.Grid1.SelectedRows(Kc).Cells("JobNo").Value
+                    If frmNewJobs.Grid1.SelectedRows.Count > SelIndex Then
+                        jd = frmNewJobs.Grid1.SelectedRows(SelIndex).Cells("JobNo").Value
                         LoadJobCard(jd)
                     Else
                         If frmNewJobs.Grid1.SelectedRows.Count > 0 Then
@@ -260,24 +260,24 @@ Public Class frmActiveJobCard
     ''' selection is loaded directly.
     ''' </summary>
     Private Sub cmdShow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdShow.Click
-        Dim JobNo As Integer, Kc As Integer, found As Boolean
+        Dim JobNo As Integer, SelIndex As Integer, found As Boolean
         found = False
         JobNo = Val(TextBox1.Text)
         If NewJobsOpen Then
             If frmNewJobs.Grid1.SelectedRows.Count > 0 Then
-                For Kc = 0 To frmNewJobs.Grid1.SelectedRows.Count - 1
-                    If frmNewJobs.Grid1.SelectedRows(Kc).Cells("JobNo").Value = JobNo Then
+                For SelIndex = 0 To frmNewJobs.Grid1.SelectedRows.Count - 1
+                    If frmNewJobs.Grid1.SelectedRows(SelIndex).Cells("JobNo").Value = JobNo Then
                         found = True
                         Exit For
                     End If
                 Next
                 If found = True Then
-                    If Kc < frmNewJobs.Grid1.SelectedRows.Count - 1 Then
-                        Kc = Kc + 1
+                    If SelIndex < frmNewJobs.Grid1.SelectedRows.Count - 1 Then
+                        SelIndex = SelIndex + 1
                     Else
-                        Kc = 0 ' roll over
+                        SelIndex = 0 ' roll over
                     End If
-                    JobNo = frmNewJobs.Grid1.SelectedRows(Kc).Cells("JobNo").Value
+                    JobNo = frmNewJobs.Grid1.SelectedRows(SelIndex).Cells("JobNo").Value
                     LoadJobCard(JobNo)
                 End If
             End If

@@ -53,8 +53,7 @@ Public Class frmLetterTemplates
             sDS.Tables(0).Rows(0).Item("Lettertemplate") = TextBox1.Text
             sDS.Tables(0).Rows(0).Item("Emailtemplate") = TextBox2.Text
             sDS.Tables(0).Rows(0).Item("SMStemplate") = TextBox3.Text
-            Dim ct As String = gXMLdbservice.UpdateData(gGroupname, gUserName, gPassword, sSQL, sDS).ToString & " row updated."
-            MsgBox(ct)
+            MsgBox(gXMLdbservice.UpdateData(gGroupname, gUserName, gPassword, sSQL, sDS).ToString & " row updated.")
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

@@ -10,12 +10,9 @@ Public Class frmMDI
 
     Private Sub frmMDI_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim vers As System.Version
-
         'Get the Vesion in the AssemblyInfo.vb - System class creates this in the bin
-        vers = My.Application.Info.Version
         ' This replaces the caption set in the designer. The version comes from the assembly.
-        Me.Text = "FLOW Backoffice  " & vers.ToString
+        Me.Text = "FLOW Backoffice  " & My.Application.Info.Version.ToString
         If Type.GetType("Mono.Runtime") IsNot Nothing Then Application.AddMessageFilter(New GridClick)
         ' Each array starts with one element, index 0, so UBound and indexing work before any zone
         ' data is loaded.
@@ -126,7 +123,7 @@ Public Class frmMDI
             gXMLdbservice.Dispose()
             ' A State above 0 means the ADODB connection is not closed. Calling Close on a closed
             ' connection raises an error.
-            If ConRemote.State > 0 Then
+            If ConRemote.State > ObjectStateEnum.adStateClosed Then
                 ConRemote.Close()
             End If
 

@@ -270,8 +270,7 @@ Public Class frmPrintXML
                 End If
                 pd.Dispose()
 
-                Dim Msg As String = PrintCount.ToString & " invoices printed."
-                MsgBox(Msg)
+                MsgBox(PrintCount.ToString & " invoices printed.")
             Catch ex As System.Exception
                 MsgBox("An error occured while printing" & vbCrLf & ex.Message)
             End Try

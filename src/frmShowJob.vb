@@ -448,8 +448,7 @@ Public Class frmShowJob
         Try
             If ListBox1.SelectedIndex >= 0 Then
                 ' The item is the name exactly as Dir returned it.
-                Dim sFileName As String = CStr(ListBox1.SelectedItem)
-                FileName = sFileName
+                FileName = CStr(ListBox1.SelectedItem)
                 ' Image.FromFile keeps the file open for as long as the image is alive, so the
                 ' previous picture is disposed once replaced. If loading fails, the exception is
                 ' swallowed and the previous picture stays.
