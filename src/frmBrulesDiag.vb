@@ -22,9 +22,7 @@ Public Class frmBrulesDiag
             Call LoadTaskNames()
 
         Catch ex As Exception
-            Dim s As String
-            s = ex.Message & vbCrLf & "Please close this form and re-open it for default positions."
-            MsgBox(s)
+            MsgBox(ex.Message & vbCrLf & "Please close this form and re-open it for default positions.")
         End Try
     End Sub
     Private Sub FixJobCardNames()
@@ -72,7 +70,7 @@ Public Class frmBrulesDiag
             End If
             ' The tag is the row index, so box i and DV row i must stay in the same order.
             ' GetBoxNo, the drag handlers and ToolSave_Click all index boxes by DV position.
-            Dim l As Label = TaskBoxes.AddNewLabel(DV(y)("JobType"), x, y1, y.ToString)
+            TaskBoxes.AddNewLabel(DV(y)("JobType"), x, y1, y.ToString)
         Next
     End Sub
     Private Sub DrawRules(ByVal e As System.Windows.Forms.PaintEventArgs)

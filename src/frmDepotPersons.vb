@@ -50,7 +50,7 @@ Public Class frmDepotPersons
     Dim sql As String
     Dim r As DataRow
     Dim ds As DataSet
-    Dim a As Integer
+    Dim RowsAdded As Integer
 
     If ComboBox1.SelectedIndex < 0 Then Exit Sub
     Try
@@ -84,7 +84,7 @@ Public Class frmDepotPersons
                 r.Item("DepotID") = DepotID
                 r.Item("PayNo") = payNo
                 ds.Tables(0).Rows.Add(r)
-                a = gXMLdbservice.InsertData(gGroupname, gUserName, gPassword, sql, ds)
+                RowsAdded = gXMLdbservice.InsertData(gGroupname, gUserName, gPassword, sql, ds)
               Else
                 payNo = ds.Tables(0).Rows(0).Item("PayNo")
               End If

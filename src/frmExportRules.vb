@@ -19,18 +19,18 @@ Public Class frmExportRules
             ' With user-added rows disabled and the grid cleared first, grid row n matches record
             ' n.
             Grid1.Rows.Clear()
-            If OpenRSreadOnly([Recs], strSQL) Then
+            If OpenRSreadOnly(Recs, strSQL) Then
                 For rowd As Integer = 0 To Recs.Count - 1
                     Grid1.Rows.Add()
-                    Grid1.Rows(rowd).Cells(0).Value = [Recs](rowd)("JobTypeID")
-                    Grid1.Rows(rowd).Cells(1).Value = [Recs](rowd)("JobType")
-                    Grid1.Rows(rowd).Cells(2).Value = [Recs](rowd)("ExportRuleNo")
-                    Grid1.Rows(rowd).Cells(3).Value = [Recs](rowd)("FunctionName")
-                    Grid1.Rows(rowd).Cells(4).Value = [Recs](rowd)("ParameterList")
-                    Grid1.Rows(rowd).Cells(5).Value = [Recs](rowd)("InfoHeader")
-                    Grid1.Rows(rowd).Cells(6).Value = [Recs](rowd)("Method")
-                    Grid1.Rows(rowd).Cells(7).Value = [Recs](rowd)("InfoValue")
-                    Grid1.Rows(rowd).Cells(8).Value = [Recs](rowd)("ExportRuleNo")
+                    Grid1.Rows(rowd).Cells(0).Value = Recs(rowd)("JobTypeID")
+                    Grid1.Rows(rowd).Cells(1).Value = Recs(rowd)("JobType")
+                    Grid1.Rows(rowd).Cells(2).Value = Recs(rowd)("ExportRuleNo")
+                    Grid1.Rows(rowd).Cells(3).Value = Recs(rowd)("FunctionName")
+                    Grid1.Rows(rowd).Cells(4).Value = Recs(rowd)("ParameterList")
+                    Grid1.Rows(rowd).Cells(5).Value = Recs(rowd)("InfoHeader")
+                    Grid1.Rows(rowd).Cells(6).Value = Recs(rowd)("Method")
+                    Grid1.Rows(rowd).Cells(7).Value = Recs(rowd)("InfoValue")
+                    Grid1.Rows(rowd).Cells(8).Value = Recs(rowd)("ExportRuleNo")
                 Next rowd
             End If
         Catch ex As Exception
@@ -111,11 +111,11 @@ Public Class frmExportRules
         Dim ParameterList As String
         Dim Method As String
         Dim InfoValue As String
-        Dim ErrMessage As String
+        Dim strSQL As String
 
         Try
             NewRuleNo = 0
-            ErrMessage = ""
+            strSQL = ""
             xJobTypeID = Grid1.Rows(e.RowIndex).Cells(0).Value
             ' Cell 8 keeps the rule number as it was loaded. It is the key for the WHERE clause,
             ' because cell 2 may already hold the user's new number.
@@ -125,25 +125,25 @@ Public Class frmExportRules
             ' read-only.
             If e.ColumnIndex = 2 Then
                 NewRuleNo = Grid1.Rows(e.RowIndex).Cells(2).Value
-                ErrMessage = "Update ExportRules SET ExportRuleNo = " & NewRuleNo.ToString
+                strSQL = "Update ExportRules SET ExportRuleNo = " & NewRuleNo.ToString
             ElseIf e.ColumnIndex = 3 Then
                 FunctionName = Grid1.Rows(e.RowIndex).Cells(3).Value
                 ' Single quotes are doubled so the text stays one SQL string literal.
-                ErrMessage = "Update ExportRules SET FunctionName = '" & Replace(FunctionName, "'", "''") & "'"
+                strSQL = "Update ExportRules SET FunctionName = '" & Replace(FunctionName, "'", "''") & "'"
             ElseIf e.ColumnIndex = 4 Then
                 ParameterList = Grid1.Rows(e.RowIndex).Cells(4).Value
-                ErrMessage = "Update ExportRules SET ParameterList = '" & Replace(ParameterList, "'", "''") & "'"
+                strSQL = "Update ExportRules SET ParameterList = '" & Replace(ParameterList, "'", "''") & "'"
             ElseIf e.ColumnIndex = 6 Then
                 Method = Grid1.Rows(e.RowIndex).Cells(6).Value
-                ErrMessage = "Update Exportrules SET Method = '" & Replace(Method, "'", "''") & "'"
+                strSQL = "Update Exportrules SET Method = '" & Replace(Method, "'", "''") & "'"
             ElseIf e.ColumnIndex = 7 Then
                 InfoValue = Grid1.Rows(e.RowIndex).Cells(7).Value
-                ErrMessage = "Update ExportRules SET InfoValue = '" & Replace(InfoValue, "'", "''") & "'"
+                strSQL = "Update ExportRules SET InfoValue = '" & Replace(InfoValue, "'", "''") & "'"
             End If
 
-            ErrMessage = ErrMessage + " Where (JobTypeID = " + xJobTypeID.ToString + ")"
-            ErrMessage = ErrMessage + " AND (ExportRuleNo = " + xRuleNO.ToString + ");"
-            ExecuteXML(ErrMessage)
+            strSQL = strSQL + " Where (JobTypeID = " + xJobTypeID.ToString + ")"
+            strSQL = strSQL + " AND (ExportRuleNo = " + xRuleNO.ToString + ");"
+            ExecuteXML(strSQL)
 
             If e.ColumnIndex = 2 Then
                 ' Moves the stored key to the new number once the update has run, so later edits

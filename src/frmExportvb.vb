@@ -364,28 +364,25 @@ Public Class frmExportvb
         Dim fromJob As Integer
         Dim fromJobType As Integer
         Dim rs1 As New DataView
-        Dim rs2 As New DataView
-        Dim rs3 As New DataView
         Dim JobInfo As String
-        Dim Jobstotal As Integer
-        Dim ExportNumber As Integer = 0
+        Dim NextJobNo As Integer
+        Dim NewJobCount As Integer = 0
         Dim ExportTotal As Integer
         Dim sql As String
         Dim futureJobs As DataSet
         Dim newrow As DataRow
         Dim i As Integer
-        Dim LineBusy As Boolean
+        Dim SelectedOnly As Boolean
         Dim DoLine As Boolean
-        Dim datmoved As Date
         Dim JobInfoParts() As JobInfoField
         Dim p As Integer
 
         ExportTotal = 0
-        LineBusy = False
+        SelectedOnly = False
 
         Try
             If Grid1.SelectedRows.Count > 0 Then
-                LineBusy = True
+                SelectedOnly = True
             End If
 
             ' Load the jobs table with any new job
@@ -403,7 +400,7 @@ Public Class frmExportvb
 
                 ' If line is selected move on
                 DoLine = False
-                If LineBusy = True Then
+                If SelectedOnly = True Then
                     ' Grid1 is bound to DV, so grid row i and DV row i are the same job. When any
                     ' rows are selected, only those are processed; otherwise every row in the
                     ' current filter is.
@@ -422,9 +419,9 @@ Public Class frmExportvb
                     ' JobNo. Rules run for -1 and 0, but export runs only for -1, so a job marked
                     ' 0 is never exported again.
                     If IsDBNull(DV(i)("NextJobNo")) Then
-                        Jobstotal = -1 ' null
+                        NextJobNo = -1 ' null
                     Else
-                        Jobstotal = CInt(DV(i)("NextJobNo"))
+                        NextJobNo = CInt(DV(i)("NextJobNo"))
                     End If
                     If IsDBNull(DV(i)("JobInfo")) Then
                         JobInfo = ""
@@ -437,7 +434,7 @@ Public Class frmExportvb
                     Dim daystonew As Integer = 0
 
                     ' Check if follow-up job needed
-                    If Jobstotal <= 0 Then
+                    If NextJobNo <= 0 Then
                         Dim cardinfo As String()
                         If JobInfo = "" Then
                             cardinfo = New String() {"."}
@@ -495,7 +492,7 @@ Public Class frmExportvb
                     End If
 
                     ' Do export. Only if not already exported
-                    If Jobstotal < 0 Then
+                    If NextJobNo < 0 Then
                         sql = "SELECT ExportRuleNo, FunctionName, ParameterList, HeaderID, InfoValue, Method"
 
                         sql = sql & " FROM ExportRules WHERE (JobTypeID = " & fromJobType.ToString & ") and (ExportRuleNo >= 0)"
@@ -603,13 +600,12 @@ Public Class frmExportvb
                             newrow("JobStatus") = "NEW"
                             ' ReqDate is today plus the rule's DelayDays. A DelayDays of 3 sets
                             ' ReqDate three days ahead.
-                            datmoved = DateAdd(DateInterval.Day, daystonew, Today)
-                            newrow("ReqDate") = datmoved
+                            newrow("ReqDate") = DateAdd(DateInterval.Day, daystonew, Today)
                             newrow("PrevJobNo") = fromJob
                             newrow("JobInfo") = TransferLabels(fromJobType, newtype, thisJob.Tables(0).Rows(0)("JobInfo").ToString)
                             futureJobs.Tables(0).Rows.Add(newrow)
 
-                            ExportNumber = ExportNumber + 1
+                            NewJobCount = NewJobCount + 1
                         End If
                     Else
                         ' set it as done (nothing to transfer!)
@@ -618,7 +614,7 @@ Public Class frmExportvb
                     End If
                 End If
             Next ' completed job
-            If ExportNumber > 0 Then
+            If NewJobCount > 0 Then
                 ' save the new rows
                 sql = "SELECT Jobs.*"
                 sql = sql & " FROM Jobs WHERE (JobNo=0);"
@@ -626,8 +622,8 @@ Public Class frmExportvb
                 AffectRows = gXMLdbservice.UpdateData(gGroupname, gUserName, gPassword, sql, futureJobs)
                 ' The counts can differ when the service saves fewer rows than were added. The
                 ' user is told, but the links are still set below.
-                If AffectRows <> ExportNumber Then
-                    sql = AffectRows.ToString & " new jobs added, but " & ExportNumber.ToString & " rows were expected."
+                If AffectRows <> NewJobCount Then
+                    sql = AffectRows.ToString & " new jobs added, but " & NewJobCount.ToString & " rows were expected."
                     MsgBox(sql)
                 End If
             End If
@@ -652,7 +648,7 @@ Public Class frmExportvb
         RefreshGrid()
         SetFilter()
 
-        sql = ExportNumber.ToString & " follow-up jobs created."
+        sql = NewJobCount.ToString & " follow-up jobs created."
         sql = sql & vbCrLf & ExportTotal.ToString & " external database updates performed."
         MsgBox(sql)
     End Sub

@@ -8,9 +8,9 @@ Public Class frmJobPersons
     Private LoadBusy As Boolean
     '
     Private Sub frmJobPersons_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim DSPersons As New DataView
-        Dim DSZones As New DataView
-        Dim DSJobTypes As New DataView
+        Dim DVPersons As New DataView
+        Dim DVZones As New DataView
+        Dim DVJobTypes As New DataView
         Dim SQL As String
         '
         Try
@@ -20,17 +20,17 @@ Public Class frmJobPersons
             ' UserName must stay the first column, because cmdAddPerson_Click reads it as
             ' SelectedItem(0).
             SQL = "Select UserName, Name from Persons;"
-            If OpenRSreadOnly(DSPersons, SQL) Then
-                DSPersons.Sort = "Name"
-                PersonList.DataSource = DSPersons
+            If OpenRSreadOnly(DVPersons, SQL) Then
+                DVPersons.Sort = "Name"
+                PersonList.DataSource = DVPersons
                 PersonList.DisplayMember = "Name"
             End If
             ' The zone id is read from the first column of each Zones row, so that column must be
             ' ZoneID.
             SQL = "Select * From Zones;"
-            If OpenRSreadOnly(DSZones, SQL) Then
-                DSZones.Sort = "Zone"
-                AreaList.DataSource = DSZones
+            If OpenRSreadOnly(DVZones, SQL) Then
+                DVZones.Sort = "Zone"
+                AreaList.DataSource = DVZones
                 AreaList.DisplayMember = "Zone"
             End If
             '
@@ -38,12 +38,12 @@ Public Class frmJobPersons
             '
             Grid1.AutoGenerateColumns = False
             '
-            If OpenRSreadOnly(DSJobTypes, SQL) Then
-                DSJobTypes.Sort = "JobType"
+            If OpenRSreadOnly(DVJobTypes, SQL) Then
+                DVJobTypes.Sort = "JobType"
             End If
             Grid1.Columns(0).DataPropertyName = "JobTypeID"
             Grid1.Columns(1).DataPropertyName = "JobType"
-            Grid1.DataSource = DSJobTypes
+            Grid1.DataSource = DVJobTypes
             '
             SQL = "SELECT UserName, JobTypeID, ZoneID, RankNo"
             SQL &= " FROM PersonJobTypes;"

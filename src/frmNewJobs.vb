@@ -353,9 +353,9 @@ Public Class frmNewJobs
         Dim JobNo As Integer
         Dim SQL, Msg, PersonName As String
         Dim DSx As DataSet
-        Dim I, iRet, ColNo As Integer
+        Dim I, iRet, ToRows As Integer
         Dim ReQdate As Date
-        Dim ReQd As Boolean
+        Dim PersonFound As Boolean
         Dim FromRows As Integer
         If Grid1.SelectedRows.Count < 1 Then
             MsgBox("Nothing selected.")
@@ -370,17 +370,17 @@ Public Class frmNewJobs
         PersonName = frmPersons.Grid1.CurrentRow.Cells(0).Value
         Msg = "Are you sure you want to allocate the selected jobs to " & PersonName & "?"
         If MsgBox(Msg, MsgBoxStyle.YesNo) = vbNo Then Exit Sub
-        ReQd = False
+        PersonFound = False
         Try
 
             For I = 1 To DSpersons.Tables(0).Rows.Count - 1
                 Msg = DSpersons.Tables(0).Rows(I).Item(0)
                 If Msg = PersonName Then
-                    ReQd = True
+                    PersonFound = True
                     Exit For
                 End If
             Next
-            If ReQd = False Then
+            If PersonFound = False Then
                 Dim DNew As DataRow
                 DNew = DSpersons.Tables(0).NewRow
                 DNew.Item("AssignedTo") = PersonName
@@ -418,8 +418,8 @@ Public Class frmNewJobs
                 While (Grid1.SelectedRows.Count > 0)
                     Grid1.SelectedRows(0).Cells("AssignedTo").Value = PersonName
                     Application.DoEvents()
-                    ColNo = Grid1.SelectedRows.Count
-                    If ColNo >= FromRows Then
+                    ToRows = Grid1.SelectedRows.Count
+                    If ToRows >= FromRows Then
                         Grid1.SelectedRows(0).Selected = False
                     End If
                     FromRows = Grid1.SelectedRows.Count

@@ -79,7 +79,7 @@ Public Class frmPersons
     Private Sub cmdAdduser_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdduser.Click
         Dim Prompt As String
         Dim xSql As String
-        Dim MyID As Integer
+        Dim RowsAdded As Integer
         Dim newRS As DataSet
         Dim NewRec As DataRow
         Dim UserName As String
@@ -100,7 +100,7 @@ Public Class frmPersons
                 NewRec("Password") = "1234"
                 NewRec("IsActive") = 1
                 newRS.Tables(0).Rows.Add(NewRec)
-                MyID = gXMLdbservice.InsertData(gGroupname, gUserName, gPassword, xSql, newRS)
+                RowsAdded = gXMLdbservice.InsertData(gGroupname, gUserName, gPassword, xSql, newRS)
             End If
 
             LoadPersons()
@@ -181,7 +181,7 @@ Public Class frmPersons
     End Sub
 
     Private Sub cmdDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdDelete.Click
-        Dim sRecord As String
+        Dim sSQL As String
         Dim result As String
         Dim prompt As String
 
@@ -191,8 +191,8 @@ Public Class frmPersons
         If MsgBox(prompt, MsgBoxStyle.OkCancel) = MsgBoxResult.Cancel Then Exit Sub
 
         Try
-            sRecord = "Delete * From Persons WHERE (" & Fieldnames(0) & " = '" + Replace(Grid1.CurrentRow.Cells(0).Value & "", "'", "''") + "');"
-            result = ExecuteXML(sRecord)
+            sSQL = "Delete * From Persons WHERE (" & Fieldnames(0) & " = '" + Replace(Grid1.CurrentRow.Cells(0).Value & "", "'", "''") + "');"
+            result = ExecuteXML(sSQL)
             MsgBox(result)
             LoadPersons()
 
