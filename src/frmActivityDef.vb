@@ -65,11 +65,11 @@ Public Class frmActivityDef
     ''' </summary>
     Private Sub SetMilestoneCol()
         Dim Filter As String
-        Dim xxx As String
+        Dim MilestoneCode As String
         Dim ShownFilter As String = DVSelActivity.RowFilter
         For i As Integer = 0 To DVPreReqs.Count - 1
-            xxx = DVPreReqs.Item(i)("MilestoneCode")
-            Filter = "ActivityCode = '" & xxx & "'"
+            MilestoneCode = DVPreReqs.Item(i)("MilestoneCode")
+            Filter = "ActivityCode = '" & MilestoneCode & "'"
             DVSelActivity.RowFilter = Filter
             If DVSelActivity.Count > 0 Then
                 DVPreReqs.Item(i)("Milestone") = DVSelActivity(0)("ActivityName")
@@ -310,7 +310,7 @@ Public Class frmActivityDef
         Try
             Dim strData() As String
             Dim Activity, M_Name As String
-            Dim DidDropOnSelected As String
+            Dim SelectedActivity As String
             Dim DVRow As Integer
             Dim NewRow As DataRow
             Dim DidDropOnAlreadyDefinedRow As Boolean = False
@@ -321,7 +321,7 @@ Public Class frmActivityDef
                 M_Name = strData(2)
                 ' The prerequisite is attached to the activity in the detail panel, not to the
                 ' grid row under the drop.
-                DidDropOnSelected = TextBox1.Text
+                SelectedActivity = TextBox1.Text
                 If DVSelActivity.Count > 0 Then
                     ' DVPreReqs is filtered to the selected activity, so this check only looks for
                     ' repeats within that activity's list.
@@ -332,9 +332,9 @@ Public Class frmActivityDef
                         End If
                     Next
                     ' an activity can not wait for itself
-                    If Not DidDropOnAlreadyDefinedRow And Activity <> DidDropOnSelected Then
+                    If Not DidDropOnAlreadyDefinedRow And Activity <> SelectedActivity Then
                         NewRow = DSPreReqs.Tables(0).NewRow
-                        NewRow("ActivityCode") = DidDropOnSelected
+                        NewRow("ActivityCode") = SelectedActivity
                         NewRow("MilestoneCode") = Activity
                         NewRow("Milestone") = M_Name
                         DSPreReqs.Tables(0).Rows.Add(NewRow)
@@ -404,7 +404,7 @@ Public Class frmActivityDef
         Try
             Dim strData() As String
             Dim Activity, M_Name As String
-            Dim DidDropOnSelected As String
+            Dim SelectedActivity As String
             Dim DVRow As Integer
             Dim NewRow As DataRow
             Dim DidDropOnAlreadyDefinedRow As Boolean = False
@@ -413,7 +413,7 @@ Public Class frmActivityDef
             If strData(0) = "Activity" Then
                 Activity = strData(1)
                 M_Name = strData(2)
-                DidDropOnSelected = TextBox1.Text
+                SelectedActivity = TextBox1.Text
                 If DVSelActivity.Count > 0 Then
                     For DVRow = 0 To DVPreReqs.Count - 1
                         If DVPreReqs.Item(DVRow)("MilestoneCode") = Activity Then
@@ -422,9 +422,9 @@ Public Class frmActivityDef
                         End If
                     Next
                     ' an activity can not wait for itself
-                    If Not DidDropOnAlreadyDefinedRow And Activity <> DidDropOnSelected Then
+                    If Not DidDropOnAlreadyDefinedRow And Activity <> SelectedActivity Then
                         NewRow = DSPreReqs.Tables(0).NewRow
-                        NewRow("ActivityCode") = DidDropOnSelected
+                        NewRow("ActivityCode") = SelectedActivity
                         NewRow("MilestoneCode") = Activity
                         NewRow("Milestone") = M_Name
                         DSPreReqs.Tables(0).Rows.Add(NewRow)

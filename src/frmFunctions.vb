@@ -43,7 +43,7 @@ Public Class frmFunctions
 
         Dim ResultSet As New Recordset, SQLstring As String, strAsk As String
         Dim RowCount As Integer, Parameters() As String, i As Integer
-        Dim PValue As String
+        Dim PName As String
 
         Try
 
@@ -78,8 +78,8 @@ Public Class frmFunctions
 
                 For i = UBound(Parameters) To 0 Step -1
 
-                    PValue = "@Parameter" & (i + 1).ToString
-                    SQLstring = SQLstring.Replace(PValue, Replace(Parameters(i), "'", "''"))
+                    PName = "@Parameter" & (i + 1).ToString
+                    SQLstring = SQLstring.Replace(PName, Replace(Parameters(i), "'", "''"))
 
                 Next
 

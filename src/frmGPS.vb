@@ -44,15 +44,15 @@ Public Class frmGPS
         Dim I As Integer = 0
         Dim iGeoCodeFail As Integer = 0
         Dim S As String
-        Dim re As String
+        Dim CountryRef As String
         Dim rRow As DataRow
         Dim iFound As Integer
         Dim D As Integer
-        Dim Old As String
+        Dim Address As String
         Dim Lat, Lng As Double
         Dim FindString As String
         Dim requri As String
-        Dim Address As String
+        Dim BaseUri As String
         Dim FoundNo As Integer = 0
         Dim WC As System.Net.WebClient
 
@@ -60,9 +60,9 @@ Public Class frmGPS
 
             ' With no jobs listed, no web client is made and no request is sent.
             If DV.Count < 1 Then Exit Sub
-            re = GetWorkGroupDefault("CountryRef")
+            CountryRef = GetWorkGroupDefault("CountryRef")
 
-            Address = My.Settings.GeoCodeURL & "?address="
+            BaseUri = My.Settings.GeoCodeURL & "?address="
             WC = New System.Net.WebClient
 
             Cursor.Current = Cursors.WaitCursor
@@ -73,28 +73,28 @@ Public Class frmGPS
                 ' progress.
                 Grid1.Rows(I).Cells(6).Selected = True
                 If I > 0 Then Grid1.Rows(I - 1).Cells(6).Selected = False
-                Old = ""
+                Address = ""
                 FindString = ""
-                Dim H As String = ""
-                Dim Selt As String = ""
+                Dim StreetNo As String = ""
+                Dim Street As String = ""
                 Dim Suburb As String = ""
                 System.Windows.Forms.Application.DoEvents()
                 If Not IsDBNull(DV(I).Item("StreetNo")) Then
                     If Trim(CStr(DV(I).Item("StreetNo"))) <> "" Then
-                        H = Trim(CStr(DV(I).Item("StreetNo")))
+                        StreetNo = Trim(CStr(DV(I).Item("StreetNo")))
                         ' Quotes are doubled so the value stays a valid RowFilter string literal.
                         FindString = "(StreetNo = '" & Trim(CStr(DV(I).Item("StreetNo"))).Replace("'", "''") & "')"
-                        Old = Trim(CStr(DV(I).Item("StreetNo")))
+                        Address = Trim(CStr(DV(I).Item("StreetNo")))
                     End If
                 End If
                 If Not IsDBNull(DV(I).Item("Street")) Then
                     If Trim(CStr(DV(I).Item("Street"))) <> "" Then
-                        Selt = Trim(CStr(DV(I).Item("Street")))
+                        Street = Trim(CStr(DV(I).Item("Street")))
                         If FindString = "" Then
-                            Old = Trim(CStr(DV(I).Item("Street"))) & ","
+                            Address = Trim(CStr(DV(I).Item("Street"))) & ","
                             FindString = "(Street = '" & Trim(CStr(DV(I).Item("Street"))).Replace("'", "''") & "')"
                         Else
-                            Old = Old & "+" & Trim(CStr(DV(I).Item("Street"))) & ","
+                            Address = Address & "+" & Trim(CStr(DV(I).Item("Street"))) & ","
                             FindString = FindString & " AND (Street = '" & Trim(CStr(DV(I).Item("Street"))).Replace("'", "''") & "')"
                         End If
                     End If
@@ -103,10 +103,10 @@ Public Class frmGPS
                     If Trim(CStr(DV(I).Item("Suburb"))) <> "" Then
                         Suburb = Trim(CStr(DV(I).Item("Suburb")))
                         If FindString = "" Then
-                            Old = Trim(CStr(DV(I).Item("Suburb")))
+                            Address = Trim(CStr(DV(I).Item("Suburb")))
                             FindString = "(Suburb = '" & Trim(CStr(DV(I).Item("Suburb"))).Replace("'", "''") & "')"
                         Else
-                            Old = Old & "+" & Trim(CStr(DV(I).Item("Suburb")))
+                            Address = Address & "+" & Trim(CStr(DV(I).Item("Suburb")))
                             FindString = FindString & " AND (Suburb = '" & Trim(CStr(DV(I).Item("Suburb"))).Replace("'", "''") & "')"
                         End If
                     End If
@@ -114,8 +114,8 @@ Public Class frmGPS
 
                 ' An empty field must be empty in the cached address too, or a blank or partial
                 ' address would take the position of any address that shares its other fields.
-                If H = "" Then FindString = FindString & IIf(FindString = "", "", " AND ") & "(ISNULL(StreetNo, '') = '')"
-                If Selt = "" Then FindString = FindString & IIf(FindString = "", "", " AND ") & "(ISNULL(Street, '') = '')"
+                If StreetNo = "" Then FindString = FindString & IIf(FindString = "", "", " AND ") & "(ISNULL(StreetNo, '') = '')"
+                If Street = "" Then FindString = FindString & IIf(FindString = "", "", " AND ") & "(ISNULL(Street, '') = '')"
                 If Suburb = "" Then FindString = FindString & IIf(FindString = "", "", " AND ") & "(ISNULL(Suburb, '') = '')"
                 gDVgeoCodes.RowFilter = FindString
                 If gDVgeoCodes.Count > 0 Then
@@ -131,18 +131,18 @@ Public Class frmGPS
                 Else
                     rRow = gDSgeoCodes.Tables(0).NewRow()
 
-                    rRow.Item("StreetNo") = H
-                    rRow.Item("Street") = Selt
+                    rRow.Item("StreetNo") = StreetNo
+                    rRow.Item("Street") = Street
                     rRow.Item("Suburb") = Suburb
 
                     ' Example: StreetNo "12", Street "High St", Suburb "Newtown" gives
                     ' "12+High+St,+Newtown,+" followed by the CountryRef default.
-                    Old = Old & ",+" & re
-                    Old = Old.Replace(" ", "+")
-                    Old = Old.Replace("++", "+")
+                    Address = Address & ",+" & CountryRef
+                    Address = Address.Replace(" ", "+")
+                    Address = Address.Replace("++", "+")
                     ' The address is escaped so that an "&" or "#" in it stays part of it; the "+"
                     ' that stand for spaces are kept.
-                    requri = Address & Uri.EscapeDataString(Old).Replace("%2B", "+") & "&sensor=false"
+                    requri = BaseUri & Uri.EscapeDataString(Address).Replace("%2B", "+") & "&sensor=false"
                     S = WC.DownloadString(requri)
                     If S <> "" Then
 

@@ -37,7 +37,7 @@ Public Class frmGantt
         Dim y As Integer
         Dim Day As Date
         Dim StartX As Integer
-        Dim EndX As Integer
+        Dim BarWidth As Integer
         Dim StartY As Integer
         Dim startDateStarts As Integer
         Try
@@ -190,16 +190,16 @@ Public Class frmGantt
                 StartX = TextIndent + DVactivities(i).Item("StartPos") * 10
                 ' This is a width in pixels. Example: StartPos 2 and EndPos 9 give x = TextIndent
                 ' + 20 and width 70.
-                EndX = (DVactivities(i).Item("EndPos") - DVactivities(i).Item("StartPos")) * 10
+                BarWidth = (DVactivities(i).Item("EndPos") - DVactivities(i).Item("StartPos")) * 10
                 StartY = i * ActivityHeight + 20
                 ' IsCritical starts as the text 'False' from the query and is read as a Boolean
                 ' here.
                 If DVactivities(i).Item("IsCritical") Then
-                    grf.FillRectangle(Brushes.Red, StartX, StartY, EndX, 18)
+                    grf.FillRectangle(Brushes.Red, StartX, StartY, BarWidth, 18)
                 ElseIf HasNextAction(DVactivities(i).Item("ActivityCode")) Then
-                    grf.FillRectangle(Brushes.Blue, StartX, StartY, EndX, 18)
+                    grf.FillRectangle(Brushes.Blue, StartX, StartY, BarWidth, 18)
                 Else
-                    grf.FillRectangle(Brushes.Green, StartX, StartY, EndX, 18)
+                    grf.FillRectangle(Brushes.Green, StartX, StartY, BarWidth, 18)
                 End If
             Next
             Day = DateAdd(DateInterval.Day, MaxEnd, PlannedStartDate)
@@ -273,7 +273,7 @@ Public Class frmGantt
                     TestDate = DateAdd(DateInterval.Day, 1, TestDate)
                     ' Weekday counts Sunday as 1 and Saturday as 7, so only Monday to Friday count
                     ' as workdays.
-                    If Weekday(TestDate) > 1 And Weekday(TestDate) < 7 Then
+                    If Weekday(TestDate) > vbSunday And Weekday(TestDate) < vbSaturday Then
                         j += 1
                     End If
                 End While
@@ -347,9 +347,7 @@ Public Class frmGantt
     ''' The project is queried and scheduled again on every repaint.
     ''' </summary>
     Private Sub Panel1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel1.Paint
-        Dim grf As Graphics
-        grf = e.Graphics
-        DrawProject(grf)
+        DrawProject(e.Graphics)
     End Sub
 
     ''' <summary>

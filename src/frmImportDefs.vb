@@ -180,7 +180,7 @@ Public Class frmImportDefs
         Dim MeasuredTable As DataTable
         Dim RecCount, count, i, j, k As Integer
         Dim RemoteRs As ADODB.Recordset
-        Dim ColNo As Integer
+        Dim DataDestNo As Integer
         Dim tf As Microsoft.VisualBasic.FileIO.TextFieldParser
         Dim NewTable As DataTable
         Dim Defrow As DataRow
@@ -192,8 +192,8 @@ Public Class frmImportDefs
             DSMeasured = New DataSet
             Grid3.Columns.Clear()
             ' Column 2 of Grid1 is DataDestNo.
-            ColNo = CInt(Grid1.CurrentRow.Cells(2).Value)
-            If Not OpenDataDestination(ColNo) Then
+            DataDestNo = CInt(Grid1.CurrentRow.Cells(2).Value)
+            If Not OpenDataDestination(DataDestNo) Then
                 MsgBox("Data destination not valid")
                 Exit Sub
             End If
@@ -393,8 +393,7 @@ Public Class frmImportDefs
             Try
                 If Grid1.CurrentRow Is Nothing Then Exit Sub
 
-                Dim tempfilter As String = "ImportDefNo = " + Grid1.CurrentRow.Cells("ImportDefNo").Value.ToString
-                DVFields.RowFilter = tempfilter
+                DVFields.RowFilter = "ImportDefNo = " + Grid1.CurrentRow.Cells("ImportDefNo").Value.ToString
 
                 QueryBox.Text = Grid1.CurrentRow.Cells("Query").Value
             Catch ex As Exception
@@ -464,7 +463,7 @@ Public Class frmImportDefs
         Dim count As Integer
         Dim Hmax As Integer = 0
         Dim Aname As String
-        Dim Aopt As Boolean = False
+        Dim AlreadyMapped As Boolean = False
         Dim TstStr As String
         Dim NewRow As DataRow
 
@@ -479,7 +478,7 @@ Public Class frmImportDefs
             ' current definition, as filtered by Grid1_CellEnter.
             For count = 0 To DVFields.Count - 1
                 If DVFields(count)("JobsFieldName") = Aname Then
-                    Aopt = True
+                    AlreadyMapped = True
                     Exit For
                 End If
 
@@ -489,7 +488,7 @@ Public Class frmImportDefs
             Next count
             Hmax = Hmax + 1
 
-            If Aopt Then
+            If AlreadyMapped Then
                 TstStr = "'" + Aname + "' is already in the mapping list."
                 MsgBox(TstStr)
             Else
@@ -525,14 +524,14 @@ Public Class frmImportDefs
         Dim JobsRow As DataRow
         Dim FieldRS, JobTypeRS, LoadedSetRS As DataSet
         Dim col As Integer
-        Dim iNextId As String
+        Dim HeaderID As String
         Dim DbFldName As String
         Dim Formula, InfoHeader, FormulaVal, AddStr As String
         Dim IhStr, SqlJTypes As String
         Dim dSet, NameID As Integer
         Dim FieldName As String
         Dim iVal As Integer
-        Dim No1917, WithFreq As Boolean
+        Dim NeedsNewJob As Boolean
         Dim StartTime As DateTime
         Dim AddCoUnique As UniqueConstraint
         Dim Cols() As DataColumn
@@ -644,7 +643,7 @@ Public Class frmImportDefs
             LoadedSetRS.Tables(0).Rows.Clear()
 
             For row = 0 To DSMeasured.Tables(0).Rows.Count - 1
-                WithFreq = False
+                NeedsNewJob = False
                 SerialNo = DSMeasured.Tables(0).Rows(row)(JobIdColNo).ToString
 
                 If MustSubmit Then
@@ -655,20 +654,20 @@ Public Class frmImportDefs
                         ' A row needs a new job only when it has no mapped job, that is, when
                         ' Mapped_JobNo is DBNull or 0.
                         If IsDBNull(DSMeasured.Tables(0).Rows(row)("Mapped_JobNo")) Then
-                            WithFreq = True
+                            NeedsNewJob = True
                         ElseIf DSMeasured.Tables(0).Rows(row)("Mapped_JobNo") = 0 Then
-                            WithFreq = True
+                            NeedsNewJob = True
                         End If
                     End If
                 Else
                     If IsDBNull(DSMeasured.Tables(0).Rows(row)("Mapped_JobNo")) Then
-                        WithFreq = True
+                        NeedsNewJob = True
                     ElseIf DSMeasured.Tables(0).Rows(row)("Mapped_JobNo") = 0 Then
-                        WithFreq = True
+                        NeedsNewJob = True
                     End If
                 End If
 
-                If WithFreq Then
+                If NeedsNewJob Then
                     JobsRow = LoadedSetRS.Tables(0).NewRow
 
                     'Copy the remote data to the job record
@@ -692,11 +691,11 @@ Public Class frmImportDefs
                                 ' the Translation Formula above.
                                 jobtypeid = DSMeasured.Tables(0).Rows(row)(JobTypeIDColNo)
                             End If
-                            iNextId = GetHeaderID(FieldRS, jobtypeid, IhStr)
+                            HeaderID = GetHeaderID(FieldRS, jobtypeid, IhStr)
                             ' JobInfo collects label fields as "HeaderID=value|" pairs. For
                             ' example, header 12 with value 7.5 and header 15 with value A give
                             ' "12=7.5|15=A|".
-                            AddStr &= iNextId.ToString & "="
+                            AddStr &= HeaderID & "="
                             If col >= 0 Then
                                 FormulaVal = DSMeasured.Tables(0).Rows(row)(col).ToString
                             Else

@@ -38,7 +38,7 @@ Public Class frmWorkDayCalender
     End Sub
 
     Private Sub LoadMonth()
-        Dim datenumber, day, startindex, DaysInMonth, StartDay, EndDay As Integer
+        Dim i, day, startindex, DaysInMonth, StartDay, EndDay As Integer
         Dim rsdaysoff As DataView
         Dim SQL As String
         Dim Daysoff As Date
@@ -82,12 +82,12 @@ Public Class frmWorkDayCalender
             Next
 
             If OpenRSreadOnly(rsdaysoff, SQL) = True Then
-                For datenumber = 0 To rsdaysoff.Count - 1
-                    Daysoff = Date.FromOADate(rsdaysoff(datenumber)(0))
+                For i = 0 To rsdaysoff.Count - 1
+                    Daysoff = Date.FromOADate(rsdaysoff(i)(0))
                     day = Daysoff.Day
                     startindex = day + FirstDay - 1
                     DayLabels(startindex).BackColor = Color.LightGray
-                    DayLabels(startindex).Tag = rsdaysoff(datenumber)(1)
+                    DayLabels(startindex).Tag = rsdaysoff(i)(1)
                 Next
             End If
             Call LoadWorkDays()
@@ -97,7 +97,7 @@ Public Class frmWorkDayCalender
     End Sub
 
     Private Sub LoadWorkDays()
-        Dim day, firstindex, lastindex, StartDay As Integer
+        Dim day, firstindex, lastindex, DaysInMonth As Integer
         Dim counter As Integer = 1
         Dim Addday As Boolean
         Dim EndDate As Date
@@ -105,10 +105,10 @@ Public Class frmWorkDayCalender
 
         FirstDay = CurrentMonth.DayOfWeek
         EndDate = DateAdd(DateInterval.Month, 1, CurrentMonth)
-        ' StartDay here holds the number of days in the month.
-        StartDay = DateDiff(DateInterval.Day, CurrentMonth, EndDate, Microsoft.VisualBasic.FirstDayOfWeek.Sunday, vbFirstJan1)
+        ' The number of days in the month.
+        DaysInMonth = DateDiff(DateInterval.Day, CurrentMonth, EndDate, Microsoft.VisualBasic.FirstDayOfWeek.Sunday, vbFirstJan1)
 
-        For day = 1 To StartDay
+        For day = 1 To DaysInMonth
             ThisDay = DateAdd(DateInterval.Day, day - 1, CurrentMonth)
             If ThisDay.DayOfWeek = DayOfWeek.Saturday Then
                 Addday = False
