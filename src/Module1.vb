@@ -781,6 +781,23 @@ Module Module1
         End If
     End Function
 
+    ''' <summary>
+    ''' Puts the comma-separated values of ParameterList into an external function's SQL for
+    ''' @Parameter1, @Parameter2 ... (a single value also for @Parameter), each with its quotes
+    ''' doubled. Values go in from the last, so @Parameter1 does not spoil @Parameter10.
+    ''' </summary>
+    Public Function ReplaceParameters(ByVal SQL As String, ByVal ParameterList As String) As String
+        Dim Parameters() As String = Split(ParameterList, ",")
+        If UBound(Parameters) = 0 Then
+            SQL = SQL.Replace("@Parameter1", Replace(Parameters(0), "'", "''"))
+            Return SQL.Replace("@Parameter", Replace(Parameters(0), "'", "''"))
+        End If
+        For p As Integer = UBound(Parameters) To 0 Step -1
+            SQL = SQL.Replace("@Parameter" & (p + 1).ToString, Replace(Parameters(p), "'", "''"))
+        Next
+        Return SQL
+    End Function
+
     Public Function GetFunctionString(ByVal FunctionName As String, ByVal ParameterList As String) As String
         Dim ConOpenLog As Boolean
         Dim DV As DataView
@@ -788,11 +805,9 @@ Module Module1
         Dim ParamCount As Integer
         Dim DisplayOut As String
         Dim sSQL As String
-        Dim p As Integer
         Dim Field As Integer
         Dim tmpstring As String
         Dim tmpDate As Date
-        Dim Parameters() As String
         Dim DataDestinationNo As Integer
 
         ' First get the function sqlstring
@@ -809,17 +824,7 @@ Module Module1
 
             If OpenDataDestination(DataDestinationNo) Then
                 ' try replacing paramaters @Paramenter1 etc.
-                sSQL = tmpstring
-                Parameters = Split(ParameterList, ",")
-                If UBound(Parameters) = 0 Then
-                    sSQL = sSQL.Replace("@Parameter1", Replace(Parameters(0), "'", "''"))
-                    sSQL = sSQL.Replace("@Parameter", Replace(Parameters(0), "'", "''"))
-                Else
-                    For p = UBound(Parameters) To 0 Step -1
-                        tmpstring = "@Parameter" & (p + 1).ToString
-                        sSQL = sSQL.Replace(tmpstring, Replace(Parameters(p), "'", "''"))
-                    Next
-                End If
+                sSQL = ReplaceParameters(tmpstring, ParameterList)
                 RS.CursorType = CursorTypeEnum.adOpenForwardOnly
                 RS.LockType = LockTypeEnum.adLockReadOnly
 
@@ -1070,9 +1075,6 @@ Module Module1
         Dim DisplayOut As String
         Dim sSQL As String
         Dim i As Integer
-        Dim p As Integer
-        Dim tmpstring As String
-        Dim Parameters() As String
         Dim DataDestinationNo As Integer
         Dim DV As DataView
         Dim RS As New ADODB.Recordset
@@ -1095,19 +1097,7 @@ Module Module1
                 If UCase(sSQL).StartsWith("SELECT") Then
                     ' This is a select statement so no purpose in running this here
                 Else
-                    If Trim(ParameterList) <> "" Then
-                        Parameters = Split(ParameterList, ",")
-                        If UBound(Parameters) = 0 Then
-                            sSQL = sSQL.Replace("@Parameter1", Replace(Parameters(0), "'", "''"))
-                            sSQL = sSQL.Replace("@Parameter", Replace(Parameters(0), "'", "''"))
-                        Else
-
-                            For p = UBound(Parameters) To 0 Step -1
-                                tmpstring = "@Parameter" & (p + 1).ToString
-                                sSQL = sSQL.Replace(tmpstring, Replace(Parameters(p), "'", "''"))
-                            Next
-                        End If
-                    End If
+                    If Trim(ParameterList) <> "" Then sSQL = ReplaceParameters(sSQL, ParameterList)
                     ConRemote.Execute(sSQL)
                 End If
                 ExecuteExternal = True
@@ -1371,11 +1361,9 @@ Module Module1
         Dim ParamCount As Integer
         Dim sSQL As String
         Dim DisplayOut As String
-        Dim p As Integer
         Dim Field As Integer
         Dim tmpstring As String
         Dim tmpDate As Date
-        Dim Parameters() As String
         Dim ParamNo As Integer
         Dim DataDestinationNo As Integer
 
@@ -1395,18 +1383,7 @@ Module Module1
             If OpenDataDestination(DataDestinationNo) Then
                 ' try replacing paramaters @Paramenter1 etc.
                 sSQL = tmpstring
-                If Trim(ParameterList) <> "" Then
-                    Parameters = Split(ParameterList, ",")
-                    If UBound(Parameters) = 0 Then
-                        sSQL = sSQL.Replace("@Parameter1", Replace(Parameters(0), "'", "''"))
-                        sSQL = sSQL.Replace("@Parameter", Replace(Parameters(0), "'", "''"))
-                    Else
-                        For p = UBound(Parameters) To 0 Step -1
-                            tmpstring = "@Parameter" & (p + 1).ToString
-                            sSQL = sSQL.Replace(tmpstring, Replace(Parameters(p), "'", "''"))
-                        Next
-                    End If
-                End If
+                If Trim(ParameterList) <> "" Then sSQL = ReplaceParameters(sSQL, ParameterList)
                 RS.CursorType = CursorTypeEnum.adOpenForwardOnly
                 RS.LockType = LockTypeEnum.adLockReadOnly
                 RS.Open(sSQL, ConRemote)

@@ -42,8 +42,7 @@ Public Class frmFunctions
     Private Sub cmdExecute_Click(sender As System.Object, e As System.EventArgs) Handles cmdExecute.Click
 
         Dim ResultSet As New Recordset, SQLstring As String, strAsk As String
-        Dim RowCount As Integer, Parameters() As String, i As Integer
-        Dim PName As String
+        Dim RowCount As Integer, i As Integer
 
         Try
 
@@ -66,24 +65,7 @@ Public Class frmFunctions
                 Exit Sub
             End If
 
-            SQLstring = Grid1.CurrentRow.Cells(1).Value
-
-            Parameters = Split(ParameterBox.Text, ",")
-
-            If UBound(Parameters) = 0 Then
-                SQLstring = SQLstring.Replace("@Parameter1", Replace(Parameters(0), "'", "''"))
-                SQLstring = SQLstring.Replace("@Parameter", Replace(Parameters(0), "'", "''"))
-
-            Else
-
-                For i = UBound(Parameters) To 0 Step -1
-
-                    PName = "@Parameter" & (i + 1).ToString
-                    SQLstring = SQLstring.Replace(PName, Replace(Parameters(i), "'", "''"))
-
-                Next
-
-            End If
+            SQLstring = ReplaceParameters(Grid1.CurrentRow.Cells(1).Value, ParameterBox.Text)
 
             If UCase(SQLstring).StartsWith("SELECT") Then
                 ResultSet.CursorType = CursorTypeEnum.adOpenForwardOnly
