@@ -756,7 +756,8 @@ Public Class frmImportDefs
     Private Sub CmdCreate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdCreate.Click
         Dim Freq As Integer = CInt(Grid1.CurrentRow.Cells("Frequency").Value)
         ' The loaded set is imported with its own definition's frequency.
-        If DVdefs.Find(LoadedSetNo) >= 0 Then Freq = CInt(DVdefs(DVdefs.Find(LoadedSetNo))("Frequency"))
+        Dim LoadedDef As Integer = DVdefs.Find(LoadedSetNo)
+        If LoadedDef >= 0 Then Freq = CInt(DVdefs(LoadedDef)("Frequency"))
         ' Frequency codes of 100 and above are the "no cancell" variants listed in the Load
         ' handler, so they import without cancelling existing jobs.
         If Freq < 100 Then
